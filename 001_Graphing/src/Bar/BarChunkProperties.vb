@@ -1,0 +1,166 @@
+Option Strict On
+Imports System.Drawing
+Imports System.Math
+
+Namespace Bar
+    ''' <summary>
+    ''' Bar settings. Max, Min, Total and BarTicks are updated by BarChunkCollection.Add as bars
+    ''' arrive.
+    ''' </summary>
+    Public Class ChartBaseProperties
+        Inherits baseProperties.BaseGraphProperties
+        Public Height As Single = 250
+        Public Width As Single = 300
+        Public BarShadow As Boolean = True
+        Public OutlineBar As Boolean = True
+        Public ShowValues As Boolean = True
+        Public BarType As baseProperties.BarTypes = baseProperties.BarTypes.Vertical
+
+        Public KeyLocation As baseProperties.Location = baseProperties.Location.Right
+        Public KeyFontSize As Integer = 8
+        Public KeyFontName As String = "Ariel"
+        Public BoxAroundKey As Boolean = False
+
+        ''' <summary>
+        ''' Max starts at 0.1 so any larger bar value replaces it. A Min of 0 means no minimum has
+        ''' been seen yet.
+        ''' </summary>
+        Friend Max As Decimal = CDec(0.1)
+        Friend Min As Long = 0
+        Friend Total As Long = 0
+        Friend ValueTicks As Decimal = 0
+        Friend BarTicks As Decimal = 0
+        Friend Divisor As Decimal = 0
+        Friend Multiplier As String = CStr(0)
+    End Class
+
+    Public Class BarChunkProperties
+        Inherits baseProperties.BaseChunk
+        Public Color As Color = Color.Black
+
+        'these variables are only used internally.
+        Friend Height As Integer = 0
+        Friend Width As Integer = 0
+        Private parentClass As BarChunkCollection
+
+        Public Sub New(Optional ByVal CallingClass As Object = Nothing)
+            parentClass = CType(CallingClass, BarChunkCollection)
+        End Sub
+
+        Public Sub Add()
+            parentClass.Add()
+        End Sub
+
+    End Class
+
+    Public Class BarChunkCollection
+        Private lBarPiece As New BarChunkProperties(Me)
+        Private localBase As New ChartBaseProperties
+
+        'variables for array of charts. 
+        Private bcArray() As BarChunkProperties
+        Private lCount As Integer = 0
+
+        Public Property ChartBaseProperties() As ChartBaseProperties
+            Get
+                Return localBase
+            End Get
+            Set(ByVal Value As ChartBaseProperties)
+                localBase = Value
+            End Set
+        End Property
+
+        Public Property BarPiece() As BarChunkProperties
+            Get
+                Return lBarPiece
+            End Get
+            Set(ByVal Value As BarChunkProperties)
+                lBarPiece = Value
+            End Set
+        End Property
+
+        Public ReadOnly Property TimeChunkArray() As BarChunkProperties()
+            Get
+                If bcArray.Length > 0 Then
+                    Return bcArray
+                End If
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return lCount
+            End Get
+        End Property
+
+        Friend Function Add() As Integer
+            Add(lBarPiece)
+            lBarPiece = New BarChunkProperties(Me)
+        End Function
+
+        Friend Function Add(ByVal BarChunk As BarChunkProperties) As Integer
+            Dim i As Integer
+
+            ' Value must be numeric text. CDbl throws otherwise, after BarTicks has already been
+            ' incremented.
+            localBase.BarTicks += 1
+            ' Total is rounded to a whole number on each add, for example 0 + 2.6 gives 3.
+            localBase.Total = CLng(localBase.Total + CDbl(BarChunk.Value))
+
+
+            If CDbl(BarChunk.Value) > CDbl(localBase.Max) Then
+                localBase.Max = CDec(BarChunk.Value)
+            End If
+            ' A zero Min counts as unset. CLng uses banker's rounding, for example 4.5 becomes 4.
+            If CDbl(BarChunk.Value) < localBase.Min Or localBase.Min = 0 Then
+                localBase.Min = CLng(BarChunk.Value)
+            End If
+
+            ' Stores a copy so the pending bar can be replaced without changing stored bars.
+            Dim oBarChunk2 As New BarChunkProperties
+            With oBarChunk2
+                .Color = BarChunk.Color
+                .FontStyle = BarChunk.FontStyle
+                .Height = BarChunk.Height
+                .KeyName = BarChunk.KeyName
+                .Value = BarChunk.Value
+                .Width = BarChunk.Width
+            End With
+
+            If bcArray Is Nothing Then
+                i = 0
+            Else
+                i = bcArray.Length
+            End If
+
+            ReDim Preserve bcArray(i)
+
+            bcArray(i) = oBarChunk2
+
+            ' Count is the new bar's index, for example 2 after three adds.
+            lCount = i
+            oBarChunk2 = Nothing
+            Return bcArray.Length
+        End Function
+
+        Public Sub Dispose()
+            ' This also clears the pending bar and the settings, so the collection must not be
+            ' used afterwards.
+            BarPiece = Nothing
+            bcArray = Nothing
+            localBase = Nothing
+            lCount = 0
+        End Sub
+
+        Public Function Draw() As Image
+            Dim newChart As New BuildChart
+            Return newChart.Draw(localBase, bcArray)
+        End Function
+
+        Public Function Draw(ByVal retStream As IO.Stream) As Image
+            Dim newChart As New BuildChart
+            Return newChart.Draw(localBase, bcArray, retStream)
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,26 @@
+Option Strict On
+Imports System.Drawing
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.Math
+
+Namespace baseProperties
+	Friend Class ErrorWriter
+        Public Function WriteErrorToBitmap(ByVal ErrorMsg As String) As System.Drawing.Bitmap
+            ' Fixed 400 by 100 canvas. A long message runs past the edge and is clipped, not
+            ' wrapped.
+            Dim bMap As New Bitmap(400, 100, Imaging.PixelFormat.Format64bppPArgb)
+            Dim bGrfx As Graphics = Graphics.FromImage(bMap)
+            Dim bFont As New SolidBrush(Color.Red)
+
+            bGrfx.Clear(Color.White)
+            bGrfx.DrawString(ErrorMsg, New Font("courier New", 12, FontStyle.Regular), bFont, 0, 0)
+
+            ' The returned bitmap belongs to the caller, who must dispose it.
+            bGrfx.Dispose()
+            bFont.Dispose()
+
+            Return bMap
+        End Function
+	End Class
+End Namespace
