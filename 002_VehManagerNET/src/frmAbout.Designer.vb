@@ -27,4 +27,6 @@ Partial Class frmAbout
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
 #End Region
 
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+    End Sub
 End Class

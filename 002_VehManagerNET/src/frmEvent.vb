@@ -262,6 +262,9 @@ Public Class frmEvent
         txtRemindMinutes.Text = CStr(pTotalMinutes)
     End Sub
 
+    Private Sub dtEventDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
     Private Sub rdoWeekly_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoWeekly.CheckedChanged
         If rdoWeekly.Checked = True Then
             txtWeeks.Enabled = True

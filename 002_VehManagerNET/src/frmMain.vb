@@ -544,7 +544,7 @@ Public Class frmMain
             ' already limited the rows to future events with EventReminder set.
             If evtTime <= Now.AddMinutes(nMins) Then
                 evt.EventReminder = False
-                nResult = MessageBox.Show("Vehicle: " & GetVehCommon(evt.VehID) & vbCrLf & "Appointment: " & evt.EventName & vbCrLf & "Date: " & Format(CDate(evt.EventDate), "MMM dd, yyyy h:mm tt") & vbCrLf & vbCrLf & "Would you like to view this appointment?", "Reminder", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+                nResult = MessageBox.Show("Vehicle: " & GetVehCommon(evt.VehID) & vbCrLf & "Appointment: " & evt.EventName & vbCrLf & "Date: " & Strings.Format(CDate(evt.EventDate), "MMM dd, yyyy h:mm tt") & vbCrLf & vbCrLf & "Would you like to view this appointment?", "Reminder", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 ' MessageBox.Show returns a DialogResult. The comparison with MsgBoxResult.Yes
                 ' holds because both enumerations give Yes the value 6.
                 If nResult = MsgBoxResult.Yes Then

@@ -48,7 +48,7 @@ Module modLoadLists
         While dr.Read()
             ' A clsVehicle is built for every row because the picture and the current odometer
             ' come from it rather than from the reader.
-            veh = New clsVehicle(dr("vehID"))
+            veh = New clsVehicle(CShort(dr("vehID")))
             ' A vehicle with no stored picture gets the icon from the application folder. Any
             ' failure to load or shrink an image is swallowed, so the row is still added.
             Try

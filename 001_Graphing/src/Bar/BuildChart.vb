@@ -172,7 +172,7 @@ Public Class BuildChart
         Next
     End Sub
 
-    Protected Sub BuildBottomKey(ByRef g As System.Drawing.Graphics, ByVal ChartRectangle As Rectangle, ByVal BarLine() As BarChunkProperties, ByVal BarChart As baseProperties.ChartBaseProperties, ByVal imgHeight As Integer)
+    Protected Sub BuildBottomKey(ByRef g As System.Drawing.Graphics, ByVal ChartRectangle As Rectangle, ByVal BarLine() As BarChunkProperties, ByVal BarChart As ChartBaseProperties, ByVal imgHeight As Integer)
         Dim b As BarChunkProperties
         Dim legBrush As SolidBrush
         Dim linePen As Pen

@@ -1,0 +1,3 @@
+Public Class frmFinanceCalc
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRegister
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmTasks
+    Inherits System.Windows.Forms.Form
+End Class

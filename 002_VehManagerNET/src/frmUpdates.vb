@@ -1,0 +1,3 @@
+Public Class frmUpdates
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,4 @@
+Public Class frmVehicleWizard
+    Inherits System.Windows.Forms.Form
+    Public NewVehicleID As Integer
+End Class

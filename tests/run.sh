@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# Builds the library, the program and the tests, then runs every test under Mono on a virtual display.
+# The last line is "N passed, N failed"; the exit code is non-zero on a build error or a failed test.
+cd "$(dirname "$0")/.." || exit 1
+dotnet build tests/VehManager.Tests.vbproj -nologo -v q 2>&1 | grep -E "error|Build succeeded" | sort -u
+[ "${PIPESTATUS[0]}" = 0 ] || { echo "0 passed, 1 failed"; exit 1; }
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+export MONO_IOMAP=all
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/VehManager.Tests.dll -noappdomain -nocolor "$@" 2>&1 | tee /tmp/vm-tests.log
+rc=${PIPESTATUS[0]}
+line=$(grep -E "Total: [0-9]+" /tmp/vm-tests.log | tail -1)
+total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); failed=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
+errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
+[ -n "$line" ] || { total=0; failed=1; errors=0; }
+echo "$((total - failed)) passed, $((failed + errors)) failed"
+[ "$rc" = 0 ] && [ "$((failed + errors))" = 0 ]
