@@ -586,7 +586,7 @@ Partial Class frmMain
         Me.lblCompare.ForeColor = System.Drawing.Color.White
         Me.lblCompare.Location = New System.Drawing.Point(8, 8)
         Me.lblCompare.Name = "lblCompare"
-        Me.lblCompare.Size = New System.Drawing.Size(269, 20)
+        Me.lblCompare.Size = New System.Drawing.Size(269, 23)
         Me.lblCompare.TabIndex = 0
         Me.lblCompare.Text = "Vehicle Comparison"
         Me.lblCompare.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -597,7 +597,7 @@ Partial Class frmMain
         Me.btnRefreshComparison.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnRefreshComparison.Location = New System.Drawing.Point(281, 8)
         Me.btnRefreshComparison.Name = "btnRefreshComparison"
-        Me.btnRefreshComparison.Size = New System.Drawing.Size(60, 20)
+        Me.btnRefreshComparison.Size = New System.Drawing.Size(60, 23)
         Me.btnRefreshComparison.TabIndex = 1
         Me.btnRefreshComparison.Text = "Refresh"
         Me.ToolTip1.SetToolTip(Me.btnRefreshComparison, "Reload the vehicle comparison")
@@ -611,9 +611,9 @@ Partial Class frmMain
         Me.lstComparison.FullRowSelect = True
         Me.lstComparison.GridLines = True
         Me.lstComparison.HideSelection = False
-        Me.lstComparison.Location = New System.Drawing.Point(8, 32)
+        Me.lstComparison.Location = New System.Drawing.Point(8, 36)
         Me.lstComparison.Name = "lstComparison"
-        Me.lstComparison.Size = New System.Drawing.Size(333, 232)
+        Me.lstComparison.Size = New System.Drawing.Size(333, 228)
         Me.lstComparison.TabIndex = 2
         Me.lstComparison.View = System.Windows.Forms.View.Details
         '
@@ -736,7 +736,7 @@ Partial Class frmMain
         Me.lblAppt.ForeColor = System.Drawing.Color.White
         Me.lblAppt.Location = New System.Drawing.Point(8, 8)
         Me.lblAppt.Name = "lblAppt"
-        Me.lblAppt.Size = New System.Drawing.Size(180, 20)
+        Me.lblAppt.Size = New System.Drawing.Size(180, 23)
         Me.lblAppt.TabIndex = 0
         Me.lblAppt.Text = "Appointments"
         Me.lblAppt.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -747,7 +747,7 @@ Partial Class frmMain
         Me.btnRefreshAppt.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnRefreshAppt.Location = New System.Drawing.Point(192, 8)
         Me.btnRefreshAppt.Name = "btnRefreshAppt"
-        Me.btnRefreshAppt.Size = New System.Drawing.Size(56, 20)
+        Me.btnRefreshAppt.Size = New System.Drawing.Size(56, 23)
         Me.btnRefreshAppt.TabIndex = 1
         Me.btnRefreshAppt.Text = "Refresh"
         Me.ToolTip1.SetToolTip(Me.btnRefreshAppt, "Reload the appointments")
@@ -758,7 +758,7 @@ Partial Class frmMain
         Me.btnHideAppointments.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnHideAppointments.Location = New System.Drawing.Point(252, 8)
         Me.btnHideAppointments.Name = "btnHideAppointments"
-        Me.btnHideAppointments.Size = New System.Drawing.Size(20, 20)
+        Me.btnHideAppointments.Size = New System.Drawing.Size(20, 23)
         Me.btnHideAppointments.TabIndex = 2
         Me.btnHideAppointments.Text = "X"
         Me.ToolTip1.SetToolTip(Me.btnHideAppointments, "Hide the appointments")
@@ -769,9 +769,9 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.pnlApptList.Controls.AddRange(New System.Windows.Forms.Control() {Me.lstEvents})
-        Me.pnlApptList.Location = New System.Drawing.Point(8, 32)
+        Me.pnlApptList.Location = New System.Drawing.Point(8, 36)
         Me.pnlApptList.Name = "pnlApptList"
-        Me.pnlApptList.Size = New System.Drawing.Size(264, 179)
+        Me.pnlApptList.Size = New System.Drawing.Size(264, 175)
         Me.pnlApptList.TabIndex = 3
         '
         'lstEvents
@@ -782,7 +782,7 @@ Partial Class frmMain
         Me.lstEvents.GridLines = True
         Me.lstEvents.HideSelection = False
         Me.lstEvents.Name = "lstEvents"
-        Me.lstEvents.Size = New System.Drawing.Size(264, 179)
+        Me.lstEvents.Size = New System.Drawing.Size(264, 175)
         Me.lstEvents.TabIndex = 0
         Me.lstEvents.View = System.Windows.Forms.View.Details
         '
@@ -845,7 +845,7 @@ Partial Class frmMain
         Me.lblUpcomingMnt.ForeColor = System.Drawing.Color.White
         Me.lblUpcomingMnt.Location = New System.Drawing.Point(8, 8)
         Me.lblUpcomingMnt.Name = "lblUpcomingMnt"
-        Me.lblUpcomingMnt.Size = New System.Drawing.Size(180, 20)
+        Me.lblUpcomingMnt.Size = New System.Drawing.Size(180, 23)
         Me.lblUpcomingMnt.TabIndex = 0
         Me.lblUpcomingMnt.Text = "Upcoming Maintenance"
         Me.lblUpcomingMnt.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -856,7 +856,7 @@ Partial Class frmMain
         Me.btnRefreshMnt.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnRefreshMnt.Location = New System.Drawing.Point(192, 8)
         Me.btnRefreshMnt.Name = "btnRefreshMnt"
-        Me.btnRefreshMnt.Size = New System.Drawing.Size(56, 20)
+        Me.btnRefreshMnt.Size = New System.Drawing.Size(56, 23)
         Me.btnRefreshMnt.TabIndex = 1
         Me.btnRefreshMnt.Text = "Refresh"
         Me.ToolTip1.SetToolTip(Me.btnRefreshMnt, "Reload the upcoming maintenance")
@@ -867,7 +867,7 @@ Partial Class frmMain
         Me.btnHideMnt.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnHideMnt.Location = New System.Drawing.Point(252, 8)
         Me.btnHideMnt.Name = "btnHideMnt"
-        Me.btnHideMnt.Size = New System.Drawing.Size(20, 20)
+        Me.btnHideMnt.Size = New System.Drawing.Size(20, 23)
         Me.btnHideMnt.TabIndex = 2
         Me.btnHideMnt.Text = "X"
         Me.ToolTip1.SetToolTip(Me.btnHideMnt, "Hide the upcoming maintenance")
@@ -880,9 +880,9 @@ Partial Class frmMain
         Me.lstUpcomingMnt.FullRowSelect = True
         Me.lstUpcomingMnt.GridLines = True
         Me.lstUpcomingMnt.HideSelection = False
-        Me.lstUpcomingMnt.Location = New System.Drawing.Point(8, 32)
+        Me.lstUpcomingMnt.Location = New System.Drawing.Point(8, 36)
         Me.lstUpcomingMnt.Name = "lstUpcomingMnt"
-        Me.lstUpcomingMnt.Size = New System.Drawing.Size(264, 128)
+        Me.lstUpcomingMnt.Size = New System.Drawing.Size(264, 124)
         Me.lstUpcomingMnt.SmallImageList = Me.imgMng
         Me.lstUpcomingMnt.TabIndex = 3
         Me.lstUpcomingMnt.View = System.Windows.Forms.View.Details

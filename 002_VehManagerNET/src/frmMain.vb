@@ -49,7 +49,7 @@ Public Class frmMain
 
         bAutoRefreshLists = CBool(progSettings.GetSetting("Misc", "AutoRefreshLists", "TRUE"))
         Try
-            ' ShowDialog runs on its own thread, so the loading form has its own message loop
+            ' Application.Run runs it on its own thread, so the loading form has its own message loop
             ' while this form keeps loading. LoadDataThread closes it when the lists are filled.
             dataThread = New Thread(New ThreadStart(AddressOf ShowLoadForm))
             dataThread.Start()
@@ -97,7 +97,7 @@ Public Class frmMain
     '////////////////////////////////////////////////////////////////////////////////
     ' Because of VB.NET's choppy threading, this section does some strange stuff.
     Private Sub ShowLoadForm()
-        frmLoading.ShowDialog()
+        Application.Run(frmLoading)
     End Sub
 
     ''' <summary>
@@ -124,25 +124,32 @@ Public Class frmMain
     End Sub
 
     Private Sub LoadCompareThread()
+        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadCompareThread)) : Exit Sub
         lblCompare.Text = "Vehicle Comparison Loading..."
         LoadComparison(lstComparison, bCreateCompareCols)
         lblCompare.Text = "Vehicle Comparison"
     End Sub
     Private Sub LoadApptThread()
+        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadApptThread)) : Exit Sub
         lblAppt.Text = "Appointments Loading..."
         lstEvents.Visible = False
         LoadEvents(lstEvents)
         lstEvents.Visible = True
+        ' Mono hides a list's column headers when the list is hidden and shown: setting the view again restores them.
+        lstEvents.View = View.List : lstEvents.View = View.Details
         lblAppt.Text = "Appointments"
     End Sub
     Private Sub LoadMntThread()
+        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadMntThread)) : Exit Sub
         lblUpcomingMnt.Text = "Upcoming Maintenance Loading..."
         lstUpcomingMnt.Visible = False
         LoadAllManager(lstUpcomingMnt, bCreateUpcomingColumns)
         lstUpcomingMnt.Visible = True
+        lstUpcomingMnt.View = View.List : lstUpcomingMnt.View = View.Details
         lblUpcomingMnt.Text = "Upcoming Maintenance"
     End Sub
     Private Sub LoadDataThread()
+        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadDataThread)) : Exit Sub
         lblCompare.Text = "Vehicle Comparison Loading..."
         LoadComparison(lstComparison, bCreateCompareCols)
         lblCompare.Text = "Vehicle Comparison"
@@ -153,6 +160,7 @@ Public Class frmMain
             lstEvents.Visible = False
             LoadEvents(lstEvents)
             lstEvents.Visible = True
+            lstEvents.View = View.List : lstEvents.View = View.Details
             lblAppt.Text = "Appointments"
         End If
         If CBool(progSettings.GetSetting("Startup", "ShowUpcomingAppts", "TRUE")) = True Then
@@ -160,6 +168,7 @@ Public Class frmMain
             lstUpcomingMnt.Visible = False
             LoadAllManager(lstUpcomingMnt, bCreateUpcomingColumns)
             lstUpcomingMnt.Visible = True
+            lstUpcomingMnt.View = View.List : lstUpcomingMnt.View = View.Details
             lblUpcomingMnt.Text = "Upcoming Maintenance"
         End If
         frmLoading.Close()

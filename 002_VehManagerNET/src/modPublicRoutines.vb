@@ -36,7 +36,7 @@ Module modPublicRoutines
 		sString = System.Reflection.Assembly.GetExecutingAssembly.Location
 		iCount = Len(sString)
 		
-		While Not (Mid(sString, iCount, 1) = "\")
+		While Not (Mid(sString, iCount, 1) = System.IO.Path.DirectorySeparatorChar)
 			iCount = iCount - 1
 		End While
 		
