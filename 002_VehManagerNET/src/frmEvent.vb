@@ -27,6 +27,19 @@ Public Class frmEvent
         AddHandler dtEventDate.ValueChanged, AddressOf dtEventDate_ValueChanged
     End Sub
 
+    'This is used to create a new appointment, for the given vehicle if any
+    Public Sub New(ByVal pVehCommon As String)
+        MyBase.New()
+
+        InitializeComponent()
+        LoadVehiclesCbo(cboVehicle)
+        LoadEvents()
+        cboVehicle.Text = pVehCommon
+        grpRecurrence.Enabled = True
+        dtEventDate_ValueChanged(Nothing, Nothing)
+        AddHandler dtEventDate.ValueChanged, AddressOf dtEventDate_ValueChanged
+    End Sub
+
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim bolValid As Boolean = True
         Dim strMsg As String = ""
@@ -263,6 +276,18 @@ Public Class frmEvent
     End Sub
 
     Private Sub dtEventDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim sSuffix As String = "th"
+
+        Select Case dtEventDate.Value.Day
+            Case 1, 21, 31
+                sSuffix = "st"
+            Case 2, 22
+                sSuffix = "nd"
+            Case 3, 23
+                sSuffix = "rd"
+        End Select
+        lblWeeks.Text = "week(s) on " & GetDayOfWeek(dtEventDate.Value.DayOfWeek)
+        rdoMonthly.Text = "Monthly on the (" & dtEventDate.Value.Day & sSuffix & ")"
     End Sub
 
     Private Sub rdoWeekly_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoWeekly.CheckedChanged
