@@ -115,7 +115,7 @@ Public Class frmPrintPage
             rdoWarranty.Enabled = False
         End If
 
-        ' Statistics is never disabled, so this keeps an enabled report selected.
-        rdoStatistics.Checked = True
+        ' The caller's choice stays unless it was disabled above; Statistics is never disabled.
+        If Not (rdoInsurance.Checked And rdoInsurance.Enabled Or rdoWarranty.Checked And rdoWarranty.Enabled) Then rdoStatistics.Checked = True
     End Sub
 End Class

@@ -22,6 +22,10 @@ Public Class frmPrintVehicles
         pageSetup.PageSettings.Landscape = True
     End Sub
 
+    Private Sub printListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles printListDoc.BeginPrint
+        nPageNumber = 1
+    End Sub
+
     Private Sub printListDoc_PrintPage(ByVal sender As Object, _
                                        ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
                                        Handles printListDoc.PrintPage

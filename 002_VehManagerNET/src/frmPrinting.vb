@@ -32,6 +32,9 @@ Partial Public Class frmPrinting
     End Sub
 
 #Region "Printing"
+    Private Sub printListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles printListDoc.BeginPrint
+        nPageNumber = 1
+    End Sub
     Private Sub printListDoc_PrintPage( _
             ByVal sender As Object, _
             ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printListDoc.PrintPage

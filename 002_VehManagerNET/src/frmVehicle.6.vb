@@ -370,7 +370,8 @@ Partial Public Class frmVehicle
                     oStat = New frmPrintPage(currentVehicle)
                     oStat.rdoStatistics.Checked = True
                     oStat.ShowDialog()
-
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
                 End If
 
                 Me.Cursor = Cursors.Default
