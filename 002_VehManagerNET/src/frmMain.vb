@@ -999,6 +999,26 @@ ErrHandler:
     End Sub
 
     Private Sub mnuToolsRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolsRestore.Click
+        Dim srcData As String
+        srcData = Application.StartupPath & "\" & sDatabaseName
+        Dim f As New OpenFileDialog
+        f.Title = "Please select the backup data file to restore"
+        f.Filter = "Vehicle Manager Data File (" & sDatabaseExt & ")|*" & sDatabaseExt & ";"
+
+        If f.ShowDialog() = Cancel Then Exit Sub
+
+        If New FileInfo(srcData).FullName = New FileInfo(f.FileName).FullName Then
+            MsgBox("The backup file can not be the same as the main data file.  Please select a different file.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If MsgBox("Your current data file will be overwritten by " & f.FileName & ".  Continue?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
+
+        ' A vehicle window kept open (its save cancelled) would be left on the old data.
+        mnuCloseAll_Click(sender, e)
+        If Me.MdiChildren.Length > 0 Then Exit Sub
+        File.Copy(f.FileName, srcData, True)
+        NoLongerMDI()
+        MsgBox("Your data file has been successfully restored from " & f.FileName & ".", MsgBoxStyle.Information)
     End Sub
 
     Private Sub mnuEdmunds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdmunds.Click
