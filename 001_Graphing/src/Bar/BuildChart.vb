@@ -50,7 +50,7 @@ Public Class BuildChart
             gWidth = BarChart.Width
         End If
 
-        RetImg = New Bitmap(CInt(gWidth), CInt(gHeight), PixelFormat.Format16bppRgb555)
+        RetImg = New Bitmap(CInt(gWidth), CInt(gHeight), PixelFormat.Format24bppRgb)
         Dim steps As Single
 
 
@@ -103,7 +103,7 @@ Public Class BuildChart
 
     Public Function Draw(ByVal BarChart As ChartBaseProperties, ByVal BarLine As BarChunkProperties(), ByVal retStream As IO.Stream) As Image
         Dim RetImg As Bitmap = CType(Me.Draw(BarChart, BarLine), Bitmap)
-        ' GIF holds at most 256 colours, so the 16-bit image is reduced on save.
+        ' GIF holds at most 256 colours, so the 24-bit image is reduced on save.
         RetImg.Save(retStream, ImageFormat.Gif)
         RetImg.Dispose()
         ' The image goes only to the stream; the bitmap is disposed here and callers always get
@@ -508,65 +508,63 @@ Public Class BuildChart
     ''' </summary>
     Protected Sub getMathInfo(ByRef BarChart As ChartBaseProperties)
         With BarChart
-            ' A Max outside every listed range, such as a negative or a fraction between two
-            ' ranges like 99.5, leaves Max, Divisor and Multiplier as they were.
             Select Case BarChart.Max
-                Case 0D To 99D
+                Case Is < 100D
                     .Divisor = 1
                     .Multiplier = "1"
                     .Max += 5
                     .Max = System.Math.Round(.Max / 10) * 10
-                Case 100D To 999D
+                Case Is < 1000D
                     .Divisor = 10
                     .Multiplier = "10"
                     .Max += 50
                     .Max = System.Math.Round(.Max / 100) * 100
-                Case 1000D To 9999D
+                Case Is < 10000D
                     .Divisor = 100
                     .Multiplier = "100"
                     .Max += 500
                     .Max = System.Math.Round(.Max / 1000) * 1000
-                Case 10000D To 99999D
+                Case Is < 100000D
                     .Divisor = 1000
                     .Multiplier = "1K"
                     .Max += 5000
                     .Max = System.Math.Round(.Max / 10000) * 10000
-                Case 100000D To 999999D
+                Case Is < 1000000D
                     .Divisor = 10000
                     .Multiplier = "10K"
                     .Max += 50000
                     .Max = System.Math.Round(.Max / 100000) * 100000
-                Case 1000000D To 9999999D
+                Case Is < 10000000D
                     .Divisor = 100000
                     .Multiplier = "100K"
                     .Max += 500000
                     .Max = System.Math.Round(.Max / 1000000) * 1000000
-                Case 10000000D To 99999999D
+                Case Is < 100000000D
                     .Divisor = 1000000
                     .Multiplier = "1M"
                     .Max += 5000000
                     .Max = System.Math.Round(.Max / 10000000) * 10000000
-                Case 100000000D To 999999999D
+                Case Is < 1000000000D
                     .Divisor = 10000000
                     .Multiplier = "10M"
                     .Max += 50000000
                     .Max = System.Math.Round(.Max / 100000000) * 100000000
-                Case 1000000000D To 9999999999D
+                Case Is < 10000000000D
                     .Divisor = 100000000
                     .Multiplier = "100M"
                     .Max += 500000000
                     .Max = System.Math.Round(.Max / 1000000000) * 1000000000
-                Case 10000000000D To 99999999999D
+                Case Is < 100000000000D
                     .Divisor = 1000000000
                     .Multiplier = "1B"
                     .Max += 5000000000D
                     .Max = System.Math.Round(.Max / 10000000000D) * 10000000000D
-                Case 100000000000D To 999999999999D
+                Case Is < 1000000000000D
                     .Divisor = 10000000000D
                     .Multiplier = "10B"
                     .Max += 50000000000D
                     .Max = System.Math.Round(.Max / 100000000000D) * 100000000000D
-                Case 1000000000000D To 9999999999999D
+                Case Else
                     .Divisor = 100000000000D
                     .Multiplier = "100B"
                     .Max += 500000000000D

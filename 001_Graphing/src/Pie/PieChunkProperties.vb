@@ -152,7 +152,7 @@ Namespace Pie
 	End Class
 
     ''' <summary>
-    ''' Renders one pie with optional title, shadow, outlines, box and key into a 16-bit RGB bitmap.
+    ''' Renders one pie with optional title, shadow, outlines, box and key into a 24-bit RGB bitmap.
     ''' </summary>
     Public Class BuildChart
         Public Function Draw(ByVal PieChart As ChartBaseProperties, ByVal PiePieces() As PieChunkProperties) As Image
@@ -171,12 +171,12 @@ Namespace Pie
             'Determine the size of the bit map based on whether we are drawing the key.
             If PieChart.DisplayKey Then
                 If PieChart.KeyLocation = baseProperties.Location.Right Then
-                    bMap = New Bitmap(CInt(PieChart.Width + 300), CInt(PieChart.Height + 50), Imaging.PixelFormat.Format16bppRgb555)
+                    bMap = New Bitmap(CInt(PieChart.Width + 300), CInt(PieChart.Height + 50), Imaging.PixelFormat.Format24bppRgb)
                 ElseIf PieChart.KeyLocation = baseProperties.Location.bottom Then
-                    bMap = New Bitmap(CInt(PieChart.Width + 195), CInt(PieChart.Height + (PiePieces.Length * (PieChart.KeyFontSize + 15))), Imaging.PixelFormat.Format16bppRgb555)
+                    bMap = New Bitmap(CInt(PieChart.Width + 195), CInt(PieChart.Height + (PiePieces.Length * (PieChart.KeyFontSize + 15))), Imaging.PixelFormat.Format24bppRgb)
                 End If
             Else
-                bMap = New Bitmap(CInt(PieChart.Width + 25), CInt(PieChart.Height + 100), Imaging.PixelFormat.Format16bppRgb555)
+                bMap = New Bitmap(CInt(PieChart.Width + 25), CInt(PieChart.Height + 100), Imaging.PixelFormat.Format24bppRgb)
             End If
 
             pGrfx = Graphics.FromImage(bMap)

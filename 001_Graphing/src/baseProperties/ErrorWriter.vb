@@ -9,7 +9,7 @@ Namespace baseProperties
         Public Function WriteErrorToBitmap(ByVal ErrorMsg As String) As System.Drawing.Bitmap
             ' Fixed 400 by 100 canvas. A long message runs past the edge and is clipped, not
             ' wrapped.
-            Dim bMap As New Bitmap(400, 100, Imaging.PixelFormat.Format64bppPArgb)
+            Dim bMap As New Bitmap(400, 100, Imaging.PixelFormat.Format32bppPArgb)
             Dim bGrfx As Graphics = Graphics.FromImage(bMap)
             Dim bFont As New SolidBrush(Color.Red)
 
