@@ -211,17 +211,159 @@ Namespace TimeLine
     End Class
 
 
+    ''' <summary>
+    ''' Draws each line's values in chunk order on the bar chart's grid, scale and key.
+    ''' </summary>
     Public Class BuildChart
-        Public Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeLine() As TimeLine) As Image
-        End Function
-        Public Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeLine() As TimeLine, ByVal retStream As IO.Stream)
+        Inherits Bar.BuildChart
+
+        Public Overloads Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeLine() As TimeLine) As Image
+            Dim RetImg As Bitmap
+            Dim ChartArea As Rectangle
+            Dim steps As Single
+            Dim i As Integer
+
+            Dim gWidth As Single = LineChart.Width
+            Dim gHeight As Single = LineChart.Height
+
+            'Figure out what size we need to make our image, as the bar chart does with one key entry per line.
+            If LineChart.DisplayKey = True Then
+                If LineChart.KeyLocation = baseProperties.Location.bottom Then
+                    gHeight = LineChart.Height + (TimeLine.Length * (LineChart.KeyFontSize + 15))
+                ElseIf LineChart.KeyLocation = baseProperties.Location.Right Then
+                    gHeight = LineChart.Height + (TimeLine.Length * (LineChart.KeyFontSize + 1))
+                    gWidth = LineChart.Width + (LineChart.Width / 2)
+                End If
+            End If
+
+            RetImg = New Bitmap(CInt(gWidth), CInt(gHeight), Imaging.PixelFormat.Format24bppRgb)
+
+            ' As in the bar chart, a Max of 0 means Max, Min, Total and BarTicks are taken from the data.
+            If LineChart.Max = 0 Then
+                For Each t As TimeLine In TimeLine
+                    If t.Count > LineChart.BarTicks Then LineChart.BarTicks = t.Count
+                    For Each c As TimeChunkProperties In t.a
+                        LineChart.Total = CLng(LineChart.Total + CDbl(c.Value))
+                        If CDbl(c.Value) > LineChart.Max Then LineChart.Max = CLng(c.Value)
+                        If CDbl(c.Value) < LineChart.Min Or LineChart.Min = 0 Then LineChart.Min = CLng(c.Value)
+                    Next
+                Next
+            End If
+
+            ' The grid, scale and key are the bar chart's, drawn from a copy of these settings.
+            Dim BarChart As New Bar.ChartBaseProperties
+            With BarChart
+                .Max = LineChart.Max
+                .Height = LineChart.Height
+                .Title = LineChart.Title
+                .TitleColor = LineChart.TitleColor
+                .TitleFontName = LineChart.TitleFontName
+                .TitleFontSize = LineChart.TitleFontSize
+                .TitleFontStyle = LineChart.TitleFontStyle
+                .KeyFontName = LineChart.KeyFontName
+                .KeyFontSize = LineChart.KeyFontSize
+                .BoxAroundKey = LineChart.BoxAroundKey
+            End With
+
+            Dim gr As Graphics = Graphics.FromImage(RetImg)
+            gr.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+            gr.Clear(LineChart.bgColor)
+
+            If LineChart.LineType = baseProperties.BarTypes.Vertical Then
+                ChartArea = VerticalBackGround(gr, LineChart.Width, LineChart.Height, steps, BarChart)
+            Else
+                ChartArea = HorizontalBackGround(gr, LineChart.Width, LineChart.Height, steps, BarChart)
+            End If
+            LineChart.Max = CLng(BarChart.Max)
+            LineChart.Divisor = CLng(BarChart.Divisor)
+            LineChart.Multiplier = BarChart.Multiplier
+
+            ' A line has no name of its own, so its key entry takes its first chunk's KeyName.
+            Dim KeyLine(TimeLine.Length - 1) As Bar.BarChunkProperties
+            For i = 0 To TimeLine.Length - 1
+                DrawLine(ChartArea, LineChart, TimeLine(i), gr)
+                KeyLine(i) = New Bar.BarChunkProperties
+                KeyLine(i).Color = TimeLine(i).Color
+                KeyLine(i).KeyName = TimeLine(i).a(0).KeyName
+                KeyLine(i).FontStyle = TimeLine(i).a(0).FontStyle
+            Next
+
+            If LineChart.DisplayKey = True Then
+                If LineChart.KeyLocation = baseProperties.Location.Right Then
+                    BuildRightKey(gr, ChartArea, KeyLine, BarChart, CInt(gWidth))
+                Else
+                    BuildBottomKey(gr, ChartArea, KeyLine, BarChart, CInt(gHeight))
+                End If
+            End If
+
+            gr.Dispose()
+            Return RetImg
         End Function
 
-        Public Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeChunks() As TimeChunkProperties) As Image
-
+        Public Overloads Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeLine() As TimeLine, ByVal retStream As IO.Stream)
+            Dim RetImg As Image = Me.Draw(LineChart, TimeLine)
+            RetImg.Save(retStream, Imaging.ImageFormat.Gif)
+            RetImg.Dispose()
+            Return Nothing
         End Function
-        Public Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeChunks() As TimeChunkProperties, ByVal retStream As IO.Stream)
 
+        Public Overloads Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeChunks() As TimeChunkProperties) As Image
+            ' One line on its own is drawn in the default line colour.
+            Dim oLine As New TimeLine
+            For Each c As TimeChunkProperties In TimeChunks
+                oLine.Add(c)
+            Next
+            Return Me.Draw(LineChart, New TimeLine() {oLine})
         End Function
+        Public Overloads Function Draw(ByVal LineChart As ChartBaseProperties, ByVal TimeChunks() As TimeChunkProperties, ByVal retStream As IO.Stream)
+            Dim RetImg As Image = Me.Draw(LineChart, TimeChunks)
+            RetImg.Save(retStream, Imaging.ImageFormat.Gif)
+            RetImg.Dispose()
+            Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' Chunks take one slot each along the chart in their order, with the point in the slot's
+        ''' middle and its value scaled against Max as a bar's is.
+        ''' </summary>
+        Protected Sub DrawLine(ByVal ChartRectangle As Rectangle, ByVal LineChart As ChartBaseProperties, ByVal Line As TimeLine, ByRef g As Graphics)
+            Dim Points(Line.Count - 1) As PointF
+            Dim slot, share As Single
+            Dim i As Integer
+            Dim linePen As New Pen(Line.Color, LineChart.LineWidth)
+            Dim bgBrush As New SolidBrush(Line.Color)
+            Dim asf As New StringFormat
+            asf.Alignment = StringAlignment.Center
+
+            For i = 0 To Line.Count - 1
+                If LineChart.Max > 0 Then
+                    share = CSng(CDbl(Line.a(i).Value) / LineChart.Max)
+                Else
+                    share = CSng(Line.a(i).Value)
+                End If
+                If LineChart.LineType = baseProperties.BarTypes.Vertical Then
+                    slot = CSng(ChartRectangle.Width / LineChart.BarTicks)
+                    Points(i) = New PointF(ChartRectangle.Left + slot * (i + 0.5F), ChartRectangle.Bottom - ChartRectangle.Height * share)
+                Else
+                    slot = CSng(ChartRectangle.Height / LineChart.BarTicks)
+                    Points(i) = New PointF(ChartRectangle.Left + ChartRectangle.Width * share, ChartRectangle.Top + slot * (i + 0.5F))
+                End If
+            Next
+
+            If Points.Length > 1 Then g.DrawLines(linePen, Points)
+
+            For i = 0 To Points.Length - 1
+                g.FillEllipse(bgBrush, Points(i).X - 3, Points(i).Y - 3, 6, 6)
+                If LineChart.ShowValues = True Then
+                    bgBrush.Color = Color.Black
+                    g.DrawString(Line.a(i).Value, New Font("ariel", 8, FontStyle.Regular), bgBrush, Points(i).X, Points(i).Y - 16, asf)
+                    bgBrush.Color = Line.Color
+                End If
+            Next
+
+            linePen.Dispose()
+            bgBrush.Dispose()
+            asf.Dispose()
+        End Sub
     End Class
 End Namespace
