@@ -80,6 +80,15 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub ReminderClearsItsFlagWhileReadingEvents()
+        TestDb.FreshDatabase()
+        Dim evt As New clsEvent(CShort(NewVehicle("Van").vehID), "Service", Now.AddMinutes(10), "", True, 15)
+        FormDriver.Answering(Sub() FormDriver.Run(Main.frmMain, "tmrEventReminder_Tick", Nothing, EventArgs.Empty), DialogResult.No)
+        Assert.Contains("Service", FormDriver.Seen(0))
+        Assert.False(New clsEvent(evt.EventID).EventReminder)
+    End Sub
+
+    <Fact>
     Public Sub LookupsIgnoreCaseAndConversionsScaleRows()
         TestDb.FreshDatabase()
         Dim v As clsVehicle = NewVehicle("Van", 100)
