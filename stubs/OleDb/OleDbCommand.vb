@@ -28,7 +28,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(SqliteCommand().ExecuteReader(), Connection)
+            Return New OleDbDataReader(SqliteCommand())
         End Function
 
         Public Function ExecuteScalar() As Object
