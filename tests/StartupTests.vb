@@ -30,6 +30,7 @@ Public Class StartupTests
     <Fact>
     Public Sub HiddenAppointmentsStayHiddenAfterRestart()
         TestDb.FreshDatabase()
+        progSettings.SaveSetting("Startup", "ShowAppointments", "TRUE")
         Dim f As frmMain = StartMain()
         Run(f, "mnuViewAppointments_Click", Nothing, EventArgs.Empty)
         f.Close()
