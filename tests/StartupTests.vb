@@ -3,6 +3,7 @@ Imports VehManager.NET
 Public Class StartupTests
     ' Shows a new front page and pumps messages until its loader has filled the lists.
     Private Function StartMain() As frmMain
+        progSettings.SaveSetting("Startup", "Width", "640") : progSettings.SaveSetting("Startup", "Height", "480")
         Dim f As New frmMain
         FormDriver.Answering(Sub()
                                  f.Show()
@@ -39,6 +40,27 @@ Public Class StartupTests
         Assert.Equal(DockStyle.Fill, CType(Ctl(f, "pnlMnt"), Panel).Dock)
         Run(f, "mnuViewAppointments_Click", Nothing, EventArgs.Empty)
         Assert.True(CType(Ctl(f, "pnlAppt"), Panel).Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheLastVehicleReturnsToTheFrontPage()
+        TestDb.FreshDatabase()
+        Dim t As New clsVehicle.typclsVehicle
+        t.vehCommon = "Red truck"
+        Dim v As New clsVehicle(t)
+        Dim f As frmMain = StartMain()
+        Dim lst As ListView = Ctl(f, "lstComparison")
+        FormDriver.Answering(Sub()
+                                 lst.Items(0).Selected = True
+                                 Run(f, "lstComparison_DoubleClick", Nothing, EventArgs.Empty)
+                                 Assert.True(f.IsMdiContainer)
+                                 Application.DoEvents()
+                                 f.MdiChildren(0).Close()
+                                 For i As Integer = 1 To 20 : Application.DoEvents() : Next
+                             End Sub)
+        Assert.False(f.IsMdiContainer)
+        Assert.True(CType(Ctl(f, "pnlFront"), Panel).Visible)
         f.Close()
     End Sub
 

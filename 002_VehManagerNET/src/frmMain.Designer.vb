@@ -898,7 +898,6 @@ Partial Class frmMain
         '
         'frmMain
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(632, 433)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.pnlFront, Me.tbMain})
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

@@ -49,8 +49,8 @@ Public Class frmMain
 
         bAutoRefreshLists = CBool(progSettings.GetSetting("Misc", "AutoRefreshLists", "TRUE"))
         Try
-            ' Application.Run runs it on its own thread, so the loading form has its own message loop
-            ' while this form keeps loading. LoadDataThread closes it when the lists are filled.
+            ' The loading form runs on its own thread with its own message loop while this form keeps
+            ' loading, and closes itself once LoadDataThread has filled the lists.
             dataThread = New Thread(New ThreadStart(AddressOf ShowLoadForm))
             dataThread.Start()
         Catch
@@ -97,7 +97,12 @@ Public Class frmMain
     '////////////////////////////////////////////////////////////////////////////////
     ' Because of VB.NET's choppy threading, this section does some strange stuff.
     Private Sub ShowLoadForm()
-        Application.Run(frmLoading)
+        frmLoading.Show()
+        Do While bFormLoading And frmLoading.Visible And frmLoading.DialogResult = None
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        frmLoading.Close()
     End Sub
 
     ''' <summary>
@@ -124,13 +129,13 @@ Public Class frmMain
     End Sub
 
     Private Sub LoadCompareThread()
-        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadCompareThread)) : Exit Sub
+        If lstComparison.InvokeRequired Then lstComparison.Invoke(New MethodInvoker(AddressOf LoadCompareThread)) : Exit Sub
         lblCompare.Text = "Vehicle Comparison Loading..."
         LoadComparison(lstComparison, bCreateCompareCols)
         lblCompare.Text = "Vehicle Comparison"
     End Sub
     Private Sub LoadApptThread()
-        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadApptThread)) : Exit Sub
+        If lstEvents.InvokeRequired Then lstEvents.Invoke(New MethodInvoker(AddressOf LoadApptThread)) : Exit Sub
         lblAppt.Text = "Appointments Loading..."
         lstEvents.Visible = False
         LoadEvents(lstEvents)
@@ -140,7 +145,7 @@ Public Class frmMain
         lblAppt.Text = "Appointments"
     End Sub
     Private Sub LoadMntThread()
-        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadMntThread)) : Exit Sub
+        If lstUpcomingMnt.InvokeRequired Then lstUpcomingMnt.Invoke(New MethodInvoker(AddressOf LoadMntThread)) : Exit Sub
         lblUpcomingMnt.Text = "Upcoming Maintenance Loading..."
         lstUpcomingMnt.Visible = False
         LoadAllManager(lstUpcomingMnt, bCreateUpcomingColumns)
@@ -149,7 +154,7 @@ Public Class frmMain
         lblUpcomingMnt.Text = "Upcoming Maintenance"
     End Sub
     Private Sub LoadDataThread()
-        If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(AddressOf LoadDataThread)) : Exit Sub
+        If lstComparison.InvokeRequired Then lstComparison.Invoke(New MethodInvoker(AddressOf LoadDataThread)) : Exit Sub
         lblCompare.Text = "Vehicle Comparison Loading..."
         LoadComparison(lstComparison, bCreateCompareCols)
         lblCompare.Text = "Vehicle Comparison"
@@ -171,7 +176,6 @@ Public Class frmMain
             lstUpcomingMnt.View = View.List : lstUpcomingMnt.View = View.Details
             lblUpcomingMnt.Text = "Upcoming Maintenance"
         End If
-        frmLoading.Close()
         bFormLoading = False
     End Sub
     '////////////////////////////////////////////////////////////////////////////////
@@ -391,8 +395,8 @@ Public Class frmMain
             End If
         Catch
         End Try
-        ' Closes the loading form in case the app shuts down before LoadDataThread has reached its
-        ' own Close call.
+        ' Closes the loading form in case the app shuts down before LoadDataThread has filled the
+        ' lists.
         frmLoading.Close()
         Cursor = Cursors.Default
     End Sub
@@ -704,7 +708,8 @@ ErrHandler:
         ' and lists are restored. This relies on bagOpenVehicles being emptied as vehicle windows
         ' close.
         If (bagOpenVehicles.Count <= 0) And Me.Enabled = True Then
-            NoLongerMDI()
+            ' Posted, so the MDI area is dropped after the closing window has gone (Mono fails otherwise).
+            Me.BeginInvoke(New MethodInvoker(AddressOf NoLongerMDI))
         End If
     End Sub
     Private Sub mnuCheckForUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheckForUpdate.Click
