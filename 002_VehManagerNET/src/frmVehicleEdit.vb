@@ -12,7 +12,7 @@ Public Class frmVehicleEdit
 
 #Region "  Private Variables  "
     Private currentVehicle As clsVehicle
-    Dim bChanges As Boolean = False
+    Protected bChanges As Boolean = False
     ''' <summary>
     ''' Starts True so change events raised before LoadVehicle finishes are not counted as user
     ''' edits.
@@ -21,6 +21,15 @@ Public Class frmVehicleEdit
 #End Region
 
 #Region "  New Vehicle Creation  "
+    ''' <summary>
+    ''' Blank, for frmVehicleWizard: no vehicle is loaded, its SaveLogic inserts one.
+    ''' </summary>
+    Protected Sub New()
+        MyBase.New()
+        InitializeComponent()
+        bLoading = False
+    End Sub
+
     Sub New(ByVal pVehID As Integer)
         MyBase.New()
 
@@ -87,7 +96,7 @@ Public Class frmVehicleEdit
         End Select
     End Sub
 
-    Private Function SaveLogic() As Boolean
+    Protected Overridable Function SaveLogic() As Boolean
         'Validations
         If ValidateVeh() = False Then Return False
 
@@ -124,7 +133,7 @@ Public Class frmVehicleEdit
     ''' Runs every check so that one message box lists all problems at once. Each control's error
     ''' icon is set or cleared on every pass, so icons from an earlier attempt do not linger.
     ''' </summary>
-    Private Function ValidateVeh() As Boolean
+    Protected Function ValidateVeh() As Boolean
         '========================================================================================
         '  Procedure:		ValidateVeh		Created: 5/18/2003
         '	Purpose:		Validate posted values
@@ -142,8 +151,8 @@ Public Class frmVehicleEdit
             errVeh.SetError(txtVehCommon, "Common name is required.")
         Else
             ' Only reached for a non-empty name. The current vehicle's ID is passed along with the
-            ' name.
-            If VehicleNameExists(txtVehCommon.Text, currentVehicle.vehID) = True Then
+            ' name; a new vehicle passes -1, which checks every row.
+            If VehicleNameExists(txtVehCommon.Text, If(currentVehicle Is Nothing, -1, currentVehicle.vehID)) = True Then
                 sError = sError & "Another vehicle is already assigned this common name." & vbNewLine
                 errVeh.SetError(txtVehCommon, "Common name must be unique.")
             Else
