@@ -674,7 +674,7 @@ Module modPublicRoutines
 		Dim ds As DataSet
 		
 		ds = New DataSet("Data")
-		ds.ReadXml("http://updates.example/vm/LatestVersion.xml")
+		ds.ReadXml(progSettings.GetSetting("Misc", "UpdateURL", "http://updates.example/vm/LatestVersion.xml"))
 		ds.WriteXml(GetAppPath() & "\LatestVersion.xml")
 		GetLatestVersion = ""
 		Exit Function
