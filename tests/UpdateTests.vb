@@ -17,7 +17,7 @@ Public Class UpdateTests
     Private Sub Serve(ByVal sVersion As String)
         IO.File.WriteAllText(IO.Path.Combine(sDir, "LatestVersion.xml"), "<Data><Latest><Version>" & sVersion & "</Version><URL>http://127.0.0.1:" & nPort & "/</URL></Latest></Data>")
         If pServer IsNot Nothing Then Exit Sub
-        pServer = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("python3", "-m http.server " & nPort & " -b 127.0.0.1 -d " & sDir) With {.UseShellExecute = False, .RedirectStandardError = True})
+        pServer = System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo("python3", "-m http.server " & nPort & " -b 127.0.0.1 -d " & sDir) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
         For i As Integer = 1 To 50
             Try
                 Using c As New System.Net.Sockets.TcpClient("127.0.0.1", nPort) : End Using
@@ -39,7 +39,7 @@ Public Class UpdateTests
         Serve("99.1")
         Dim f As VehManager.NET.frmUpdates = Check()
         Assert.Contains("Version 99.1 is available", Ctl(f, "lblMessage").Text)
-        Assert.True(Ctl(f, "lnkDownload").Visible)
+        Assert.Equal("http://127.0.0.1:" & nPort & "/", Ctl(f, "lnkDownload").Text)
     End Sub
 
     <Fact>
@@ -47,7 +47,7 @@ Public Class UpdateTests
         Serve(Application.ProductVersion)
         Dim f As VehManager.NET.frmUpdates = Check()
         Assert.Contains("latest version", Ctl(f, "lblMessage").Text)
-        Assert.False(Ctl(f, "lnkDownload").Visible)
+        Assert.Equal("", Ctl(f, "lnkDownload").Text)
         Dispose()
         f = Check()
         Assert.Contains("check your internet connection", Ctl(f, "lblMessage").Text)
@@ -55,5 +55,6 @@ Public Class UpdateTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If pServer IsNot Nothing Then pServer.Kill() : pServer.WaitForExit() : pServer = Nothing
+        If IO.Directory.Exists(sDir) Then IO.Directory.Delete(sDir, True)
     End Sub
 End Class
