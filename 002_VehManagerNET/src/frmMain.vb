@@ -597,7 +597,8 @@ ErrHandler:
     '////////////////////////////////////////////////////////////////////////////////
     Private Sub mnuImportData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImportData.Click
         Dim iStat As New frmImportStatus
-        If iStat.ShowDialog() <> DialogResult.Cancel Then
+        ' With a vehicle window open the MDI container stays: it cannot be dropped from under the window.
+        If iStat.ShowDialog() <> DialogResult.Cancel AndAlso Me.MdiChildren.Length = 0 Then
             NoLongerMDI()
         End If
     End Sub
