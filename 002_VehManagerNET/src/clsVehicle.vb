@@ -593,9 +593,8 @@ Errorhandler:
     End Function
 
     ''' <summary>
-    ''' Reads the picture into the cached stream. It is public so it can be called again after Image
-    ''' is set, since the setter does not refresh the cache. Any failure, including a NULL column or
-    ''' a missing row, leaves the stream as Nothing.
+    ''' Reads the picture into the cached stream; the Image setter calls it again to refresh the
+    ''' cache. Any failure, including a NULL column or a missing row, leaves the stream as Nothing.
     ''' </summary>
     Public Sub LoadImageStream()
         Dim cnCommands As OleDb.OleDbConnection
@@ -665,6 +664,7 @@ Errorhandler:
             cnCommands.Close()
             cnCommands.Dispose()
             cnCommands = Nothing
+            LoadImageStream()
         End Set
     End Property
 

@@ -34,7 +34,7 @@ Public Class frmInfo
     End Sub
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-        Help.ShowHelp(Me, GetAppPath() & "GolfStats.chm", HelpNavigator.Topic, sHelpTopic)
+        Help.ShowHelp(Me, GetAppPath() & "VehManager.chm", HelpNavigator.Topic, sHelpTopic)
     End Sub
 
 End Class

@@ -361,7 +361,7 @@ Public Class frmMain
         Else
             progSettings.SaveSetting("Startup", "Maximized", "FALSE")
             progSettings.SaveSetting("Startup", "Width", CStr(Me.Width))
-            progSettings.SaveSetting("Startup", "Height", CStr(Me.Height - 20))
+            progSettings.SaveSetting("Startup", "Height", CStr(Me.Height))
             progSettings.SaveSetting("Startup", "X", CStr(x))
             progSettings.SaveSetting("Startup", "Y", CStr(y))
         End If
@@ -903,17 +903,14 @@ ErrHandler:
     End Sub
 
     Private Sub mnuGraph_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGraph.Click
-        ' nIDs is grown before the existence check. A vehicle that no longer exists therefore
-        ' leaves its slot to be overwritten by the next valid one, but if it is the last selected
-        ' item, the array passed on ends with a 0 entry.
         Dim nIDs(0) As Short
         Dim nItemX As Short = 0
         Dim f As frmCompareGraph
         Dim nItem As ListViewItem
         Cursor = Cursors.WaitCursor
         For Each nItem In lstComparison.SelectedItems
-            ReDim Preserve nIDs(nItemX)
             If VehIDExists(CLng(nItem.SubItems(9).Text)) = True Then
+                ReDim Preserve nIDs(nItemX)
                 nIDs(nItemX) = CShort(nItem.SubItems(9).Text)
                 nItemX = CShort(nItemX + 1)
             End If

@@ -151,7 +151,7 @@ Public Class frmMaintenance
     End Try
 
     ' Offers the Task Manager only when this task is not yet managed for the vehicle.
-    If UsingManager(GetTaskID(cboMntMaintenance.Text), currentVehID) = False Then
+    If bSaveError = False And UsingManager(GetTaskID(cboMntMaintenance.Text), currentVehID) = False Then
       ' An unregistered copy gets the offer only while the vehicle has fewer than 5 managers.
       If Not (Main.bRegistered = False And currentVehicle.MgrCount >= 5) Then
         Dim RsltTrackMaintenance As MsgBoxResult = MsgBox("Would you like to track this maintenance using the Task Manager?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)

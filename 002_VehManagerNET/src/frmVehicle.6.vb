@@ -129,6 +129,7 @@ Partial Public Class frmVehicle
         ' As in DeleteMntLogic, the reload uses column 10 of the last selected row. The count
         ' check above ensures that row exists.
         Call LoadFuel(nPrevSpec, lstFuel, bCreateFuelColumns)
+        LoadStatistics()
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -35,9 +35,9 @@ Partial Public Class frmVehicle
         lblOperatingCost.Text = CStr(FormatCurrency(modStatistics.CostPerDist(Me.nCurrentVehId)))
 	End Sub
 	Private Sub lblVehOdometer_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblVehOdometer.DoubleClick
-		' Index 9 is the tenth button in tbVehicle.Buttons, so reordering the toolbar changes
-		' which button this reveals. Nothing here hides it again.
-		tbVehicle.Buttons.Item((9)).Visible = True
+		' Index 13 is Convert, the fourteenth button in tbVehicle.Buttons, so reordering the toolbar
+		' changes which button this reveals. Nothing here hides it again.
+		tbVehicle.Buttons.Item((13)).Visible = True
 	End Sub
     Private Sub lstMaintenance_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles lstMaintenance.KeyPress
         ' Keys.Enter is 13, the carriage-return character that an Enter press reports as KeyChar.

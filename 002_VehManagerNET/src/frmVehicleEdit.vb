@@ -342,7 +342,7 @@ Public Class frmVehicleEdit
     Private Sub btnRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         currentVehicle.Image = Nothing
         ' Releases the displayed image before LoadVehImage drops the reference.
-        picVehImage.Image.Dispose()
+        If Not IsNothing(picVehImage.Image) Then picVehImage.Image.Dispose()
         Call LoadVehImage()
     End Sub
 #End Region

@@ -51,7 +51,7 @@ Partial Public Class frmVehicleOpen
         End Get
     End Property
 
-    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
+    Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click, mnuOpen.Click
         Call OpenLogic()
     End Sub
 
@@ -165,15 +165,15 @@ Partial Public Class frmVehicleOpen
         Select Case e.Column
             ' These indexes must match the column order LoadVehicles creates. Moving a column
             ' means updating this map.
-            Case 7, 11             'date
+            Case 8, 12             'date
                 Sorter.sColType = "System.DateTime"
             Case 1, 2      'integer 
                 Sorter.sColType = "System.Int16"
-            Case 10             'numeric
+            Case 7, 11             'numeric
                 Sorter.sColType = "System.Decimal"
-            Case 8             'float
+            Case 9             'float
                 Sorter.sColType = "System.Currency"
-            Case 0, 3, 4, 5, 6, 9  'char
+            Case 0, 3, 4, 5, 6, 10  'char
                 Sorter.sColType = "System.String"
             Case Else         'string
                 Sorter.sColType = "System.String"

@@ -50,7 +50,7 @@ Module modLoadLists
             ' come from it rather than from the reader.
             veh = New clsVehicle(CShort(dr("vehID")))
             ' A vehicle with no stored picture gets the icon from the application folder. Any
-            ' failure to load or shrink an image is swallowed, so the row is still added.
+            ' failure to load or shrink an image adds a blank one, so the row is still added.
             Try
                 Dim img As Image
                 If Not IsNothing(veh.Image) Then
@@ -63,6 +63,7 @@ Module modLoadLists
                 vehImages.Images.Add(thumb)
 
             Catch
+                vehImages.Images.Add(New Bitmap(16, 16))
             End Try
 
             'Add our common name first
