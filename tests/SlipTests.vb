@@ -1,0 +1,65 @@
+' Jobs that gave wrong results before issue 15: Open-list sorting, unit conversion and the
+' statistics after a fuel delete.
+Public Class SlipTests
+    Private Function AddVehicle(ByVal sCommon As String, ByVal dOdo As Double, ByVal dtDate As Date, ByVal sDealer As String) As Integer
+        Dim t As clsVehicle.typclsVehicle
+        t.vehCommon = sCommon : t.vehMake = "" : t.vehModel = "" : t.vehVIN = "" : t.vehPlate = ""
+        t.vehYear = 2000 : t.vehPurchaseDate = dtDate : t.vehRegExpiration = dtDate
+        t.vehPurchasePrice = CDec(dOdo) : t.vehOdometerStart = dOdo : t.vehPurchaseDealer = sDealer
+        Return New clsVehicle(t).vehID
+    End Function
+
+    Private Sub AddFuel(ByVal nVehID As Integer, ByVal dOdo As Double)
+        Dim t As clsFuel.typclsFuel
+        t.vehID = nVehID : t.fuelDate = Today : t.fuelVolume = 10 : t.fuelCost = 20
+        t.fuelOdometer = dOdo : t.fuelTrip = 100 : t.fuelStation = ""
+        Dim o As New clsFuel(t)
+    End Sub
+
+    <Fact>
+    Public Sub OpenListSortsEachColumnByItsType()
+        TestDb.FreshDatabase()
+        AddVehicle("Big", 10000, #1/1/2020#, "b")
+        AddVehicle("Small", 900, #12/1/2019#, "a")
+        Dim f As New frmVehicleOpen
+        Run(f, "frmVehicleOpen_Load", Nothing, EventArgs.Empty)
+        Dim lst As ListView = Ctl(f, "lstVehicles")
+        ' As text, "10,000.00" and "1/1/2020" come before "900.00" and "12/1/2019".
+        For nCol As Integer = 7 To 12
+            Run(f, "lstVehicles_ColumnClick", lst, New ColumnClickEventArgs(nCol))
+            Assert.Equal("Small|" & nCol, lst.Items(0).Text & "|" & nCol)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ConvertUnitsTurnsMilesToKmAndBack()
+        TestDb.FreshDatabase()
+        Dim nID As Integer = AddVehicle("Car", 100, Today, "")
+        AddFuel(nID, 200)
+        Dim fv As New frmVehicle(nID)
+        Run(fv, "lblVehOdometer_DoubleClick", Nothing, EventArgs.Empty)
+        Assert.True(CType(Ctl(fv, "tbtnUnitConversion"), ToolBarButton).Visible)
+        Dim fc As New frmUnitConversion(nID)
+        CType(Ctl(fc, "chkVeh"), CheckBox).Checked = True
+        CType(Ctl(fc, "chkFuel"), CheckBox).Checked = True
+        Run(fc, "btnConvert_Click", Nothing, EventArgs.Empty)
+        Dim v As New clsVehicle(CShort(nID))
+        Assert.Equal(160.9344, v.vehOdometerStart, 3)
+        Assert.Equal(321.8688, v.CurrentOdometer, 3)
+        CType(Ctl(fc, "rdoKmToMi"), RadioButton).Checked = True
+        Run(fc, "btnConvert_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(200, New clsVehicle(CShort(nID)).CurrentOdometer, 3)
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsFollowAFuelDelete()
+        TestDb.FreshDatabase()
+        Dim nID As Integer = AddVehicle("Car", 100, Today, "")
+        AddFuel(nID, 200) : AddFuel(nID, 300)
+        Dim fv As New frmVehicle(nID)
+        Assert.Equal("2", CType(Ctl(fv, "lblFuelFillups"), Label).Text)
+        CType(Ctl(fv, "lstFuel"), ListView).Items(0).Selected = True
+        Answering(Sub() Run(fv, "DeleteFuelLogic"), DialogResult.OK)
+        Assert.Equal("1", CType(Ctl(fv, "lblFuelFillups"), Label).Text)
+    End Sub
+End Class
