@@ -74,4 +74,17 @@ Public Class MaintenanceTests
         Assert.Equal(0, Count("Maintenance"))
         f.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub UnregisteredCopyStopsAtTenRecords()
+        TestDb.FreshDatabase()
+        Dim f As frmMaintenance = Fill(New frmMaintenance(NewVehicle("Red Car")), "Oil Change", "12345")
+        Click(f, "SAVE")
+        For i As Integer = 1 To 9
+            TestDb.RunSql(Main.sConnectString, "INSERT INTO Maintenance SELECT NULL, vehID, mntDate, tskID, mntDoneBy, mntOdometer, mntCost, mntMisc, mntWarrantyWork FROM Maintenance WHERE mntID = 1")
+        Next
+        Answering(Sub() Run(New frmVehicle(1), "NewMaintenanceLogic"))
+        Assert.Contains("no more than 10 maintenance records", Seen(0))
+        Assert.Equal(10, Count("Maintenance"))
+    End Sub
 End Class

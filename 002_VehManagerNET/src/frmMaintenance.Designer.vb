@@ -99,7 +99,7 @@
         Me.cboMntMaintenance.Location = New System.Drawing.Point(8, 72)
         Me.cboMntMaintenance.MaxLength = 50
         Me.cboMntMaintenance.Name = "cboMntMaintenance"
-        Me.cboMntMaintenance.Size = New System.Drawing.Size(208, 21)
+        Me.cboMntMaintenance.Size = New System.Drawing.Size(192, 21)
         Me.cboMntMaintenance.TabIndex = 1
         '
         'cboMntDoneBy
@@ -107,7 +107,7 @@
         Me.cboMntDoneBy.Location = New System.Drawing.Point(8, 120)
         Me.cboMntDoneBy.MaxLength = 50
         Me.cboMntDoneBy.Name = "cboMntDoneBy"
-        Me.cboMntDoneBy.Size = New System.Drawing.Size(208, 21)
+        Me.cboMntDoneBy.Size = New System.Drawing.Size(192, 21)
         Me.cboMntDoneBy.TabIndex = 3
         '
         'txtMntOdometer
@@ -124,16 +124,16 @@
         Me.txtMntCost.Location = New System.Drawing.Point(136, 168)
         Me.txtMntCost.MaxLength = 14
         Me.txtMntCost.Name = "txtMntCost"
-        Me.txtMntCost.Size = New System.Drawing.Size(80, 20)
+        Me.txtMntCost.Size = New System.Drawing.Size(72, 20)
         Me.txtMntCost.TabIndex = 5
         Me.txtMntCost.Text = ""
         '
         'chkMntWarrantyWork
         '
         Me.chkMntWarrantyWork.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.chkMntWarrantyWork.Location = New System.Drawing.Point(224, 168)
+        Me.chkMntWarrantyWork.Location = New System.Drawing.Point(232, 168)
         Me.chkMntWarrantyWork.Name = "chkMntWarrantyWork"
-        Me.chkMntWarrantyWork.Size = New System.Drawing.Size(96, 20)
+        Me.chkMntWarrantyWork.Size = New System.Drawing.Size(88, 20)
         Me.chkMntWarrantyWork.TabIndex = 6
         Me.chkMntWarrantyWork.Text = "Warranty Work"
         '
@@ -298,9 +298,9 @@
         'btnEditTask
         '
         Me.btnEditTask.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.btnEditTask.Location = New System.Drawing.Point(224, 71)
+        Me.btnEditTask.Location = New System.Drawing.Point(232, 71)
         Me.btnEditTask.Name = "btnEditTask"
-        Me.btnEditTask.Size = New System.Drawing.Size(88, 23)
+        Me.btnEditTask.Size = New System.Drawing.Size(80, 23)
         Me.btnEditTask.TabIndex = 2
         Me.btnEditTask.Text = "&Edit Task..."
         Me.ToolTip1.SetToolTip(Me.btnEditTask, "Edit the selected task")
