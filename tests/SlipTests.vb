@@ -1,3 +1,5 @@
+Imports VehManager.NET
+
 ' Jobs that gave wrong results before issue 15: Open-list sorting, unit conversion and the
 ' statistics after a fuel delete.
 Public Class SlipTests
@@ -22,7 +24,7 @@ Public Class SlipTests
         AddVehicle("Big", 10000, #1/1/2020#, "b")
         AddVehicle("Small", 900, #12/1/2019#, "a")
         Dim f As New frmVehicleOpen
-        Run(f, "frmVehicleOpen_Load", Nothing, EventArgs.Empty)
+        f.Show()
         Dim lst As ListView = Ctl(f, "lstVehicles")
         ' As text, "10,000.00" and "1/1/2020" come before "900.00" and "12/1/2019".
         For nCol As Integer = 7 To 12
@@ -38,15 +40,15 @@ Public Class SlipTests
         AddFuel(nID, 200)
         Dim fv As New frmVehicle(nID)
         Run(fv, "lblVehOdometer_DoubleClick", Nothing, EventArgs.Empty)
-        Assert.True(CType(Ctl(fv, "tbtnUnitConversion"), ToolBarButton).Visible)
+        Assert.True(Ctl(fv, "tbtnUnitConversion").Visible)
         Dim fc As New frmUnitConversion(nID)
-        CType(Ctl(fc, "chkVeh"), CheckBox).Checked = True
-        CType(Ctl(fc, "chkFuel"), CheckBox).Checked = True
+        Ctl(fc, "chkVeh").Checked = True
+        Ctl(fc, "chkFuel").Checked = True
         Run(fc, "btnConvert_Click", Nothing, EventArgs.Empty)
         Dim v As New clsVehicle(CShort(nID))
         Assert.Equal(160.9344, v.vehOdometerStart, 3)
         Assert.Equal(321.8688, v.CurrentOdometer, 3)
-        CType(Ctl(fc, "rdoKmToMi"), RadioButton).Checked = True
+        Ctl(fc, "rdoMiToKm").Checked = False
         Run(fc, "btnConvert_Click", Nothing, EventArgs.Empty)
         Assert.Equal(200, New clsVehicle(CShort(nID)).CurrentOdometer, 3)
     End Sub
@@ -57,9 +59,11 @@ Public Class SlipTests
         Dim nID As Integer = AddVehicle("Car", 100, Today, "")
         AddFuel(nID, 200) : AddFuel(nID, 300)
         Dim fv As New frmVehicle(nID)
-        Assert.Equal("2", CType(Ctl(fv, "lblFuelFillups"), Label).Text)
-        CType(Ctl(fv, "lstFuel"), ListView).Items(0).Selected = True
+        fv.Show()
+        Ctl(fv, "tabVehicle").SelectedTab = Ctl(fv, "tpFuel")
+        Assert.Equal("2", Ctl(fv, "lblFuelFillups").Text)
+        Ctl(fv, "lstFuel").Items(0).Selected = True
         Answering(Sub() Run(fv, "DeleteFuelLogic"), DialogResult.OK)
-        Assert.Equal("1", CType(Ctl(fv, "lblFuelFillups"), Label).Text)
+        Assert.Equal("1", Ctl(fv, "lblFuelFillups").Text)
     End Sub
 End Class
