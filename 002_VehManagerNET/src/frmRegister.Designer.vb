@@ -76,7 +76,6 @@ Partial Class frmRegister
         '
         'btnOk
         '
-        Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnOk.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnOk.Location = New System.Drawing.Point(160, 72)
         Me.btnOk.Name = "btnOk"

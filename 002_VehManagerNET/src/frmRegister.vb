@@ -16,13 +16,11 @@ Public Class frmRegister
 
         If txtName.Text = "" Then
             MsgBox("Please enter your name.", MsgBoxStyle.Exclamation)
-            Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If
 
         If GetRegCode(txtName.Text) <> txtCode.Text Then
             MsgBox("The registration code is not valid for this name.", MsgBoxStyle.Exclamation)
-            Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If
 
