@@ -6,9 +6,10 @@ dotnet build tests/VehManager.Tests.vbproj -nologo -v q 2>&1 | grep -E "error|Bu
 [ "${PIPESTATUS[0]}" = 0 ] || { echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/VehManager.Tests.dll -noappdomain -nocolor "$@" 2>&1 | tee /tmp/vm-tests.log
+log=$(mktemp)
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/VehManager.Tests.dll -noappdomain -nocolor "$@" 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
-line=$(grep -E "Total: [0-9]+" /tmp/vm-tests.log | tail -1)
+line=$(grep -E "Total: [0-9]+" "$log" | tail -1)
 total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); failed=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
 errors=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
 [ -n "$line" ] || { total=0; failed=1; errors=0; }
