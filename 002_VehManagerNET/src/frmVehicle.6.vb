@@ -129,6 +129,7 @@ Partial Public Class frmVehicle
         ' As in DeleteMntLogic, the reload uses column 10 of the last selected row. The count
         ' check above ensures that row exists.
         Call LoadFuel(nPrevSpec, lstFuel, bCreateFuelColumns)
+        LoadStatistics()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -370,7 +371,8 @@ Partial Public Class frmVehicle
                     oStat = New frmPrintPage(currentVehicle)
                     oStat.rdoStatistics.Checked = True
                     oStat.ShowDialog()
-
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
                 End If
 
                 Me.Cursor = Cursors.Default

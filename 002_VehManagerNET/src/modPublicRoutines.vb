@@ -36,7 +36,7 @@ Module modPublicRoutines
 		sString = System.Reflection.Assembly.GetExecutingAssembly.Location
 		iCount = Len(sString)
 		
-		While Not (Mid(sString, iCount, 1) = "\")
+		While Not (Mid(sString, iCount, 1) = System.IO.Path.DirectorySeparatorChar)
 			iCount = iCount - 1
 		End While
 		
@@ -674,7 +674,7 @@ Module modPublicRoutines
 		Dim ds As DataSet
 		
 		ds = New DataSet("Data")
-		ds.ReadXml("http://updates.example/vm/LatestVersion.xml")
+		ds.ReadXml(progSettings.GetSetting("Misc", "UpdateURL", "http://updates.example/vm/LatestVersion.xml"))
 		ds.WriteXml(GetAppPath() & "\LatestVersion.xml")
 		GetLatestVersion = ""
 		Exit Function
