@@ -1,0 +1,69 @@
+Imports VehManager.NET
+
+Public Class TaskTests
+    ' Runs pAction while a timer fills the frmTaskEdit it opens with sName and saves it.
+    Private Sub SavingTask(ByVal sName As String, ByVal pAction As Action)
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 Dim fEdit As Form = Nothing
+                                 For Each f As Form In Application.OpenForms
+                                     If TypeOf f Is frmTaskEdit AndAlso f.Visible Then fEdit = f
+                                 Next
+                                 If fEdit Is Nothing Then Exit Sub
+                                 tmr.Stop()
+                                 Ctl(fEdit, "txtTskName").Text = sName
+                                 Run(fEdit, "tbMnt_ButtonClick", Nothing, New ToolBarButtonClickEventArgs(Ctl(fEdit, "tbtnSave")))
+                             End Sub
+        tmr.Start()
+        Try
+            pAction()
+        Finally
+            tmr.Stop() : tmr.Dispose()
+        End Try
+    End Sub
+
+    Private Function NewTask(ByVal sName As String) As Integer
+        Dim typTsk As clsTask.typclsTask
+        typTsk.tskName = sName
+        typTsk.tskDesc = ""
+        Return New clsTask(typTsk).tskID
+    End Function
+
+    <Fact>
+    Public Sub NewAndEditShowInTheListAndChooseReturnsTheTask()
+        TestDb.FreshDatabase()
+        Dim f As New frmTaskChoose
+        f.Show()
+        Dim lst As ListView = Ctl(f, "lstTasks")
+        SavingTask("Oil change", Sub() Run(f, "btnNew_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("Oil change", lst.SelectedItems(0).Text)
+        SavingTask("Oil and filter", Sub() Run(f, "btnEdit_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("Oil and filter", lst.SelectedItems(0).Text)
+        Run(f, "btnOK_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(GetTaskID("Oil and filter"), f.TaskID)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRefusesATaskInUse()
+        TestDb.FreshDatabase()
+        Dim typVeh As clsVehicle.typclsVehicle
+        typVeh.vehCommon = "Daily" : typVeh.vehMake = "Honda" : typVeh.vehModel = "Civic" : typVeh.vehYear = 2003
+        Dim typMnt As clsMaintenance.typclsMaintenance
+        typMnt.vehID = New clsVehicle(typVeh).vehID
+        typMnt.tskID = NewTask("Oil change")
+        typMnt.mntDate = Today
+        Dim cMnt As New clsMaintenance(typMnt)
+        NewTask("Wax")
+
+        Dim f As New frmTasks
+        f.Show()
+        Dim lst As ListView = Ctl(f, "lstTasks")
+        lst.Items(0).Selected = True
+        Answering(Sub() Run(f, "btnDelete_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
+        Assert.Contains("must not be used in the maintenance record", Seen(1))
+        lst.Items(1).Selected = True
+        Answering(Sub() Run(f, "btnDelete_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
+        Assert.Equal("Oil change", String.Join("|", lst.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+    End Sub
+End Class
