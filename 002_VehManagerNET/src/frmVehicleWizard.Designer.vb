@@ -22,6 +22,11 @@ Partial Public Class frmVehicleWizard
         Me.btnPicture.TabIndex = 27
         Me.btnPicture.Text = "&Browse..."
         '
+        'picVehImage
+        '
+        Me.picVehImage.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.picVehImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        '
         'GroupBox2
         '
         Me.GroupBox2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPicture})
