@@ -1,0 +1,74 @@
+Imports VehManager.NET
+
+' Tools › Restore copies a backup over the data file beside the program: here, beside the test runner.
+Public Class RestoreTests
+    ' Runs pAction, typing pFile into the file dialog and pressing Open, and answering each other box with the next answer.
+    Private Sub Restoring(ByVal pFile As String, ByVal pAction As Action, ByVal ParamArray pAnswers() As DialogResult)
+        Dim q As New Collections.Generic.Queue(Of DialogResult)(pAnswers)
+        Dim tmr As New Timer With {.Interval = 200}
+        FormDriver.Seen.Clear()
+        AddHandler tmr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If f.Modal AndAlso f.Visible Then
+                                         Dim lst As Collections.Generic.List(Of Control) = FormDriver.AllControls(f)
+                                         If f.Text.StartsWith("Please select") Then
+                                             lst.Find(Function(c) c.GetType Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = pFile
+                                             CType(lst.Find(Function(c) c.Text = "Open"), Button).PerformClick()
+                                         Else
+                                             For Each fi As Reflection.FieldInfo In f.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                                 If fi.FieldType Is GetType(String) Then FormDriver.Seen.Add(CStr(fi.GetValue(f)))
+                                             Next
+                                             f.DialogResult = If(q.Count > 0, q.Dequeue(), DialogResult.OK)
+                                         End If
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        Try
+            pAction()
+        Finally
+            tmr.Stop() : tmr.Dispose()
+        End Try
+    End Sub
+
+    Private Sub Pump(ByVal pDone As Func(Of Boolean))
+        Dim tEnd As Date = Now.AddSeconds(20)
+        Do Until pDone() OrElse Now > tEnd
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub RestoreBringsBackTheBackedUpVehicles()
+        Dim sBackup As String = TestDb.FreshDatabase()
+        For Each sName As String In New String() {"Blue car", "Red van"}
+            Dim t As New clsVehicle.typclsVehicle
+            t.vehCommon = sName : t.vehMake = "Ford"
+            Dim v As New clsVehicle(t)
+        Next
+        Dim sLive As String = Application.StartupPath & "\" & sDatabaseName
+        IO.File.Copy(TestDb.FreshDatabase(), sLive, True)
+        Main.sConnectString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sLive & ";Persist Security Info=False"
+        Dim f As New frmMain
+        Dim lst As ListView = Ctl(f, "lstComparison")
+        Try
+            FormDriver.Answering(Sub()
+                                     f.Show()
+                                     Pump(Function() Not Ctl(f, "bFormLoading"))
+                                 End Sub)
+            Assert.Equal(0, lst.Items.Count)
+            Restoring(New IO.FileInfo(sLive).FullName, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty))
+            Assert.Contains("The backup file can not be the same as the main data file.  Please select a different file.", FormDriver.Seen)
+            Restoring(sBackup, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty), DialogResult.No)
+            Assert.Equal(0L, GetVehID("Red van"))
+            Restoring(sBackup, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
+            Assert.True(GetVehID("Red van") > 0)
+            Pump(Function() lst.Items.Count = 2)
+            Assert.Equal("Blue car", lst.Items(0).Text)
+        Finally
+            f.Close()
+            IO.File.Delete(sLive)
+        End Try
+    End Sub
+End Class
