@@ -61,7 +61,6 @@ Partial Class frmOptions
     'btnOk
     '
     Me.btnOk.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-    Me.btnOk.DialogResult = System.Windows.Forms.DialogResult.OK
     Me.btnOk.FlatStyle = System.Windows.Forms.FlatStyle.System
     Me.btnOk.Location = New System.Drawing.Point(206, 190)
     Me.btnOk.Name = "btnOk"

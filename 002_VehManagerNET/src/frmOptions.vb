@@ -111,7 +111,7 @@ Public Class frmOptions
   End Sub
 
   Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-    If Validation() = False Then Me.DialogResult = DialogResult.None : Exit Sub
+    If Validation() = False Then Exit Sub
     SaveAppearance()
     SaveUnits()
     SaveMisc()
