@@ -139,12 +139,14 @@ Public Class DataTests
             "CREATE TABLE Gas (vehID, gasPrice, gasDate, gasOctane, gasOdometer, gasStation, gasMiles, gasGallons);" &
             "INSERT INTO Gas VALUES (7, 15, '2000-01-03', 87, 950, 'Corner', 300, 10);" &
             "CREATE TABLE Tasks (vehID); CREATE TABLE Insurance (vehID); CREATE TABLE Warranty (vehID)")
+        Dim sCwd As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = sFolder
         Dim tmr As New Timer With {.Interval = 200}
         AddHandler tmr.Tick, Sub() OpenOrOk()
         tmr.Start()
         Call New frmImportStatus().LoadDB()
         tmr.Dispose()
+        Environment.CurrentDirectory = sCwd
         Dim nVeh As Long = GetVehID("Old car")
         Assert.Equal(500.0, New clsVehicle(CShort(nVeh)).vehOdometerStart)
         Assert.Equal(New Object() {1L, 1L, 30.0, True, False}, New Object() {FuelTotalCount(nVeh), MntTotalCount(nVeh), FuelEconomy(nVeh), TaskExists("Oil change"), TaskExists("Greetings")})
