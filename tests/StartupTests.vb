@@ -44,7 +44,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub ClosingTheLastVehicleReturnsToTheFrontPage()
+    Public Sub AVehicleOpensAndClosingTheLastReturnsToTheFrontPage()
         TestDb.FreshDatabase()
         Dim t As New clsVehicle.typclsVehicle
         t.vehCommon = "Red truck"
@@ -53,9 +53,11 @@ Public Class StartupTests
         Dim lst As ListView = Ctl(f, "lstComparison")
         FormDriver.Answering(Sub()
                                  lst.Items(0).Selected = True
+                                 f.Enabled = False : f.Enabled = True ' as a dialog closing before the open does
                                  Run(f, "lstComparison_DoubleClick", Nothing, EventArgs.Empty)
+                                 For i As Integer = 1 To 20 : Application.DoEvents() : Next
                                  Assert.True(f.IsMdiContainer)
-                                 Application.DoEvents()
+                                 Assert.Single(f.MdiChildren)
                                  f.MdiChildren(0).Close()
                                  For i As Integer = 1 To 20 : Application.DoEvents() : Next
                              End Sub)

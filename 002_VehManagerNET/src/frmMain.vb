@@ -709,8 +709,9 @@ ErrHandler:
         ' and lists are restored. This relies on bagOpenVehicles being emptied as vehicle windows
         ' close.
         If (bagOpenVehicles.Count <= 0) And Me.Enabled = True Then
-            ' Posted, so the MDI area is dropped after the closing window has gone (Mono fails otherwise).
-            Me.BeginInvoke(New MethodInvoker(AddressOf NoLongerMDI))
+            ' Posted, so the MDI area is dropped after the closing window has gone (Mono fails otherwise),
+            ' and only if no vehicle was opened meanwhile (a dialog closing re-enables the form too).
+            Me.BeginInvoke(New MethodInvoker(Sub() If bagOpenVehicles.Count <= 0 Then NoLongerMDI()))
         End If
     End Sub
     Private Sub mnuCheckForUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheckForUpdate.Click
