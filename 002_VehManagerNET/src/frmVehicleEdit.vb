@@ -60,9 +60,9 @@ Public Class frmVehicleEdit
         ' Two decimals, so 12345.6 shows as "12,345.60" under a culture that groups by commas.
         txtVehOdometerStart.Text = FormatNumber(currentVehicle.vehOdometerStart, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         txtVehPlate.Text = currentVehicle.vehPlate
-        ' Written as text and read back with CDate on save, so the value round-trips through the
-        ' current culture's date format.
-        dtVehPurchaseDate.Text = CStr(currentVehicle.vehPurchaseDate)
+        ' Read back with CDate on save, so the value round-trips through the current culture's
+        ' date format.
+        dtVehPurchaseDate.Value = currentVehicle.vehPurchaseDate
         txtVehPurchaseDealer.Text = currentVehicle.vehPurchaseDealer
         txtVehPurchasePrice.Text = FormatCurrency(currentVehicle.vehPurchasePrice, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         dtVehRegExpiration.Value = currentVehicle.vehRegExpiration
