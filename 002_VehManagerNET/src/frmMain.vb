@@ -49,8 +49,8 @@ Public Class frmMain
 
         bAutoRefreshLists = CBool(progSettings.GetSetting("Misc", "AutoRefreshLists", "TRUE"))
         Try
-            ' The loading form runs on its own thread with its own message loop while this form keeps
-            ' loading, and closes itself once LoadDataThread has filled the lists.
+            ' The loading form is shown from its own thread while this form keeps loading;
+            ' LoadDataThread closes it when the lists are filled.
             dataThread = New Thread(New ThreadStart(AddressOf ShowLoadForm))
             dataThread.Start()
         Catch
@@ -96,13 +96,11 @@ Public Class frmMain
     'Loading Form
     '////////////////////////////////////////////////////////////////////////////////
     ' Because of VB.NET's choppy threading, this section does some strange stuff.
+    ' Mono paints from one thread only, so the loading form is shown on this form's thread, unless
+    ' LoadDataThread has already filled the lists and closed it.
     Private Sub ShowLoadForm()
-        frmLoading.Show()
-        Do While bFormLoading And frmLoading.Visible And frmLoading.DialogResult = None
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop
-        frmLoading.Close()
+        If lstComparison.InvokeRequired Then lstComparison.Invoke(New MethodInvoker(AddressOf ShowLoadForm)) : Exit Sub
+        If bFormLoading Then frmLoading.Show() : frmLoading.Refresh()
     End Sub
 
     ''' <summary>
@@ -176,6 +174,7 @@ Public Class frmMain
             lstUpcomingMnt.View = View.List : lstUpcomingMnt.View = View.Details
             lblUpcomingMnt.Text = "Upcoming Maintenance"
         End If
+        frmLoading.Close()
         bFormLoading = False
     End Sub
     '////////////////////////////////////////////////////////////////////////////////
@@ -395,8 +394,8 @@ Public Class frmMain
             End If
         Catch
         End Try
-        ' Closes the loading form in case the app shuts down before LoadDataThread has filled the
-        ' lists.
+        ' Closes the loading form in case the app shuts down before LoadDataThread has reached its
+        ' own Close call.
         frmLoading.Close()
         Cursor = Cursors.Default
     End Sub
