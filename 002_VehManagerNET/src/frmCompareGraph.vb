@@ -29,6 +29,7 @@ Public Class frmCompareGraph
         Me.rdoAvgTravCost.Text = "Average Fuel Cost per " & sUnitDist
 
         Me.printPreview.Icon = Me.Icon
+        PreviewPrintButton(printPreview)
     End Sub
 
     Private Sub frmCompareGraph_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -17,6 +17,7 @@ Public Class frmPrintPage
 
         'Add any initialization after the InitializeComponent() call
         currentVehicle = clsVeh
+        PreviewPrintButton(printPreview)
 
     End Sub
 

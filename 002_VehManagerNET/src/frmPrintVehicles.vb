@@ -20,6 +20,7 @@ Public Class frmPrintVehicles
         ' This must follow InitializeComponent, which creates pageSetup and binds it to
         ' printListDoc. The user can still change the orientation in Page Setup.
         pageSetup.PageSettings.Landscape = True
+        PreviewPrintButton(printPreview)
     End Sub
 
     Private Sub printListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles printListDoc.BeginPrint

@@ -28,6 +28,7 @@ Partial Public Class frmPrinting
         ' This must come after InitializeComponent, which creates pageSetup. Its settings are
         ' bound to printListDoc, so pages default to landscape.
         Me.pageSetup.PageSettings.Landscape = True
+        PreviewPrintButton(printPreview)
 
     End Sub
 
