@@ -81,6 +81,18 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub ComparisonGraphPrints()
+        TestDb.FreshDatabase()
+        Dim f As New frmCompareGraph(New Short() {NewVehicle("Blue car", 3).vehID, NewVehicle("Red van", 5).vehID})
+        FormDriver.Answering(Sub() f.Show())
+        Assert.Empty(FormDriver.Seen)
+        Dim pages As PreviewPageInfo() = Preview(f)
+        Assert.Equal(1, pages.Length)
+        Assert.True(Drawn(pages(0)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub StatisticsPrintAsksNoSave()
         TestDb.FreshDatabase()
         Dim f As New frmVehicle(NewVehicle("Blue car", 1).vehID)
