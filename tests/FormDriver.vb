@@ -39,8 +39,13 @@ Public Module FormDriver
     End Function
 
     ' Runs pAction while a timer answers each modal box that opens with the next queued
-    ' answer (OK when the queue is empty), and records each box's text in Seen.
+    ' answer (OK when the queue is empty), and records each box's text in Seen. A box that
+    ' pHandle takes (returns True for) is left to it.
     Public Sub Answering(ByVal pAction As Action, ByVal ParamArray pAnswers() As DialogResult)
+        AnsweringWith(Function(f) False, pAction, pAnswers)
+    End Sub
+
+    Public Sub AnsweringWith(ByVal pHandle As Func(Of Form, Boolean), ByVal pAction As Action, ByVal ParamArray pAnswers() As DialogResult)
         Answers.Clear() : Seen.Clear()
         For Each a As DialogResult In pAnswers : Answers.Enqueue(a) : Next
         Dim tmr As New Timer With {.Interval = 200}
@@ -49,6 +54,7 @@ Public Module FormDriver
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms
                                      If Not known.Contains(f) AndAlso f.Modal AndAlso f.Visible Then
+                                         If pHandle(f) Then Exit For
                                          Dim sText As String = f.Text
                                          For Each c As Control In AllControls(f) : sText &= "|" & c.Text : Next
                                          For Each fi As FieldInfo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)

@@ -4,32 +4,13 @@ Imports VehManager.NET
 Public Class RestoreTests
     ' Runs pAction, typing pFile into the file dialog and pressing Open, and answering each other box with the next answer.
     Private Sub Restoring(ByVal pFile As String, ByVal pAction As Action, ByVal ParamArray pAnswers() As DialogResult)
-        Dim q As New Collections.Generic.Queue(Of DialogResult)(pAnswers)
-        Dim tmr As New Timer With {.Interval = 200}
-        FormDriver.Seen.Clear()
-        AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If f.Modal AndAlso f.Visible Then
-                                         Dim lst As Collections.Generic.List(Of Control) = FormDriver.AllControls(f)
-                                         If f.Text.StartsWith("Please select") Then
-                                             lst.Find(Function(c) c.GetType Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = pFile
-                                             CType(lst.Find(Function(c) c.Text = "Open"), Button).PerformClick()
-                                         Else
-                                             For Each fi As Reflection.FieldInfo In f.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                                 If fi.FieldType Is GetType(String) Then FormDriver.Seen.Add(CStr(fi.GetValue(f)))
-                                             Next
-                                             f.DialogResult = If(q.Count > 0, q.Dequeue(), DialogResult.OK)
-                                         End If
-                                         Exit For
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
-        Try
-            pAction()
-        Finally
-            tmr.Stop() : tmr.Dispose()
-        End Try
+        FormDriver.AnsweringWith(Function(f)
+                                     If Not f.Text.StartsWith("Please select") Then Return False
+                                     Dim lst As Collections.Generic.List(Of Control) = FormDriver.AllControls(f)
+                                     lst.Find(Function(c) c.GetType Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = pFile
+                                     CType(lst.Find(Function(c) c.Text = "Open"), Button).PerformClick()
+                                     Return True
+                                 End Function, pAction, pAnswers)
     End Sub
 
     <Fact>
@@ -46,7 +27,7 @@ Public Class RestoreTests
         Dim f As New frmMain
         Try
             Restoring(New IO.FileInfo(sLive).FullName, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty))
-            Assert.Contains("The backup file can not be the same as the main data file.  Please select a different file.", FormDriver.Seen)
+            Assert.Contains("The backup file can not be the same as the main data file.", FormDriver.Seen(0))
             Restoring(sBackup, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty), DialogResult.No)
             Assert.Equal(0L, GetVehID("Red van"))
             Restoring(sBackup, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty), DialogResult.Yes)

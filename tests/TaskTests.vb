@@ -1,25 +1,14 @@
 Imports VehManager.NET
 
 Public Class TaskTests
-    ' Runs pAction while a timer fills the frmTaskEdit it opens with sName and saves it.
+    ' Runs pAction while the frmTaskEdit it opens is filled with sName and saved.
     Private Sub SavingTask(ByVal sName As String, ByVal pAction As Action)
-        Dim tmr As New Timer With {.Interval = 200}
-        AddHandler tmr.Tick, Sub()
-                                 Dim fEdit As Form = Nothing
-                                 For Each f As Form In Application.OpenForms
-                                     If TypeOf f Is frmTaskEdit AndAlso f.Visible Then fEdit = f
-                                 Next
-                                 If fEdit Is Nothing Then Exit Sub
-                                 tmr.Stop()
-                                 Ctl(fEdit, "txtTskName").Text = sName
-                                 Run(fEdit, "tbMnt_ButtonClick", Nothing, New ToolBarButtonClickEventArgs(Ctl(fEdit, "tbtnSave")))
-                             End Sub
-        tmr.Start()
-        Try
-            pAction()
-        Finally
-            tmr.Stop() : tmr.Dispose()
-        End Try
+        FormDriver.AnsweringWith(Function(f)
+                                     If Not TypeOf f Is frmTaskEdit Then Return False
+                                     Ctl(f, "txtTskName").Text = sName
+                                     Run(f, "tbMnt_ButtonClick", Nothing, New ToolBarButtonClickEventArgs(Ctl(f, "tbtnSave")))
+                                     Return True
+                                 End Function, pAction)
     End Sub
 
     Private Function NewTask(ByVal sName As String) As Integer
