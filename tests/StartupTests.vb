@@ -53,6 +53,7 @@ Public Class StartupTests
         Dim lst As ListView = Ctl(f, "lstComparison")
         FormDriver.Answering(Sub()
                                  lst.Items(0).Selected = True
+                                 progSettings.SaveSetting("VehStartup", "Width", "700")
                                  f.Enabled = False : f.Enabled = True ' as a dialog closing before the open does
                                  Run(f, "lstComparison_DoubleClick", Nothing, EventArgs.Empty)
                                  For i As Integer = 1 To 20 : Application.DoEvents() : Next
@@ -63,6 +64,7 @@ Public Class StartupTests
                              End Sub)
         Assert.False(f.IsMdiContainer)
         Assert.True(CType(Ctl(f, "pnlFront"), Panel).Visible)
+        Assert.Equal("700", progSettings.GetSetting("VehStartup", "Width", "")) ' the window keeps its saved width
         f.Close()
     End Sub
 

@@ -27,11 +27,6 @@ Partial Public Class frmVehicle
 		InitializeComponent()
 
 		Cursor = System.Windows.Forms.Cursors.WaitCursor
-		' CInt throws if a stored size is not numeric, which would stop the window from opening.
-		' The defaults 664 and 440 are passed as strings to match the setting type. Size is
-		' applied after InitializeComponent so the designer size does not override it.
-		Width = CInt(Main.progSettings.GetSetting("VehStartup", "Width", CStr(664)))
-		Height = CInt(Main.progSettings.GetSetting("VehStartup", "Height", CStr(440)))
 
 		' bLoading is already True from its initializer. It is set again here and stays True until
 		' all three loads finish.

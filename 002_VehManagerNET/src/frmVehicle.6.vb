@@ -477,6 +477,12 @@ Partial Public Class frmVehicle
     Private Sub frmVehicle_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sAppearance As String
 
+        ' CInt throws if a stored size is not numeric, which would stop the window from opening.
+        ' The defaults 664 and 440 are passed as strings to match the setting type. Size is
+        ' applied here, after the form has been scaled to its font, so the saved size is not scaled again.
+        Width = CInt(Main.progSettings.GetSetting("VehStartup", "Width", CStr(664)))
+        Height = CInt(Main.progSettings.GetSetting("VehStartup", "Height", CStr(440)))
+
         'get the tab appearance & set it
         sAppearance = progSettings.GetSetting("Vehicle", "TabAppearance", "Normal")
         ' Any stored value other than Normal or Buttons falls through to FlatButtons.
