@@ -1,9 +1,11 @@
 #!/usr/bin/env bash
-# Builds the library, the program and the tests, then runs every test under Mono on a virtual display.
+# Builds the library, the program and the tests, starts the printer stand-in, then runs every test under
+# Mono on a virtual display.
 # The last line is "N passed, N failed"; the exit code is non-zero on a build error or a failed test.
 cd "$(dirname "$0")/.." || exit 1
 dotnet build tests/VehManager.Tests.vbproj -nologo -v q 2>&1 | grep -E "error|Build succeeded" | sort -u
 [ "${PIPESTATUS[0]}" = 0 ] || { echo "0 passed, 1 failed"; exit 1; }
+bash stubs/printer/start.sh || echo "the printer stand-in did not start: the print tests will fail"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 log=$(mktemp)
