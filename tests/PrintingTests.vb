@@ -4,12 +4,12 @@ Imports VehManager.NET
 ' Under Mono even a preview needs a printer: these run with the printer stand-in (stubs/printer/start.sh) started.
 Public Class PrintingTests
     ' Renders a print form's document through a preview controller, as its preview dialog does.
-    Private Function Preview(ByVal f As Form) As PreviewPageInfo()
+    Private Function Preview(ByVal f As Form, Optional ByVal nMessages As Integer = 0) As PreviewPageInfo()
         Dim ctlPreview As New PreviewPrintController
         Dim doc As PrintDocument = Ctl(f, "printListDoc")
         doc.PrintController = ctlPreview
         FormDriver.Answering(Sub() doc.Print())
-        Assert.Empty(FormDriver.Seen)
+        Assert.Equal(nMessages, FormDriver.Seen.Count)
         Return ctlPreview.GetPreviewPageInfo()
     End Function
 
@@ -48,6 +48,43 @@ Public Class PrintingTests
         Assert.True(Drawn(pages(0)))
         Assert.Equal(2, Preview(f).Length)
         Assert.Equal(3S, Ctl(f, "nPageNumber"))
+    End Sub
+
+    Private Function FuelPrinting(ByVal sLineHeight As String) As frmPrinting
+        TestDb.FreshDatabase()
+        Dim v As clsVehicle = NewVehicle("Blue car", 10)
+        Dim lstFuel As New ListView
+        LoadFuel(v.vehID, lstFuel, True)
+        FuelPrinting = New frmPrinting(v, New ListView, lstFuel, New ListView)
+        FuelPrinting.tabLists.SelectedIndex = 1
+        FuelPrinting.txtMntLineHeight.Text = sLineHeight
+    End Function
+
+    <Fact>
+    Public Sub PreviewPrintButtonDrawsEveryPageAtTheFirstPagesScale()
+        Dim f As frmPrinting = FuelPrinting("120")
+        Dim scales As New Collections.Generic.List(Of Single)
+        AddHandler CType(Ctl(f, "printListDoc"), PrintDocument).PrintPage, Sub(s, e) scales.Add(e.Graphics.Transform.Elements(0))
+        Dim tb As ToolBar = f.printPreview.Controls.OfType(Of ToolBar).First
+        FormDriver.Answering(Sub() Run(tb, "OnButtonClick", New ToolBarButtonClickEventArgs(tb.Buttons(0))))
+        Assert.Empty(FormDriver.Seen)
+        Assert.Equal(10, scales.Count)
+        Assert.All(scales, Sub(x) Assert.Equal(0.72F, x, 4))
+    End Sub
+
+    <Fact>
+    Public Sub LineHeightLeavingNoRoomForARowIsRefused()
+        Dim f As frmPrinting = FuelPrinting("250")
+        Dim nPages As Integer = 0
+        ' An endless preview is cut at 50 pages, so that it fails rather than runs on.
+        AddHandler CType(Ctl(f, "printListDoc"), PrintDocument).PrintPage, Sub(s, e)
+                                                                                nPages += 1
+                                                                                e.HasMorePages = e.HasMorePages And nPages < 50
+                                                                            End Sub
+        Assert.Equal(1, Preview(f, 1).Length)
+        Assert.Contains("Line height must be less than or equal to 125", FormDriver.Seen(0))
+        f.txtMntLineHeight.Text = "125"
+        Assert.Equal(10, Preview(f).Length)
     End Sub
 
     <Fact>

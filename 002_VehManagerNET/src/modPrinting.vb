@@ -54,11 +54,16 @@ Module modPrinting
         End If
 
 
-        ' At least two lines must fit, for example the column header and one row. With a printable
-        ' height of 900, lineHeight can be at most 450. The message box is shown from inside the
+        ' The lines put before a row must fit with one row: each vehicle line that is ticked, the
+        ' blank line after them, the column header and the row. With a printable height of 900 and
+        ' both vehicle lines, lineHeight can be at most 180. The message box is shown from inside the
         ' print handler, once per call.
-        If nPrintHeight < lineHeight * 2 Then 'dont print without enough room
-            MsgBox("Line height must be less than or equal to " & nPrintHeight / 2, MsgBoxStyle.Exclamation)
+        Dim nLines As Integer = 2
+        If bPrintVehInfo1 = bInc Then nLines += 1
+        If bPrintVehInfo2 = bInc Then nLines += 1
+        If bPrintVehInfo1 = bInc Or bPrintVehInfo2 = bInc Then nLines += 1
+        If nPrintHeight < lineHeight * nLines Then 'dont print without enough room
+            MsgBox("Line height must be less than or equal to " & nPrintHeight \ nLines, MsgBoxStyle.Exclamation)
             e.HasMorePages = False
             Return 0 'quit
         End If
