@@ -33,6 +33,23 @@ Public Class GraphingTests
     End Sub
 
     <Fact>
+    Public Sub BottomKeyShowsItsLastRowOnTheImage()
+        Dim pie As New Pie.PieChunkCollection
+        pie.ChartBaseProperties.DisplayKey = True : pie.ChartBaseProperties.KeyLocation = baseProperties.Location.bottom
+        pie.PiePiece.Color = Color.Blue : pie.PiePiece.Percent = 100 : pie.PiePiece.Add()
+        ' The one row's swatch is 10 px square at (5,146), 46 below the 100 px pie.
+        Assert.Equal(Color.Blue.ToArgb(), Px(pie.Draw(), 10, 151))
+        Dim bar As New Bar.BarChunkCollection
+        bar.ChartBaseProperties.DisplayKey = True : bar.ChartBaseProperties.KeyLocation = baseProperties.Location.bottom
+        bar.ChartBaseProperties.TitleFontSize = 30
+        For Each c As Color In New Color() {Color.Blue, Color.Red, Color.Green, Color.Orange, Color.Purple}
+            bar.BarPiece.Value = "10" : bar.BarPiece.Color = c : bar.BarPiece.Add()
+        Next
+        ' Rows step 16 from 20 below the chart area (bottom 239) plus the 30+8 title line: the fifth at (24,361).
+        Assert.Equal(Color.Purple.ToArgb(), Px(bar.Draw(), 29, 366))
+    End Sub
+
+    <Fact>
     Public Sub TimeLineDrawsEachLineWithKey()
         Dim tl As New TimeLine.TimeLineCollection
         tl.ChartBaseProperties.DisplayKey = True : tl.ChartBaseProperties.Title = "T"

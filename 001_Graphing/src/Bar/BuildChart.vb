@@ -25,12 +25,12 @@ Public Class BuildChart
         'Figure out what size we need to make our image
         If BarChart.DisplayKey = True Then
 
-            ' Extra room for the key. A bottom key adds KeyFontSize+15 of height per bar. A right
-            ' key widens the image by half and adds KeyFontSize+1 per bar. Width 400, height 300,
-            ' 5 bars, font 8 gives 400x415 at the bottom and 600x345 at the right.
+            ' Extra room for the key. A bottom key adds TitleFontSize+20 and KeyFontSize+15 per bar. A
+            ' right key widens the image by half and adds KeyFontSize+1 per bar. Width 400, height 300,
+            ' 5 bars, fonts 10 and 8 give 400x445 at the bottom and 600x345 at the right.
             If BarChart.BarType = baseProperties.BarTypes.Vertical Then
                 If BarChart.KeyLocation = baseProperties.Location.bottom Then
-                    gHeight = BarChart.Height + (BarLine.Length * (BarChart.KeyFontSize + 15))
+                    gHeight = BarChart.Height + BarChart.TitleFontSize + 20 + (BarLine.Length * (BarChart.KeyFontSize + 15))
                     gWidth = BarChart.Width
                 ElseIf BarChart.KeyLocation = baseProperties.Location.Right Then
                     gHeight = BarChart.Height + (BarLine.Length * (BarChart.KeyFontSize + 1))
@@ -38,7 +38,7 @@ Public Class BuildChart
                 End If
             Else
                 If BarChart.KeyLocation = baseProperties.Location.bottom Then
-                    gHeight = BarChart.Height + (BarLine.Length * (BarChart.KeyFontSize + 15))
+                    gHeight = BarChart.Height + BarChart.TitleFontSize + 20 + (BarLine.Length * (BarChart.KeyFontSize + 15))
                     gWidth = BarChart.Width
                 ElseIf BarChart.KeyLocation = baseProperties.Location.Right Then
                     gHeight = BarChart.Height + (BarLine.Length * (BarChart.KeyFontSize + 1))

@@ -173,7 +173,7 @@ Namespace Pie
                 If PieChart.KeyLocation = baseProperties.Location.Right Then
                     bMap = New Bitmap(CInt(PieChart.Width + 300), CInt(PieChart.Height + 50), Imaging.PixelFormat.Format24bppRgb)
                 ElseIf PieChart.KeyLocation = baseProperties.Location.bottom Then
-                    bMap = New Bitmap(CInt(PieChart.Width + 195), CInt(PieChart.Height + (PiePieces.Length * (PieChart.KeyFontSize + 15))), Imaging.PixelFormat.Format24bppRgb)
+                    bMap = New Bitmap(CInt(PieChart.Width + 195), CInt(PieChart.Height + 50 + (PiePieces.Length * (PieChart.KeyFontSize + 15))), Imaging.PixelFormat.Format24bppRgb)
                 End If
             Else
                 bMap = New Bitmap(CInt(PieChart.Width + 25), CInt(PieChart.Height + 100), Imaging.PixelFormat.Format24bppRgb)
