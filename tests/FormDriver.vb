@@ -52,9 +52,9 @@ Public Module FormDriver
         Dim known As New Collections.Generic.List(Of Form)
         For Each f As Form In Application.OpenForms : known.Add(f) : Next
         AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
+                                 For Each f As Form In New ArrayList(Application.OpenForms)
                                      If Not known.Contains(f) AndAlso f.Modal AndAlso f.Visible Then
-                                         If pHandle(f) Then Exit For
+                                         If pHandle(f) Then Continue For
                                          Dim sText As String = f.Text
                                          For Each c As Control In AllControls(f) : sText &= "|" & c.Text : Next
                                          For Each fi As FieldInfo In f.GetType.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)

@@ -40,6 +40,36 @@ Public Class StartupTests
         Assert.Equal(DockStyle.Fill, CType(Ctl(f, "pnlMnt"), Panel).Dock)
         Run(f, "mnuViewAppointments_Click", Nothing, EventArgs.Empty)
         Assert.True(CType(Ctl(f, "pnlAppt"), Panel).Visible)
+        Run(f, "btnHideAppointments_Click", Nothing, EventArgs.Empty) : Run(f, "btnHideMnt_Click", Nothing, EventArgs.Empty)
+        f.Close()
+        f = StartMain()
+        Assert.False(CType(Ctl(f, "pnlLeft"), Panel).Visible)
+        f.Close()
+        progSettings.SaveSetting("Startup", "ShowAppointments", "TRUE") : progSettings.SaveSetting("Startup", "ShowUpcomingAppts", "TRUE")
+    End Sub
+
+    <Fact>
+    Public Sub RecentVehiclesNamesEachVehicleAsSoonAsItIsOpened()
+        TestDb.FreshDatabase()
+        For i As Integer = 1 To 5 : progSettings.SaveSetting("Startup", "Recent" & i, "0") : Next
+        For Each sName As String In New String() {"Blue car", "Red van"}
+            Dim t As New clsVehicle.typclsVehicle
+            t.vehCommon = sName
+            Dim v As New clsVehicle(t)
+        Next
+        Dim f As frmMain = StartMain()
+        Dim lst As ListView = Ctl(f, "lstComparison")
+        FormDriver.Answering(Sub()
+                                 lst.Items(0).Selected = True : lst.Items(1).Selected = True
+                                 Run(f, "lstComparison_DoubleClick", Nothing, EventArgs.Empty)
+                             End Sub)
+        Dim mnu As ContextMenu = Ctl(f, "mnuRecent")
+        Assert.Equal(2, mnu.MenuItems.Count)
+        Assert.Equal(lst.Items(1).Text, mnu.MenuItems(0).Text)
+        FormDriver.Answering(Sub()
+                                 For Each c As Form In f.MdiChildren : c.Close() : Next
+                                 For i As Integer = 1 To 20 : Application.DoEvents() : Next
+                             End Sub)
         f.Close()
     End Sub
 

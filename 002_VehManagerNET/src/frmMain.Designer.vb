@@ -717,6 +717,7 @@ Partial Class frmMain
         Me.pnlLeft.Name = "pnlLeft"
         Me.pnlLeft.Size = New System.Drawing.Size(280, 408)
         Me.pnlLeft.TabIndex = 0
+        Me.pnlLeft.Visible = False
         '
         'pnlAppt
         '

@@ -49,10 +49,9 @@ Public Class frmMain
 
         bAutoRefreshLists = CBool(progSettings.GetSetting("Misc", "AutoRefreshLists", "TRUE"))
         Try
-            ' The loading form is shown from its own thread while this form keeps loading;
+            ' The loading form is shown while this form keeps loading;
             ' LoadDataThread closes it when the lists are filled.
-            dataThread = New Thread(New ThreadStart(AddressOf ShowLoadForm))
-            dataThread.Start()
+            ShowLoadForm()
         Catch
         End Try
         Me.IsMdiContainer = False
@@ -77,7 +76,6 @@ Public Class frmMain
         pnlMnt.Size = New Size(pnlMnt.Width, progSettings.GetSetting("Startup", "MntApptSplitY", 168))
         LoadRecentList()
         Try
-            ' This reassignment replaces the reference to the loading-form thread. From here on
             ' dataThread refers only to the data loader, and that is the thread frmMain_Closing
             ' aborts.
             dataThread = New Thread(New ThreadStart(AddressOf LoadDataThread))
@@ -96,11 +94,9 @@ Public Class frmMain
     'Loading Form
     '////////////////////////////////////////////////////////////////////////////////
     ' Because of VB.NET's choppy threading, this section does some strange stuff.
-    ' Mono paints from one thread only, so the loading form is shown on this form's thread, unless
-    ' LoadDataThread has already filled the lists and closed it.
+    ' Mono paints from one thread only, so the loading form is shown on this form's thread.
     Private Sub ShowLoadForm()
-        If lstComparison.InvokeRequired Then lstComparison.Invoke(New MethodInvoker(AddressOf ShowLoadForm)) : Exit Sub
-        If bFormLoading Then frmLoading.Show() : frmLoading.Refresh()
+        frmLoading.Show() : Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -769,9 +765,6 @@ ErrHandler:
     End Sub
     Private Sub LoadVehicle(ByVal nVehID As Short)
         If Not VehIDExists(nVehID) Then Exit Sub
-        ' The menu is rebuilt from the settings as they stand before this open. The new order
-        ' shows up in the menu at the next rebuild.
-        LoadRecentList()
         Dim f As New frmVehicle(nVehID)
         bagOpenVehicles.Add(nVehID)
         ' Order matters here: the vehicle's existing slot is removed first, the list then shifts
@@ -781,6 +774,7 @@ ErrHandler:
         MoveDownRecentList()
 
         progSettings.SaveSetting("Startup", "Recent1", CStr(nVehID))
+        LoadRecentList()
         f.MdiParent = Me
         f.Show()
     End Sub
@@ -973,7 +967,7 @@ ErrHandler:
         Dim srcData As String
         Dim destNew As String
         ' The backup source is always the data file in the program's startup folder.
-        srcData = Application.StartupPath & "\" & sDatabaseName
+        srcData = Application.StartupPath & IO.Path.DirectorySeparatorChar & sDatabaseName
         Dim f As New SaveFileDialog
         f.Title = "Please select a folder and name for your backup data file"
         f.ValidateNames = False
