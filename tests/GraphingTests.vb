@@ -47,6 +47,11 @@ Public Class GraphingTests
         Next
         ' Rows step 16 from 20 below the chart area (bottom 239) plus the 30+8 title line: the fifth at (24,361).
         Assert.Equal(Color.Purple.ToArgb(), Px(bar.Draw(), 29, 366))
+        ' A time line's key is the bar chart's: one line at the default sizes puts its swatch at (25,278), below the 250 px chart.
+        Dim tl As New TimeLine.TimeLineCollection
+        tl.ChartBaseProperties.DisplayKey = True : tl.ChartBaseProperties.KeyLocation = baseProperties.Location.bottom
+        tl.TimeLine.Color = Color.Blue : tl.TimeLine.LineChunk.Value = "10" : tl.TimeLine.LineChunk.AddTimeChunk() : tl.TimeLine.AddTimeLine()
+        Assert.Equal(Color.Blue.ToArgb(), Px(tl.Draw(), 29, 282))
     End Sub
 
     <Fact>

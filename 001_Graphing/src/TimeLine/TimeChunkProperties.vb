@@ -229,7 +229,7 @@ Namespace TimeLine
             'Figure out what size we need to make our image, as the bar chart does with one key entry per line.
             If LineChart.DisplayKey = True Then
                 If LineChart.KeyLocation = baseProperties.Location.bottom Then
-                    gHeight = LineChart.Height + (TimeLine.Length * (LineChart.KeyFontSize + 15))
+                    gHeight = LineChart.Height + LineChart.TitleFontSize + 20 + (TimeLine.Length * (LineChart.KeyFontSize + 15))
                 ElseIf LineChart.KeyLocation = baseProperties.Location.Right Then
                     gHeight = LineChart.Height + (TimeLine.Length * (LineChart.KeyFontSize + 1))
                     gWidth = LineChart.Width + (LineChart.Width / 2)
