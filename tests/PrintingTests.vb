@@ -35,24 +35,10 @@ Public Class PrintingTests
         Return v
     End Function
 
-    <Fact>
-    Public Sub ListPrintsOverPagesAndEachPreviewStartsAtPageOne()
+    ' A vehicle's Fuel list of nFuel rows in frmPrinting, printed at the given line height.
+    Private Function FuelPrinting(ByVal nFuel As Integer, ByVal sLineHeight As String) As frmPrinting
         TestDb.FreshDatabase()
-        Dim v As clsVehicle = NewVehicle("Blue car", 40)
-        Dim lstFuel As New ListView
-        LoadFuel(v.vehID, lstFuel, True)
-        Dim f As New frmPrinting(v, New ListView, lstFuel, New ListView)
-        f.tabLists.SelectedIndex = 1
-        Dim pages As PreviewPageInfo() = Preview(f)
-        Assert.Equal(2, pages.Length)
-        Assert.True(Drawn(pages(0)))
-        Assert.Equal(2, Preview(f).Length)
-        Assert.Equal(3S, Ctl(f, "nPageNumber"))
-    End Sub
-
-    Private Function FuelPrinting(ByVal sLineHeight As String) As frmPrinting
-        TestDb.FreshDatabase()
-        Dim v As clsVehicle = NewVehicle("Blue car", 10)
+        Dim v As clsVehicle = NewVehicle("Blue car", nFuel)
         Dim lstFuel As New ListView
         LoadFuel(v.vehID, lstFuel, True)
         FuelPrinting = New frmPrinting(v, New ListView, lstFuel, New ListView)
@@ -61,8 +47,18 @@ Public Class PrintingTests
     End Function
 
     <Fact>
+    Public Sub ListPrintsOverPagesAndEachPreviewStartsAtPageOne()
+        Dim f As frmPrinting = FuelPrinting(40, "20")
+        Dim pages As PreviewPageInfo() = Preview(f)
+        Assert.Equal(2, pages.Length)
+        Assert.True(Drawn(pages(0)))
+        Assert.Equal(2, Preview(f).Length)
+        Assert.Equal(3S, Ctl(f, "nPageNumber"))
+    End Sub
+
+    <Fact>
     Public Sub PreviewPrintButtonDrawsEveryPageAtTheFirstPagesScale()
-        Dim f As frmPrinting = FuelPrinting("120")
+        Dim f As frmPrinting = FuelPrinting(10, "120")
         Dim scales As New Collections.Generic.List(Of Single)
         AddHandler CType(Ctl(f, "printListDoc"), PrintDocument).PrintPage, Sub(s, e) scales.Add(e.Graphics.Transform.Elements(0))
         Dim tb As ToolBar = f.printPreview.Controls.OfType(Of ToolBar).First
@@ -74,7 +70,7 @@ Public Class PrintingTests
 
     <Fact>
     Public Sub LineHeightLeavingNoRoomForARowIsRefused()
-        Dim f As frmPrinting = FuelPrinting("250")
+        Dim f As frmPrinting = FuelPrinting(10, "250")
         Dim nPages As Integer = 0
         ' An endless preview is cut at 50 pages, so that it fails rather than runs on.
         AddHandler CType(Ctl(f, "printListDoc"), PrintDocument).PrintPage, Sub(s, e)

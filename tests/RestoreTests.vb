@@ -20,11 +20,7 @@ Public Class RestoreTests
     <Fact>
     Public Sub RestoreBringsBackTheBackedUpVehicles()
         Dim sBackup As String = TestDb.FreshDatabase()
-        For Each sName As String In New String() {"Blue car", "Red van"}
-            Dim t As New clsVehicle.typclsVehicle
-            t.vehCommon = sName : t.vehMake = "Ford"
-            Dim v As New clsVehicle(t)
-        Next
+        MaintenanceTests.NewVehicle("Blue car") : MaintenanceTests.NewVehicle("Red van")
         Dim sLive As String = Application.StartupPath & "\" & sDatabaseName
         IO.File.Copy(TestDb.FreshDatabase(), sLive, True)
         Main.sConnectString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sLive & ";Persist Security Info=False"

@@ -18,13 +18,11 @@ Public Class StartupTests
     <Fact>
     Public Sub FrontPageListsTheVehicles()
         TestDb.FreshDatabase()
-        Dim t As New clsVehicle.typclsVehicle
-        t.vehCommon = "Red truck" : t.vehMake = "Ford" : t.vehModel = "F-150"
-        Dim v As New clsVehicle(t)
+        Dim nID As Integer = MaintenanceTests.NewVehicle("Red truck")
         Dim f As frmMain = StartMain()
         Dim lst As ListView = Ctl(f, "lstComparison")
         Assert.Equal("Red truck", lst.Items(0).Text)
-        Assert.Equal(CStr(v.vehID), lst.Items(0).SubItems(9).Text)
+        Assert.Equal(CStr(nID), lst.Items(0).SubItems(9).Text)
         f.Close()
     End Sub
 
@@ -52,11 +50,7 @@ Public Class StartupTests
     Public Sub RecentVehiclesNamesEachVehicleAsSoonAsItIsOpened()
         TestDb.FreshDatabase()
         For i As Integer = 1 To 5 : progSettings.SaveSetting("Startup", "Recent" & i, "0") : Next
-        For Each sName As String In New String() {"Blue car", "Red van"}
-            Dim t As New clsVehicle.typclsVehicle
-            t.vehCommon = sName
-            Dim v As New clsVehicle(t)
-        Next
+        MaintenanceTests.NewVehicle("Blue car") : MaintenanceTests.NewVehicle("Red van")
         Dim f As frmMain = StartMain()
         Dim lst As ListView = Ctl(f, "lstComparison")
         FormDriver.Answering(Sub()
@@ -76,9 +70,7 @@ Public Class StartupTests
     <Fact>
     Public Sub AVehicleOpensAndClosingTheLastReturnsToTheFrontPage()
         TestDb.FreshDatabase()
-        Dim t As New clsVehicle.typclsVehicle
-        t.vehCommon = "Red truck"
-        Dim v As New clsVehicle(t)
+        MaintenanceTests.NewVehicle("Red truck")
         Dim f As frmMain = StartMain()
         Dim lst As ListView = Ctl(f, "lstComparison")
         FormDriver.Answering(Sub()

@@ -36,10 +36,8 @@ Public Class TaskTests
     <Fact>
     Public Sub DeleteRefusesATaskInUse()
         TestDb.FreshDatabase()
-        Dim typVeh As clsVehicle.typclsVehicle
-        typVeh.vehCommon = "Daily" : typVeh.vehMake = "Honda" : typVeh.vehModel = "Civic" : typVeh.vehYear = 2003
         Dim typMnt As clsMaintenance.typclsMaintenance
-        typMnt.vehID = New clsVehicle(typVeh).vehID
+        typMnt.vehID = MaintenanceTests.NewVehicle("Daily")
         typMnt.tskID = NewTask("Oil change")
         typMnt.mntDate = Today
         Dim cMnt As New clsMaintenance(typMnt)
