@@ -1006,7 +1006,7 @@ ErrHandler:
 
     Private Sub mnuToolsRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolsRestore.Click
         Dim srcData As String
-        srcData = Application.StartupPath & "\" & sDatabaseName
+        srcData = Application.StartupPath & IO.Path.DirectorySeparatorChar & sDatabaseName
         Dim f As New OpenFileDialog
         f.Title = "Please select the backup data file to restore"
         f.Filter = "Vehicle Manager Data File (" & sDatabaseExt & ")|*" & sDatabaseExt & ";"
