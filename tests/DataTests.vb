@@ -115,17 +115,6 @@ Public Class DataTests
         Assert.Equal(-1L, GetTaskID("Oil change"))
     End Sub
 
-    ' Opens the file named in a modal file dialog with its Open button, which Mono's dialog needs; answers other boxes OK.
-    Private Sub OpenOrOk()
-        For Each f As Form In Application.OpenForms
-            If f.Modal AndAlso f.Visible Then
-                Dim btn As Control = FormDriver.AllControls(f).Find(Function(c) TypeOf c Is Button AndAlso c.Text = "Open")
-                If btn Is Nothing Then f.DialogResult = DialogResult.OK Else CType(btn, Button).PerformClick()
-                Exit Sub
-            End If
-        Next
-    End Sub
-
     <Fact>
     Public Sub ImportReadsOldFile()
         Dim sFolder As String = IO.Path.GetDirectoryName(TestDb.FreshDatabase())
@@ -139,14 +128,7 @@ Public Class DataTests
             "CREATE TABLE Gas (vehID, gasPrice, gasDate, gasOctane, gasOdometer, gasStation, gasMiles, gasGallons);" &
             "INSERT INTO Gas VALUES (7, 15, '2000-01-03', 87, 950, 'Corner', 300, 10);" &
             "CREATE TABLE Tasks (vehID); CREATE TABLE Insurance (vehID); CREATE TABLE Warranty (vehID)")
-        Dim sCwd As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = sFolder
-        Dim tmr As New Timer With {.Interval = 200}
-        AddHandler tmr.Tick, Sub() OpenOrOk()
-        tmr.Start()
-        Call New frmImportStatus().LoadDB()
-        tmr.Dispose()
-        Environment.CurrentDirectory = sCwd
+        ChoosingFile(sOld, Sub() Call New frmImportStatus().LoadDB())
         Dim nVeh As Long = GetVehID("Old car")
         Assert.Equal(500.0, New clsVehicle(CShort(nVeh)).vehOdometerStart)
         Assert.Equal(New Object() {1L, 1L, 30.0, True, False}, New Object() {FuelTotalCount(nVeh), MntTotalCount(nVeh), FuelEconomy(nVeh), TaskExists("Oil change"), TaskExists("Greetings")})

@@ -74,6 +74,23 @@ Public Module FormDriver
         End Try
     End Sub
 
+    ' Runs pAction, typing pFile into the file dialog it opens and pressing Open or Save, and answering each
+    ' other box with the next answer, as Answering does.
+    Public Sub ChoosingFile(ByVal pFile As String, ByVal pAction As Action, ByVal ParamArray pAnswers() As DialogResult)
+        Dim bTyped As Boolean = False
+        AnsweringWith(Function(f)
+                          Dim lst As Collections.Generic.List(Of Control) = AllControls(f)
+                          Dim btn As Control = lst.Find(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" OrElse c.Text = "Save"))
+                          If btn Is Nothing Then Return False
+                          If bTyped Then Return True
+                          lst.Find(Function(c) c.GetType Is GetType(ComboBox) AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown).Text = pFile
+                          ' Pressed after this tick, so that a box it raises (overwrite?) is answered too.
+                          f.BeginInvoke(New MethodInvoker(AddressOf CType(btn, Button).PerformClick))
+                          bTyped = True
+                          Return True
+                      End Function, pAction, pAnswers)
+    End Sub
+
     Public Function AllControls(ByVal pParent As Control) As Collections.Generic.List(Of Control)
         Dim lst As New Collections.Generic.List(Of Control)
         For Each c As Control In pParent.Controls
