@@ -8,6 +8,9 @@ dotnet build tests/VehManager.Tests.vbproj -nologo -v q 2>&1 | grep -E "error|Bu
 bash stubs/printer/start.sh || echo "the printer stand-in did not start: the print tests will fail"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
+# Mono's file dialog opens in the folder it last used, kept in ~/.mono: each run starts from a new home, as on a
+# new machine, so a folder that a run before used and that is gone since cannot leave the dialog in a virtual one.
+export HOME=$(mktemp -d)
 log=$(mktemp)
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/VehManager.Tests.dll -noappdomain -nocolor "$@" 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}
