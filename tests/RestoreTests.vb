@@ -6,12 +6,12 @@ Public Class RestoreTests
     Public Sub RestoreBringsBackTheBackedUpVehicles()
         Dim sBackup As String = TestDb.FreshDatabase()
         MaintenanceTests.NewVehicle("Blue car") : MaintenanceTests.NewVehicle("Red van")
-        Dim sLive As String = Application.StartupPath & "\" & sDatabaseName
+        Dim sLive As String = Application.StartupPath & IO.Path.DirectorySeparatorChar & sDatabaseName
         IO.File.Copy(TestDb.FreshDatabase(), sLive, True)
         Main.sConnectString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sLive & ";Persist Security Info=False"
         Dim f As New frmMain
         Try
-            ChoosingFile(New IO.FileInfo(sLive).FullName, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty))
+            ChoosingFile(sLive, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty))
             Assert.Contains("The backup file can not be the same as the main data file.", FormDriver.Seen(0))
             ChoosingFile(sBackup, Sub() Run(f, "mnuToolsRestore_Click", Nothing, EventArgs.Empty), DialogResult.No)
             Assert.Equal(0L, GetVehID("Red van"))
