@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand on the Jet provider, which is not here: the SQL goes to
-' SQLite with its ? parameters bound in order, and Jet's bare NOW (outside quoted text) read as the
-' local date and time, in the layout SQLite keeps dates in.
+' SQLite with its ? parameters bound in order, Jet's bare NOW (outside quoted text) read as the
+' local date and time, in the layout SQLite keeps dates in, and @@IDENTITY as the key that this
+' connection's last insert was given.
 Namespace Global.System.Data.OleDb
     Public Class OleDbCommand
         Inherits System.ComponentModel.Component
@@ -19,7 +20,7 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Private Function SqliteCommand() As Mono.Data.Sqlite.SqliteCommand
-            Dim sSQL As String = Text.RegularExpressions.Regex.Replace(CommandText, "'[^']*'|\bNOW\b(\(\))?", Function(m) If(m.Value.StartsWith("'"), m.Value, "datetime('now','localtime')"), Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Dim sSQL As String = Text.RegularExpressions.Regex.Replace(CommandText, "'[^']*'|\bNOW\b(\(\))?|@@IDENTITY\b", Function(m) If(m.Value.StartsWith("'"), m.Value, If(m.Value.StartsWith("@"), "last_insert_rowid()", "datetime('now','localtime')")), Text.RegularExpressions.RegexOptions.IgnoreCase)
             Dim cmd As New Mono.Data.Sqlite.SqliteCommand(sSQL, Connection.cnSqlite)
             For Each prm As OleDbParameter In Parameters
                 cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = prm.SqliteValue})
