@@ -33,6 +33,14 @@ Public Class GraphingTests
     End Sub
 
     <Fact>
+    Public Sub ChunkArraysAreNothingBeforeAnyAdd()
+        Assert.Null(New Bar.BarChunkCollection().TimeChunkArray)
+        Assert.Null(New Pie.PieChunkCollection().PieChunkArray)
+        Assert.Equal(0, New TimeLine.TimeLine().Count)
+        Assert.Equal(0, New TimeLine.TimeLineCollection().Count)
+    End Sub
+
+    <Fact>
     Public Sub BottomKeyShowsItsLastRowOnTheImage()
         Dim pie As New Pie.PieChunkCollection
         pie.ChartBaseProperties.DisplayKey = True : pie.ChartBaseProperties.KeyLocation = baseProperties.Location.bottom

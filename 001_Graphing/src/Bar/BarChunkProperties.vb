@@ -81,9 +81,10 @@ Namespace Bar
 
         Public ReadOnly Property TimeChunkArray() As BarChunkProperties()
             Get
-                If bcArray.Length > 0 Then
+                If Not bcArray Is Nothing AndAlso bcArray.Length > 0 Then
                     Return bcArray
                 End If
+                Return Nothing
             End Get
         End Property
 

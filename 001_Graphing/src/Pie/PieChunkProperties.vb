@@ -73,9 +73,10 @@ Namespace Pie
 
         Public ReadOnly Property PieChunkArray() As PieChunkProperties()
             Get
-                If pcArray.Length > 0 Then
+                If Not pcArray Is Nothing AndAlso pcArray.Length > 0 Then
                     Return pcArray
                 End If
+                Return Nothing
             End Get
         End Property
 

@@ -70,10 +70,11 @@ Namespace TimeLine
 		End Property
 
         ''' <summary>
-        ''' Requires at least one added chunk, because tcArray is Nothing until then.
+        ''' 0 before any chunk is added, while tcArray is still Nothing.
         ''' </summary>
         Public ReadOnly Property Count() As Integer
             Get
+                If tcArray Is Nothing Then Return 0
                 Return tcArray.Length
             End Get
         End Property
@@ -161,10 +162,11 @@ Namespace TimeLine
 		End Property
 
 		''' <summary>
-		''' Requires at least one added line, because tlArray is Nothing until then.
+		''' 0 before any line is added, while tlArray is still Nothing.
 		''' </summary>
 		Public ReadOnly Property Count() As Integer
 			Get
+                If tlArray Is Nothing Then Return 0
                 Return tlArray.Length
 			End Get
 		End Property
