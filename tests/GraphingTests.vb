@@ -41,6 +41,16 @@ Public Class GraphingTests
     End Sub
 
     <Fact>
+    Public Sub CountIsTheNumberOfChunksAdded()
+        Dim bar As New Bar.BarChunkCollection
+        bar.BarPiece.Value = "5" : bar.BarPiece.Add()
+        Dim pie As New Pie.PieChunkCollection
+        pie.PiePiece.Percent = 100 : pie.PiePiece.Add()
+        Assert.Equal(1, bar.Count)
+        Assert.Equal(1, pie.Count)
+    End Sub
+
+    <Fact>
     Public Sub BottomKeyShowsItsLastRowOnTheImage()
         Dim pie As New Pie.PieChunkCollection
         pie.ChartBaseProperties.DisplayKey = True : pie.ChartBaseProperties.KeyLocation = baseProperties.Location.bottom

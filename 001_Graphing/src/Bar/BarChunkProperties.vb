@@ -138,8 +138,8 @@ Namespace Bar
 
             bcArray(i) = oBarChunk2
 
-            ' Count is the new bar's index, for example 2 after three adds.
-            lCount = i
+            ' Count is the number of bars, for example 3 after three adds.
+            lCount = i + 1
             oBarChunk2 = Nothing
             Return bcArray.Length
         End Function

@@ -96,8 +96,8 @@ Namespace Pie
         End Function
 
         ''' <summary>
-        ''' Each call grows the array by one with ReDim Preserve. Count gets the new item's index,
-        ''' for example 2 after three adds, while the return value is the length.
+        ''' Each call grows the array by one with ReDim Preserve. Count and the return value are
+        ''' the number of pieces, for example 3 after three adds.
         ''' </summary>
         Friend Function Add(ByVal pieChunk As PieChunkProperties) As Integer
             Dim i As Integer
@@ -111,7 +111,7 @@ Namespace Pie
 
             pcArray(i) = pieChunk
 
-            lCount = i
+            lCount = i + 1
 
             Return pcArray.Length
         End Function
