@@ -22,12 +22,11 @@ Namespace Bar
         Public BoxAroundKey As Boolean = False
 
         ''' <summary>
-        ''' Max starts at 0.1 so any larger bar value replaces it. A Min of 0 means no minimum has
-        ''' been seen yet.
+        ''' Max starts at 0.1 so any larger bar value replaces it. The first bar sets Min.
         ''' </summary>
         Friend Max As Decimal = CDec(0.1)
         Friend Min As Long = 0
-        Friend Total As Long = 0
+        Friend Total As Decimal = 0
         Friend ValueTicks As Decimal = 0
         Friend BarTicks As Decimal = 0
         Friend Divisor As Decimal = 0
@@ -105,15 +104,14 @@ Namespace Bar
             ' Value must be numeric text. CDbl throws otherwise, after BarTicks has already been
             ' incremented.
             localBase.BarTicks += 1
-            ' Total is rounded to a whole number on each add, for example 0 + 2.6 gives 3.
-            localBase.Total = CLng(localBase.Total + CDbl(BarChunk.Value))
+            localBase.Total = localBase.Total + CDec(BarChunk.Value)
 
 
             If CDbl(BarChunk.Value) > CDbl(localBase.Max) Then
                 localBase.Max = CDec(BarChunk.Value)
             End If
-            ' A zero Min counts as unset. CLng uses banker's rounding, for example 4.5 becomes 4.
-            If CDbl(BarChunk.Value) < localBase.Min Or localBase.Min = 0 Then
+            ' The first bar sets Min. CLng uses banker's rounding, for example 4.5 becomes 4.
+            If CDbl(BarChunk.Value) < localBase.Min Or localBase.BarTicks = 1 Then
                 localBase.Min = CLng(BarChunk.Value)
             End If
 

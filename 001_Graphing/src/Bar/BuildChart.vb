@@ -62,11 +62,11 @@ Public Class BuildChart
             BarChart.BarTicks = BarLine.Length
 
             For Each b In BarLine
-                BarChart.Total = CLng(BarChart.Total + CDbl(b.Value))
+                BarChart.Total = BarChart.Total + CDec(b.Value)
                 If CDbl(b.Value) > CDbl(BarChart.Max) Then
                     BarChart.Max = CDec(b.Value)
                 End If
-                If CDbl(b.Value) < BarChart.Min Or BarChart.Min = 0 Then
+                If CDbl(b.Value) < BarChart.Min Or b Is BarLine(0) Then
                     BarChart.Min = CLng(b.Value)
                 End If
             Next

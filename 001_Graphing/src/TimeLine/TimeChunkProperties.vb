@@ -19,7 +19,7 @@ Namespace TimeLine
 
         Friend Max As Long = 0
         Friend Min As Long = 0
-        Friend Total As Long = 0
+        Friend Total As Decimal = 0
         Friend ValueTicks As Integer = 0
         Friend BarTicks As Integer = 0
         Friend Divisor As Long = 0
@@ -245,9 +245,9 @@ Namespace TimeLine
                 For Each t As TimeLine In TimeLine
                     If t.Count > LineChart.BarTicks Then LineChart.BarTicks = t.Count
                     For Each c As TimeChunkProperties In t.a
-                        LineChart.Total = CLng(LineChart.Total + CDbl(c.Value))
+                        LineChart.Total = LineChart.Total + CDec(c.Value)
                         If CDbl(c.Value) > LineChart.Max Then LineChart.Max = CLng(c.Value)
-                        If CDbl(c.Value) < LineChart.Min Or LineChart.Min = 0 Then LineChart.Min = CLng(c.Value)
+                        If CDbl(c.Value) < LineChart.Min Or (t Is TimeLine(0) And c Is t.a(0)) Then LineChart.Min = CLng(c.Value)
                     Next
                 Next
             End If
