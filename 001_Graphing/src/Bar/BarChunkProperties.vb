@@ -40,7 +40,7 @@ Namespace Bar
         'these variables are only used internally.
         Friend Height As Integer = 0
         Friend Width As Integer = 0
-        Private parentClass As BarChunkCollection
+        Friend parentClass As BarChunkCollection
 
         Public Sub New(Optional ByVal CallingClass As Object = Nothing)
             parentClass = CType(CallingClass, BarChunkCollection)
@@ -75,6 +75,7 @@ Namespace Bar
             End Get
             Set(ByVal Value As BarChunkProperties)
                 lBarPiece = Value
+                If Not Value Is Nothing Then Value.parentClass = Me
             End Set
         End Property
 

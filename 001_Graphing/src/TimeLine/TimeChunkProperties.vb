@@ -30,7 +30,7 @@ Namespace TimeLine
     Public Class TimeChunkProperties
 		Inherits baseProperties.BaseChunk
         'these variables are only used internally.
-        Private parentClass As TimeLine
+        Friend parentClass As TimeLine
 
 		''' <summary>
 		''' CallingClass must be a TimeLine or Nothing. AddTimeChunk needs the parent.
@@ -48,7 +48,7 @@ Namespace TimeLine
 	''' calling AddTimeChunk.
 	''' </summary>
 	Public Class TimeLine
-		Private parentClass As TimeLineCollection
+		Friend parentClass As TimeLineCollection
 
 		Public Color As Color = color.Black
 
@@ -66,6 +66,7 @@ Namespace TimeLine
 			End Get
 			Set(ByVal Value As TimeChunkProperties)
 				lLineChunk = Value
+				If Not Value Is Nothing Then Value.parentClass = Me
 			End Set
 		End Property
 
@@ -158,6 +159,7 @@ Namespace TimeLine
 			End Get
 			Set(ByVal Value As TimeLine)
 				lTimeLine = Value
+				If Not Value Is Nothing Then Value.parentClass = Me
 			End Set
 		End Property
 
