@@ -97,6 +97,7 @@ Public Class BuildChart
             End If
         End If
 
+        gr.Dispose()
         Return RetImg
 
     End Function
@@ -151,9 +152,11 @@ Public Class BuildChart
             ' With a title, entries start TitleFontSize+8 below it.
             keyTop += (BarChart.TitleFontSize + 8)
             legBrush.Color = BarChart.TitleColor
+            Dim titleFont As New Font(BarChart.TitleFontName, BarChart.TitleFontSize, BarChart.TitleFontStyle)
             g.DrawString(BarChart.Title, _
-               New Font(BarChart.TitleFontName, BarChart.TitleFontSize, BarChart.TitleFontStyle), _
+               titleFont, _
                    legBrush, layout, format)
+            titleFont.Dispose()
         End If
 
         linePen.Color = Color.Black
@@ -165,9 +168,11 @@ Public Class BuildChart
             g.DrawRectangle(linePen, keyLeft, keyTop, 10, 10)
             legBrush.Color = Color.Black
             ' Entry text is always 8 point; KeyFontSize only sets the spacing.
+            Dim keyFont As New Font(BarChart.KeyFontName, 8, b.FontStyle)
             g.DrawString(b.KeyName, _
-                New Font(BarChart.KeyFontName, 8, b.FontStyle), _
+                keyFont, _
                 legBrush, keyLeft + 12, keyTop - 1)
+            keyFont.Dispose()
             keyTop += (BarChart.KeyFontSize + 8)
         Next
     End Sub
@@ -202,9 +207,11 @@ Public Class BuildChart
         If StrComp(BarChart.Title, "") > 0 Then
             Dim layout As New RectangleF(keyLeft, keyTop, gWidth_px, gHeight_px)
             legBrush.Color = BarChart.TitleColor
+            Dim titleFont As New Font(BarChart.TitleFontName, BarChart.TitleFontSize, BarChart.TitleFontStyle)
             g.DrawString(BarChart.Title, _
-                New Font(BarChart.TitleFontName, BarChart.TitleFontSize, BarChart.TitleFontStyle), _
+                titleFont, _
                     legBrush, layout, format)
+            titleFont.Dispose()
         End If
 
         ' Entries skip the title's space even when no title is drawn.
@@ -219,9 +226,11 @@ Public Class BuildChart
             g.DrawRectangle(linePen, keyLeft, keyTop, 10, 10)
             legBrush.Color = Color.Black
 
+            Dim keyFont As New Font(BarChart.KeyFontName, 8, b.FontStyle)
             g.DrawString(b.KeyName, _
-                New Font(BarChart.KeyFontName, 8, b.FontStyle), _
+                keyFont, _
                 legBrush, keyLeft + 12, keyTop - 1)
+            keyFont.Dispose()
             keyTop += (BarChart.KeyFontSize + 8)
         Next
     End Sub
@@ -293,8 +302,10 @@ Public Class BuildChart
                 ' The value is printed under the bar, below the chart area's bottom edge.
                 Dim topRect As New RectangleF(keyRectangle.Left - 2, ChartRectangle.Bottom, b.Width, 20)
                 bgBrush.Color = Color.Black
-                g.DrawString(b.Value.ToString, New Font("ariel", 8, FontStyle.Regular), _
+                Dim valueFont As New Font("ariel", 8, FontStyle.Regular)
+                g.DrawString(b.Value.ToString, valueFont, _
                     bgBrush, topRect, asf)
+                valueFont.Dispose()
                 topRect = New RectangleF
             End If
 
@@ -373,8 +384,10 @@ Public Class BuildChart
             labelFontString = labelAmount.ToString
             labelFontString = Math.Round(labelAmount / BarChart.Divisor).ToString
 
-            g.DrawString(labelFontString, New Font("ariel", 8, FontStyle.Regular), _
+            Dim labelFont As New Font("ariel", 8, FontStyle.Regular)
+            g.DrawString(labelFontString, labelFont, _
                 greyBrush, CInt(0), CInt(left_vert - 5))
+            labelFont.Dispose()
 
 
             g.DrawLine(drawPen, left_horz + 3, left_vert, right_horz, right_vert)
@@ -390,7 +403,9 @@ Public Class BuildChart
 
         greyBrush.Color = Color.Red
         Dim strFormat As New StringFormat(StringFormatFlags.DirectionVertical)
-        g.DrawString("Scale (x" & BarChart.Multiplier & ")", New Font("Tahoma", 8, FontStyle.Regular), greyBrush, CInt(keyRectangle.Right - 2), CInt(keyRectangle.Bottom - 70), strFormat)
+        Dim scaleFont As New Font("Tahoma", 8, FontStyle.Regular)
+        g.DrawString("Scale (x" & BarChart.Multiplier & ")", scaleFont, greyBrush, CInt(keyRectangle.Right - 2), CInt(keyRectangle.Bottom - 70), strFormat)
+        scaleFont.Dispose()
 
         drawPen.Dispose()
         greyBrush.Dispose()
@@ -472,8 +487,10 @@ Public Class BuildChart
                 labelFontHorz = left_horz - 8
             End If
 
-            g.DrawString(labelFontString, New Font("ariel", 8, FontStyle.Regular), _
+            Dim labelFont As New Font("ariel", 8, FontStyle.Regular)
+            g.DrawString(labelFontString, labelFont, _
                greyBrush, CInt(labelFontHorz), CInt(0))
+            labelFont.Dispose()
 
             g.DrawLine(drawPen, CInt(left_horz), CInt(left_vert), CInt(right_horz), CInt(newheight + left_vert))
 
@@ -491,7 +508,9 @@ Public Class BuildChart
 
         greyBrush.Color = Color.Red
         strFormat = New StringFormat(StringFormatFlags.DirectionVertical)
-        g.DrawString("Scale (x" & BarChart.Multiplier & ")", New Font("Tahoma", 8, FontStyle.Regular), greyBrush, CInt(keyRectangle.Right - 2), CInt(keyRectangle.Bottom - 70), strFormat)
+        Dim scaleFont As New Font("Tahoma", 8, FontStyle.Regular)
+        g.DrawString("Scale (x" & BarChart.Multiplier & ")", scaleFont, greyBrush, CInt(keyRectangle.Right - 2), CInt(keyRectangle.Bottom - 70), strFormat)
+        scaleFont.Dispose()
 
         drawPen.Dispose()
         greyBrush.Dispose()
@@ -627,8 +646,10 @@ Public Class BuildChart
                 ' centred on the bar.
                 Dim topRect As New RectangleF(0, vert, 0, b.Height)
                 bgBrush.Color = Color.Black
-                g.DrawString(b.Value.ToString, New Font("ariel", 8, FontStyle.Regular), _
+                Dim valueFont As New Font("ariel", 8, FontStyle.Regular)
+                g.DrawString(b.Value.ToString, valueFont, _
                     bgBrush, topRect, asf)
+                valueFont.Dispose()
                 topRect = New RectangleF
             End If
 

@@ -282,6 +282,7 @@ Namespace Pie
                         pFont.Color = Color.Black
                         pGrfx.DrawString(CStr(pPie.Percent) & "% " & pPie.KeyName, oFont, pFont, 15, PieChart.Height + pt + 20)
                     End If
+                    oFont.Dispose()
 
                     pt += 15
                 End If

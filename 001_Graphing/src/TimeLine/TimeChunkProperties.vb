@@ -360,7 +360,9 @@ Namespace TimeLine
                 g.FillEllipse(bgBrush, Points(i).X - 3, Points(i).Y - 3, 6, 6)
                 If LineChart.ShowValues = True Then
                     bgBrush.Color = Color.Black
-                    g.DrawString(Line.a(i).Value, New Font("ariel", 8, FontStyle.Regular), bgBrush, Points(i).X, Points(i).Y - 16, asf)
+                    Dim valueFont As New Font("ariel", 8, FontStyle.Regular)
+                    g.DrawString(Line.a(i).Value, valueFont, bgBrush, Points(i).X, Points(i).Y - 16, asf)
+                    valueFont.Dispose()
                     bgBrush.Color = Line.Color
                 End If
             Next

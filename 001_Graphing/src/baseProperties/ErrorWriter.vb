@@ -14,7 +14,9 @@ Namespace baseProperties
             Dim bFont As New SolidBrush(Color.Red)
 
             bGrfx.Clear(Color.White)
-            bGrfx.DrawString(ErrorMsg, New Font("courier New", 12, FontStyle.Regular), bFont, 0, 0)
+            Dim eFont As New Font("courier New", 12, FontStyle.Regular)
+            bGrfx.DrawString(ErrorMsg, eFont, bFont, 0, 0)
+            eFont.Dispose()
 
             ' The returned bitmap belongs to the caller, who must dispose it.
             bGrfx.Dispose()
