@@ -80,6 +80,17 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub SameAppointmentTwiceKeepsItsOwnRow()
+        TestDb.FreshDatabase()
+        Dim nVeh As Short = CShort(NewVehicle("Van").vehID)
+        Dim evt As New clsEvent(nVeh, "Service", #5/1/2024 9:00:00 AM#, "", False)
+        Dim evt2 As New clsEvent(nVeh, "Service", #5/1/2024 9:00:00 AM#, "", False)
+        Assert.NotEqual(evt.EventID, evt2.EventID)
+        evt2.Delete()
+        Assert.Equal("Service", New clsEvent(evt.EventID).EventName)
+    End Sub
+
+    <Fact>
     Public Sub ReminderClearsItsFlagWhileReadingEvents()
         TestDb.FreshDatabase()
         Dim evt As New clsEvent(CShort(NewVehicle("Van").vehID), "Service", Now.AddMinutes(10), "", True, 15)

@@ -52,23 +52,14 @@ Public Class clsEvent
         End If
         nRowsAffected = objCmd.ExecuteNonQuery()
 
-        objConn.Close()
-
-        ' The new row is found again by name, vehicle and date; ExecuteScalar returns the EventID
-        ' of the first matching row.
-        objConn.Open()
-        sSQL = "SELECT EventID FROM Event"
-        sSQL = sSQL & " WHERE EventName = ?"
-        sSQL = sSQL & " AND VehID = " & pVehID
-        sSQL = sSQL & " AND EventDate = ?"
+        ' The new row's EventID is the key this connection's insert was given, so an older event
+        ' with the same name, vehicle and date is not taken for it.
+        sSQL = "SELECT @@IDENTITY"
         objCmd.CommandText = sSQL
         objCmd.CommandType = CommandType.Text
         objCmd.Connection = objConn
-        ' Cleared so the insert's parameters are not bound to this query; here name comes before
-        ' date to match the WHERE clause.
+        ' Cleared so the insert's parameters are not bound to this query.
         objCmd.Parameters.Clear()
-        objCmd.Parameters.Add("@EventName", OleDbType.VarWChar).Value = pEventName
-        objCmd.Parameters.Add("@EventDate", OleDbType.Date).Value = pEventDate
         ' CShort raises an overflow if the EventID is above 32767.
         prv_EventID = CShort(objCmd.ExecuteScalar())
 
