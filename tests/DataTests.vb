@@ -29,6 +29,20 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub NewRowsKeepTheirKeysWhenAnotherCopyInsertsToo()
+        TestDb.FreshDatabase()
+        ' Each trigger adds a row just after the program's own, as another copy of the program on the same file might.
+        For Each sTable As String In {"Vehicle (vehCommon)", "Insurance (insCompany)", "Warranty (warrMisc)", "Option (optName)"}
+            TestDb.RunSql(sConnectString, "CREATE TRIGGER t" & sTable.Split(" "c)(0) & " AFTER INSERT ON " & sTable.Split(" "c)(0) & " BEGIN INSERT INTO " & sTable & " VALUES ('Other'); END")
+        Next
+        Dim v As clsVehicle = NewVehicle("Van")
+        Dim ins As New clsInsurance(New clsInsurance.typclsInsurance With {.vehID = v.vehID, .insCompany = "Acme"})
+        Dim war As New clsWarranty(New clsWarranty.typclsWarranty With {.vehID = v.vehID, .warrMisc = "Three years"})
+        Dim opt As New clsOption(New clsOption.typclsOption With {.vehID = v.vehID, .optName = "Roof rack"})
+        Assert.Equal(New Object() {"Van", "Acme", "Three years", "Roof rack"}, New Object() {New clsVehicle(CShort(v.vehID)).vehCommon, New clsInsurance(ins.insID).insCompany, New clsWarranty(war.warrID).warrMisc, New clsOption(opt.optID).optName})
+    End Sub
+
+    <Fact>
     Public Sub FuelAndMaintenanceRowsReadBack()
         TestDb.FreshDatabase()
         Dim nVeh As Integer = NewVehicle("Van").vehID

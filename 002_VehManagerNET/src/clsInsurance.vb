@@ -80,15 +80,10 @@ Public Class clsInsurance
         ' from the table.
         prv_clsInsurance = ptypclsInsurance
 
-        cConn.Close()
-        ' The same command is reused for the id query, on a fresh open of the connection.
-        cConn.Open()
-
-        ' The new row's id is taken as the largest insID in the table, which matches the new row
-        ' only while ids grow with each insert. For example, if the largest insID after the insert
-        ' is 42, this object takes 42.
-        s_SQL = "SELECT MAX(insID)"
-        s_SQL = s_SQL & " FROM Insurance"
+        ' The same command is reused for the id query, on the same connection: the new row's id is
+        ' the key that this connection's insert was given, so a row that another copy of the
+        ' program adds meanwhile is not taken for it.
+        s_SQL = "SELECT @@IDENTITY"
         ' Without this, the twelve insert values would stay attached to a query that has no
         ' placeholders.
         cCmd.Parameters.Clear()

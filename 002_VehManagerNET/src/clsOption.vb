@@ -48,14 +48,9 @@ Public Class clsOption
         ' Copies the caller's fields; only optID is replaced below.
         prv_clsOption = ptypclsOption
 
-        OleDbConn.Close()
-
-        OleDbConn.Open()
-
-        ' The new key is taken as the largest optID, which relies on each insert getting a higher
-        ' key than any before it.
-        sSQL = "SELECT MAX(optID)"
-        sSQL = sSQL & " FROM Option"
+        ' The new key is the one this connection's insert was given, so a row that another copy of
+        ' the program adds meanwhile is not taken for it.
+        sSQL = "SELECT @@IDENTITY"
 
         OleDbCmd.CommandText = sSQL
 

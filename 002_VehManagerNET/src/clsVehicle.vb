@@ -46,13 +46,10 @@ Public Class clsVehicle
         ' Structures are copied on assignment, so later changes to the caller's structure do not
         ' reach this object.
         prv_clsVehicle = ptypclsVehicle
-        cnCommands.Close()
 
-        cnCommands.Open()
-        ' The new ID is taken as the largest vehID in the table, which holds only while each
-        ' insert receives a higher ID than every existing row.
-        sSQLString = "SELECT MAX(vehID)"                'Get ID of Vehicle
-        sSQLString &= " FROM Vehicle"
+        ' The new ID is the key this connection's insert was given, so a vehicle that another copy
+        ' of the program adds meanwhile is not taken for it.
+        sSQLString = "SELECT @@IDENTITY"                'Get ID of Vehicle
         cmdCommand.CommandText = sSQLString
         prv_clsVehicle.vehID = cmdCommand.ExecuteScalar()
 

@@ -57,20 +57,15 @@ Public Class clsWarranty
 		' database assigned.
 		prv_clsWarranty = ptypclsWarranty
 
-		cnWarranty.Close()
-
-		cnWarranty.Open()
-
-		sSQL = "SELECT MAX(warrID)"
-		sSQL &= " FROM Warranty"
+		sSQL = "SELECT @@IDENTITY"
 
 		' The command is reused, so the INSERT's eight parameters are removed before running a
 		' query with no placeholders.
 		cmdWarranty.Parameters.Clear()
 		cmdWarranty.CommandText = sSQL
 
-		' The row just inserted exists, so MAX is never null here; the new key is taken as the
-		' highest warrID in the table.
+		' The new key is the one this connection's insert was given, so a row that another copy of
+		' the program adds meanwhile is not taken for it.
 		prv_clsWarranty.warrID = cmdWarranty.ExecuteScalar()
 
 		cnWarranty.Close()
