@@ -43,6 +43,18 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub RowsWithKeysAbove32767LoadAndAnOptionWithoutDescription()
+        TestDb.FreshDatabase()
+        Dim v As clsVehicle = NewVehicle("Van")
+        TestDb.RunSql(sConnectString, "INSERT INTO Insurance (insID, vehID, insCompany, insStartDate, insEndDate, insPayment) VALUES (40000, " & v.vehID & ", 'Acme', '2024-01-01 00:00:00', '2025-01-01 00:00:00', 10);" &
+            "INSERT INTO Warranty VALUES (40001, " & v.vehID & ", 3, 36000, 5, 60000, 8, 80000, 'Three years');" &
+            "INSERT INTO Option (optID, vehID, optName) VALUES (40002, " & v.vehID & ", 'Roof rack')")
+        Dim nOptID As Integer = 40002
+        Dim opt As New clsOption(nOptID)
+        Assert.Equal(New Object() {"Acme", "Three years", "Roof rack", ""}, New Object() {New clsInsurance(v.InsuranceID).insCompany, New clsWarranty(v.WarrantyID).warrMisc, opt.optName, opt.optDesc})
+    End Sub
+
+    <Fact>
     Public Sub FuelAndMaintenanceRowsReadBack()
         TestDb.FreshDatabase()
         Dim nVeh As Integer = NewVehicle("Van").vehID

@@ -97,10 +97,9 @@ Public Class clsInsurance
     End Sub
 
     ''' <summary>
-    ''' Loads an existing row by id. The parameter is a Short, so this constructor can only reach
-    ''' ids from -32768 to 32767, although insID itself is an Integer.
+    ''' Loads an existing row by id.
     ''' </summary>
-    Public Sub New(ByVal pinsID As Short)
+    Public Sub New(ByVal pinsID As Integer)
         Dim cCmd As OleDb.OleDbCommand
         Dim cConn As OleDb.OleDbConnection
         Dim cRdr As OleDb.OleDbDataReader

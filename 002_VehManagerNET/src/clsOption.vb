@@ -63,9 +63,9 @@ Public Class clsOption
     End Sub
 
     ''' <summary>
-    ''' Loads one Option row by key. The Int16 parameter limits this to keys up to 32767.
+    ''' Loads one Option row by key.
     ''' </summary>
-    Public Sub New(ByVal poptID As Int16)
+    Public Sub New(ByVal poptID As Int32)
 
         Dim OleDbConn As New OleDbConnection(sConnectString), OleDbCmd As New System.Data.OleDb.OleDbCommand
         Dim OleDbDr As System.Data.OleDb.OleDbDataReader
@@ -87,10 +87,9 @@ Public Class clsOption
 
         prv_clsOption.optID = OleDbDr("optID")
         prv_clsOption.vehID = OleDbDr("vehID")
-        ' Unlike clsTask, there is no ToString here, so a DBNull name or description throws when
-        ' it is assigned to a String.
-        prv_clsOption.optName = OleDbDr("optName")
-        prv_clsOption.optDesc = OleDbDr("optDesc")
+        ' ToString turns a DBNull name or description into an empty string.
+        prv_clsOption.optName = OleDbDr("optName").ToString()
+        prv_clsOption.optDesc = OleDbDr("optDesc").ToString()
 
         OleDbConn.Close()
 

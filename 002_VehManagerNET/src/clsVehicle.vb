@@ -480,8 +480,8 @@ Errorhandler:
     ''' Returns the warranty ID for this vehicle, or -1 when there is none. ExecuteScalar gives the
     ''' first column of the first row, so with several warranties only one ID comes back.
     ''' </summary>
-    Public Function WarrantyID() As Short
-        Dim shtWarrID As Short = -1
+    Public Function WarrantyID() As Integer
+        Dim shtWarrID As Integer = -1
         Dim cnCommands As New OleDb.OleDbConnection(sConnectString)
         Dim cmdCommand As New OleDb.OleDbCommand
 
@@ -505,8 +505,8 @@ Errorhandler:
     ''' <summary>
     ''' Same rules as WarrantyID, applied to the Insurance table.
     ''' </summary>
-    Public Function InsuranceID() As Short
-        Dim shtInsID As Short = -1
+    Public Function InsuranceID() As Integer
+        Dim shtInsID As Integer = -1
         Dim cnCommands As New OleDb.OleDbConnection(sConnectString)
         Dim cmdCommand As New OleDb.OleDbCommand
 

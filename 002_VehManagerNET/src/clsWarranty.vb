@@ -75,10 +75,9 @@ Public Class clsWarranty
 	End Sub 'New
 
 	''' <summary>
-	''' The key arrives as Short, so only warrID values up to 32767 can be loaded through this
-	''' constructor.
+	''' Loads the row with this warrID.
 	''' </summary>
-	Sub New(ByVal pwarrID As Short)
+	Sub New(ByVal pwarrID As Integer)
 
 		'Populate existing clsWarranty
 		Dim cmdWarranty As OleDbCommand
