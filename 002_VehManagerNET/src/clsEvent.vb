@@ -140,6 +140,7 @@ Public Class clsEvent
         objConn.Dispose()
         Return True
 ErrHand:
+        objConn.Dispose()
         Return False
     End Function
 

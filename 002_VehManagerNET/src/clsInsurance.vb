@@ -44,55 +44,56 @@ Public Class clsInsurance
         cConn = New OleDb.OleDbConnection(sConnectString)
         cCmd = New OleDb.OleDbCommand
         cConn.Open()
+        Try
+            ' insID is not in the column list, so the database supplies it. OleDb binds each ?
+            ' placeholder by position, not by name. The parameters below must be added in exactly this
+            ' column order, and their names are only labels.
+            s_SQL = "INSERT INTO Insurance(vehID, insCompany, " & _
+                                          "insAgent, insPolicyNum, insNamed, " & _
+                                          "insStartDate, insEndDate, " & _
+                                          "insContactPhone, insContactAddress, " & _
+                                          "insPayment, insPaymentCycle, " & _
+                                          "insCoverage)"
+            s_SQL = s_SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+            cCmd.Parameters.AddWithValue("@vehID", ptypclsInsurance.vehID)
+            ' Nothing is written to the row as an empty string. The copy kept in memory still holds
+            ' Nothing, so a getter can return Nothing until the row is loaded again.
+            cCmd.Parameters.AddWithValue("@insCompany", If(ptypclsInsurance.insCompany, String.Empty))
+            cCmd.Parameters.AddWithValue("@insAgent", If(ptypclsInsurance.insAgent, String.Empty))
+            cCmd.Parameters.AddWithValue("@insPolicyNum", If(ptypclsInsurance.insPolicyNum, String.Empty))
+            cCmd.Parameters.AddWithValue("@insNamed", If(ptypclsInsurance.insNamed, String.Empty))
+            ' The dates and the payment get an explicit OleDb type rather than the one AddWithValue
+            ' would infer from the .NET value.
+            cCmd.Parameters.Add("@insStartDate", OleDb.OleDbType.Date).Value = ptypclsInsurance.insStartDate
+            cCmd.Parameters.Add("@insEndDate", OleDb.OleDbType.Date).Value = ptypclsInsurance.insEndDate
+            cCmd.Parameters.AddWithValue("@insContactPhone", If(ptypclsInsurance.insContactPhone, String.Empty))
+            cCmd.Parameters.AddWithValue("@insContactAddress", If(ptypclsInsurance.insContactAddress, String.Empty))
+            cCmd.Parameters.Add("@insPayment", OleDb.OleDbType.Currency).Value = ptypclsInsurance.insPayment
+            cCmd.Parameters.AddWithValue("@insPaymentCycle", If(ptypclsInsurance.insPaymentCycle, String.Empty))
+            cCmd.Parameters.AddWithValue("@insCoverage", If(ptypclsInsurance.insCoverage, String.Empty))
+            cCmd.CommandText = s_SQL
+            cCmd.CommandType = CommandType.Text
+            cCmd.Connection = cConn
+            n_RecordsAffected = cCmd.ExecuteNonQuery()
 
-        ' insID is not in the column list, so the database supplies it. OleDb binds each ?
-        ' placeholder by position, not by name. The parameters below must be added in exactly this
-        ' column order, and their names are only labels.
-        s_SQL = "INSERT INTO Insurance(vehID, insCompany, " & _
-                                      "insAgent, insPolicyNum, insNamed, " & _
-                                      "insStartDate, insEndDate, " & _
-                                      "insContactPhone, insContactAddress, " & _
-                                      "insPayment, insPaymentCycle, " & _
-                                      "insCoverage)"
-        s_SQL = s_SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
-        cCmd.Parameters.AddWithValue("@vehID", ptypclsInsurance.vehID)
-        ' Nothing is written to the row as an empty string. The copy kept in memory still holds
-        ' Nothing, so a getter can return Nothing until the row is loaded again.
-        cCmd.Parameters.AddWithValue("@insCompany", If(ptypclsInsurance.insCompany, String.Empty))
-        cCmd.Parameters.AddWithValue("@insAgent", If(ptypclsInsurance.insAgent, String.Empty))
-        cCmd.Parameters.AddWithValue("@insPolicyNum", If(ptypclsInsurance.insPolicyNum, String.Empty))
-        cCmd.Parameters.AddWithValue("@insNamed", If(ptypclsInsurance.insNamed, String.Empty))
-        ' The dates and the payment get an explicit OleDb type rather than the one AddWithValue
-        ' would infer from the .NET value.
-        cCmd.Parameters.Add("@insStartDate", OleDb.OleDbType.Date).Value = ptypclsInsurance.insStartDate
-        cCmd.Parameters.Add("@insEndDate", OleDb.OleDbType.Date).Value = ptypclsInsurance.insEndDate
-        cCmd.Parameters.AddWithValue("@insContactPhone", If(ptypclsInsurance.insContactPhone, String.Empty))
-        cCmd.Parameters.AddWithValue("@insContactAddress", If(ptypclsInsurance.insContactAddress, String.Empty))
-        cCmd.Parameters.Add("@insPayment", OleDb.OleDbType.Currency).Value = ptypclsInsurance.insPayment
-        cCmd.Parameters.AddWithValue("@insPaymentCycle", If(ptypclsInsurance.insPaymentCycle, String.Empty))
-        cCmd.Parameters.AddWithValue("@insCoverage", If(ptypclsInsurance.insCoverage, String.Empty))
-        cCmd.CommandText = s_SQL
-        cCmd.CommandType = CommandType.Text
-        cCmd.Connection = cConn
-        n_RecordsAffected = cCmd.ExecuteNonQuery()
+            ' The copy is taken after the insert so that insID can be overwritten below with the id
+            ' from the table.
+            prv_clsInsurance = ptypclsInsurance
 
-        ' The copy is taken after the insert so that insID can be overwritten below with the id
-        ' from the table.
-        prv_clsInsurance = ptypclsInsurance
-
-        ' The same command is reused for the id query, on the same connection: the new row's id is
-        ' the key that this connection's insert was given, so a row that another copy of the
-        ' program adds meanwhile is not taken for it.
-        s_SQL = "SELECT @@IDENTITY"
-        ' Without this, the twelve insert values would stay attached to a query that has no
-        ' placeholders.
-        cCmd.Parameters.Clear()
-        cCmd.CommandText = s_SQL
-        ' ExecuteScalar returns an Object, which is converted implicitly to Integer here.
-        prv_clsInsurance.insID = cCmd.ExecuteScalar()
-
-        cConn.Close()
-        cConn.Dispose()
+            ' The same command is reused for the id query, on the same connection: the new row's id is
+            ' the key that this connection's insert was given, so a row that another copy of the
+            ' program adds meanwhile is not taken for it.
+            s_SQL = "SELECT @@IDENTITY"
+            ' Without this, the twelve insert values would stay attached to a query that has no
+            ' placeholders.
+            cCmd.Parameters.Clear()
+            cCmd.CommandText = s_SQL
+            ' ExecuteScalar returns an Object, which is converted implicitly to Integer here.
+            prv_clsInsurance.insID = cCmd.ExecuteScalar()
+        Finally
+            cConn.Close()
+            cConn.Dispose()
+        End Try
 
     End Sub
 
@@ -111,39 +112,40 @@ Public Class clsInsurance
         cConn = New OleDb.OleDbConnection(sConnectString)
         cCmd = New OleDb.OleDbCommand
         cConn.Open()
+        Try
+            s_SQL = "SELECT * FROM Insurance " & _
+                    "WHERE insID = " & pinsID
+            cCmd.CommandText = s_SQL
+            cCmd.CommandType = CommandType.Text
+            cCmd.Connection = cConn
 
-        s_SQL = "SELECT * FROM Insurance " & _
-                "WHERE insID = " & pinsID
-        cCmd.CommandText = s_SQL
-        cCmd.CommandType = CommandType.Text
-        cCmd.Connection = cConn
-
-        cRdr = cCmd.ExecuteReader()
-        ' The result of Read is not checked. When no row has that id, the first column read
-        ' throws.
-        cRdr.Read()
-        ' Ids and dates are converted straight from the column, so a null in any of them throws.
-        ' Text columns go through ToString, which turns a null into an empty string.
-        prv_clsInsurance.insID = cRdr.Item("insID")
-        prv_clsInsurance.vehID = cRdr.Item("vehID")
-        prv_clsInsurance.insCompany = cRdr.Item("insCompany").ToString()
-        prv_clsInsurance.insAgent = cRdr.Item("insAgent").ToString()
-        prv_clsInsurance.insPolicyNum = cRdr.Item("insPolicyNum").ToString()
-        prv_clsInsurance.insNamed = cRdr.Item("insNamed").ToString()
-        prv_clsInsurance.insStartDate = cRdr.Item("insStartDate")
-        prv_clsInsurance.insEndDate = cRdr.Item("insEndDate")
-        prv_clsInsurance.insContactPhone = cRdr.Item("insContactPhone").ToString()
-        prv_clsInsurance.insContactAddress = cRdr.Item("insContactAddress").ToString()
-        ' The payment passes through its text form and is converted back to Decimal under the
-        ' current culture. A null payment becomes an empty string, which does not convert and
-        ' throws.
-        prv_clsInsurance.insPayment = cRdr.Item("insPayment").ToString()
-        prv_clsInsurance.insPaymentCycle = cRdr.Item("insPaymentCycle").ToString()
-        prv_clsInsurance.insCoverage = cRdr.Item("insCoverage").ToString()
-
-        ' Closing the connection also ends the open reader.
-        cConn.Close()
-        cConn.Dispose()
+            cRdr = cCmd.ExecuteReader()
+            ' The result of Read is not checked. When no row has that id, the first column read
+            ' throws.
+            cRdr.Read()
+            ' Ids and dates are converted straight from the column, so a null in any of them throws.
+            ' Text columns go through ToString, which turns a null into an empty string.
+            prv_clsInsurance.insID = cRdr.Item("insID")
+            prv_clsInsurance.vehID = cRdr.Item("vehID")
+            prv_clsInsurance.insCompany = cRdr.Item("insCompany").ToString()
+            prv_clsInsurance.insAgent = cRdr.Item("insAgent").ToString()
+            prv_clsInsurance.insPolicyNum = cRdr.Item("insPolicyNum").ToString()
+            prv_clsInsurance.insNamed = cRdr.Item("insNamed").ToString()
+            prv_clsInsurance.insStartDate = cRdr.Item("insStartDate")
+            prv_clsInsurance.insEndDate = cRdr.Item("insEndDate")
+            prv_clsInsurance.insContactPhone = cRdr.Item("insContactPhone").ToString()
+            prv_clsInsurance.insContactAddress = cRdr.Item("insContactAddress").ToString()
+            ' The payment passes through its text form and is converted back to Decimal under the
+            ' current culture. A null payment becomes an empty string, which does not convert and
+            ' throws.
+            prv_clsInsurance.insPayment = cRdr.Item("insPayment").ToString()
+            prv_clsInsurance.insPaymentCycle = cRdr.Item("insPaymentCycle").ToString()
+            prv_clsInsurance.insCoverage = cRdr.Item("insCoverage").ToString()
+        Finally
+            ' Closing the connection also ends the open reader.
+            cConn.Close()
+            cConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -174,6 +176,7 @@ Public Class clsInsurance
 
         Return True
 Delete_Err:
+        cConn.Dispose()
         Return False
     End Function
 
@@ -207,22 +210,23 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                ' Only the new value is a parameter. The row's id is joined into the statement text as
+                ' an Integer.
+                s_SQL = "UPDATE Insurance SET " & _
+                        "vehID = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@vehID", Value)
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            ' Only the new value is a parameter. The row's id is joined into the statement text as
-            ' an Integer.
-            s_SQL = "UPDATE Insurance SET " & _
-                    "vehID = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@vehID", Value)
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsInsurance.vehID = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.vehID = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -241,23 +245,24 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insCompany = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                ' Nothing becomes an empty string in the row only. The field in memory keeps the value
+                ' exactly as given.
+                cCmd.Parameters.AddWithValue("@insCompany", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insCompany = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            ' Nothing becomes an empty string in the row only. The field in memory keeps the value
-            ' exactly as given.
-            cCmd.Parameters.AddWithValue("@insCompany", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insCompany = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insCompany = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -276,21 +281,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insAgent = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insAgent", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insAgent = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insAgent", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insAgent = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insAgent = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -309,21 +315,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insPolicyNum = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insPolicyNum", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insPolicyNum = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insPolicyNum", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insPolicyNum = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insPolicyNum = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -342,21 +349,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insNamed = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insNamed", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insNamed = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insNamed", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insNamed = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insNamed = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -375,23 +383,24 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insStartDate = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                ' Bound with the same explicit Date type as the insert, so the setter and the insert
+                ' send this column alike.
+                cCmd.Parameters.Add("@insStartDate", OleDb.OleDbType.Date).Value = Value
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insStartDate = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            ' Bound with the same explicit Date type as the insert, so the setter and the insert
-            ' send this column alike.
-            cCmd.Parameters.Add("@insStartDate", OleDb.OleDbType.Date).Value = Value
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insStartDate = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insStartDate = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -410,21 +419,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insEndDate = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.Add("@insEndDate", OleDb.OleDbType.Date).Value = Value
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insEndDate = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.Add("@insEndDate", OleDb.OleDbType.Date).Value = Value
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insEndDate = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insEndDate = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -443,21 +453,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insContactPhone = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insContactPhone", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insContactPhone = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insContactPhone", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsInsurance.insContactPhone = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insContactPhone = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -476,20 +487,21 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insContactAddress = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insContactAddress", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insContactAddress = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insContactAddress", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsInsurance.insContactAddress = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insContactAddress = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -507,21 +519,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insPayment = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                ' Bound as Currency, matching the insert.
+                cCmd.Parameters.Add("@insPayment", OleDb.OleDbType.Currency).Value = Value
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insPayment = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            ' Bound as Currency, matching the insert.
-            cCmd.Parameters.Add("@insPayment", OleDb.OleDbType.Currency).Value = Value
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsInsurance.insPayment = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insPayment = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -539,20 +552,21 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insPaymentCycle = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insPaymentCycle", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insPaymentCycle = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insPaymentCycle", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsInsurance.insPaymentCycle = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insPaymentCycle = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -571,20 +585,21 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Insurance SET " & _
+                        "insCoverage = ?" & _
+                        " WHERE insID = " & prv_clsInsurance.insID
+                cCmd.Parameters.AddWithValue("@insCoverage", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Insurance SET " & _
-                    "insCoverage = ?" & _
-                    " WHERE insID = " & prv_clsInsurance.insID
-            cCmd.Parameters.AddWithValue("@insCoverage", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsInsurance.insCoverage = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsInsurance.insCoverage = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 

@@ -127,6 +127,8 @@ Public Class clsOption
 
 Err_Handler:
 
+        OleDbConn.Dispose()
+
     End Function
 
     Public ReadOnly Property optID() As Int32

@@ -164,6 +164,7 @@ Public Class clsVehicle
 
 Errorhandler:
         MsgBox("There was an error deleting the vehicle." & vbCrLf & CStr(Err.Number) & ": " & Err.Description)
+        cnCommands.Dispose()
         Return False
 
     End Function

@@ -30,47 +30,48 @@ Public Class clsWarranty
 		cmdWarranty = New OleDbCommand
 
 		cnWarranty.Open()
+		Try
+			sSQL = "INSERT INTO Warranty(vehID, warrBumpYr, warrBumpDist, warrDriveYr, warrDriveDist, warrEmisYr, warrEmisDist, warrMisc)"
+			sSQL &= " VALUES (?, ?, ?, ?, "
+			sSQL &= "?, ?, ?, ?)"
 
-		sSQL = "INSERT INTO Warranty(vehID, warrBumpYr, warrBumpDist, warrDriveYr, warrDriveDist, warrEmisYr, warrEmisDist, warrMisc)"
-		sSQL &= " VALUES (?, ?, ?, ?, "
-		sSQL &= "?, ?, ?, ?)"
+			With cmdWarranty
+				.CommandText = sSQL
+				.CommandType = CommandType.Text
+				.Connection = cnWarranty
+				' OLE DB matches ? placeholders by position and ignores these names, so parameters
+				' must be added in the same order as the column list.
+				.Parameters.AddWithValue("@vehID", ptypclsWarranty.vehID)
+				.Parameters.AddWithValue("@warrBumpYr", ptypclsWarranty.warrBumpYr)
+				.Parameters.AddWithValue("@warrBumpDist", ptypclsWarranty.warrBumpDist)
+				.Parameters.AddWithValue("@warrDriveYr", ptypclsWarranty.warrDriveYr)
+				.Parameters.AddWithValue("@warrDriveDist", ptypclsWarranty.warrDriveDist)
+				.Parameters.AddWithValue("@warrEmisYr", ptypclsWarranty.warrEmisYr)
+				.Parameters.AddWithValue("@warrEmisDist", ptypclsWarranty.warrEmisDist)
+				' A Nothing note is stored as an empty string instead of being passed as a null value.
+				.Parameters.AddWithValue("@warrMisc", If(ptypclsWarranty.warrMisc, String.Empty))
+				iRecordsAffected = .ExecuteNonQuery()
+			End With
 
-		With cmdWarranty
-			.CommandText = sSQL
-			.CommandType = CommandType.Text
-			.Connection = cnWarranty
-			' OLE DB matches ? placeholders by position and ignores these names, so parameters
-			' must be added in the same order as the column list.
-			.Parameters.AddWithValue("@vehID", ptypclsWarranty.vehID)
-			.Parameters.AddWithValue("@warrBumpYr", ptypclsWarranty.warrBumpYr)
-			.Parameters.AddWithValue("@warrBumpDist", ptypclsWarranty.warrBumpDist)
-			.Parameters.AddWithValue("@warrDriveYr", ptypclsWarranty.warrDriveYr)
-			.Parameters.AddWithValue("@warrDriveDist", ptypclsWarranty.warrDriveDist)
-			.Parameters.AddWithValue("@warrEmisYr", ptypclsWarranty.warrEmisYr)
-			.Parameters.AddWithValue("@warrEmisDist", ptypclsWarranty.warrEmisDist)
-			' A Nothing note is stored as an empty string instead of being passed as a null value.
-			.Parameters.AddWithValue("@warrMisc", If(ptypclsWarranty.warrMisc, String.Empty))
-			iRecordsAffected = .ExecuteNonQuery()
-		End With
+			' The cached copy takes the caller's values; its warrID is replaced below with the key the
+			' database assigned.
+			prv_clsWarranty = ptypclsWarranty
 
-		' The cached copy takes the caller's values; its warrID is replaced below with the key the
-		' database assigned.
-		prv_clsWarranty = ptypclsWarranty
+			sSQL = "SELECT @@IDENTITY"
 
-		sSQL = "SELECT @@IDENTITY"
+			' The command is reused, so the INSERT's eight parameters are removed before running a
+			' query with no placeholders.
+			cmdWarranty.Parameters.Clear()
+			cmdWarranty.CommandText = sSQL
 
-		' The command is reused, so the INSERT's eight parameters are removed before running a
-		' query with no placeholders.
-		cmdWarranty.Parameters.Clear()
-		cmdWarranty.CommandText = sSQL
+			' The new key is the one this connection's insert was given, so a row that another copy of
+			' the program adds meanwhile is not taken for it.
+			prv_clsWarranty.warrID = cmdWarranty.ExecuteScalar()
+		Finally
+			cnWarranty.Close()
 
-		' The new key is the one this connection's insert was given, so a row that another copy of
-		' the program adds meanwhile is not taken for it.
-		prv_clsWarranty.warrID = cmdWarranty.ExecuteScalar()
-
-		cnWarranty.Close()
-
-		cnWarranty.Dispose()
+			cnWarranty.Dispose()
+		End Try
 
 	End Sub 'New
 
@@ -88,34 +89,35 @@ Public Class clsWarranty
 		cmdWarranty = New OleDbCommand
 
 		cnWarranty.Open()
+		Try
+			sSQL = "SELECT * FROM Warranty WHERE warrID = ?"
 
-		sSQL = "SELECT * FROM Warranty WHERE warrID = ?"
+			With cmdWarranty
+				.CommandText = sSQL
+				.CommandType = CommandType.Text
+				.Connection = cnWarranty
+				.Parameters.AddWithValue("@warrID", CInt(pwarrID))
+				rstWarranty = .ExecuteReader()
+			End With
 
-		With cmdWarranty
-			.CommandText = sSQL
-			.CommandType = CommandType.Text
-			.Connection = cnWarranty
-			.Parameters.AddWithValue("@warrID", CInt(pwarrID))
-			rstWarranty = .ExecuteReader()
-		End With
+			' If no row has this warrID, the Item reads below raise an exception, so the key must
+			' already exist.
+			rstWarranty.Read()
 
-		' If no row has this warrID, the Item reads below raise an exception, so the key must
-		' already exist.
-		rstWarranty.Read()
+			prv_clsWarranty.warrID = rstWarranty.Item("warrID")
+			prv_clsWarranty.vehID = rstWarranty.Item("vehID")
+			prv_clsWarranty.warrBumpYr = rstWarranty.Item("warrBumpYr")
+			prv_clsWarranty.warrBumpDist = rstWarranty.Item("warrBumpDist")
+			prv_clsWarranty.warrDriveYr = rstWarranty.Item("warrDriveYr")
+			prv_clsWarranty.warrDriveDist = rstWarranty.Item("warrDriveDist")
+			prv_clsWarranty.warrEmisYr = rstWarranty.Item("warrEmisYr")
+			prv_clsWarranty.warrEmisDist = rstWarranty.Item("warrEmisDist")
+			prv_clsWarranty.warrMisc = rstWarranty.Item("warrMisc")
+		Finally
+			cnWarranty.Close()
 
-		prv_clsWarranty.warrID = rstWarranty.Item("warrID")
-		prv_clsWarranty.vehID = rstWarranty.Item("vehID")
-		prv_clsWarranty.warrBumpYr = rstWarranty.Item("warrBumpYr")
-		prv_clsWarranty.warrBumpDist = rstWarranty.Item("warrBumpDist")
-		prv_clsWarranty.warrDriveYr = rstWarranty.Item("warrDriveYr")
-		prv_clsWarranty.warrDriveDist = rstWarranty.Item("warrDriveDist")
-		prv_clsWarranty.warrEmisYr = rstWarranty.Item("warrEmisYr")
-		prv_clsWarranty.warrEmisDist = rstWarranty.Item("warrEmisDist")
-		prv_clsWarranty.warrMisc = rstWarranty.Item("warrMisc")
-
-		cnWarranty.Close()
-
-		cnWarranty.Dispose()
+			cnWarranty.Dispose()
+		End Try
 
 	End Sub 'New
 
@@ -151,6 +153,8 @@ Public Class clsWarranty
 
 EarlyExit:
 
+		cnWarranty.Dispose()
+
 		Return False
 
 	End Function 'Delete
@@ -178,25 +182,26 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET vehID = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET vehID = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					' The new value's placeholder comes before the key's, matching SET before WHERE.
+					.Parameters.AddWithValue("@vehID", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					' The cached value is set before the UPDATE runs, so it already holds the new
+					' value when the UPDATE executes.
+					prv_clsWarranty.vehID = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				' The new value's placeholder comes before the key's, matching SET before WHERE.
-				.Parameters.AddWithValue("@vehID", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				' The cached value is set before the UPDATE runs, so it already holds the new
-				' value when the UPDATE executes.
-				prv_clsWarranty.vehID = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -219,22 +224,23 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrBumpYr = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrBumpYr = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					.Parameters.AddWithValue("@warrBumpYr", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrBumpYr = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrBumpYr", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrBumpYr = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -254,22 +260,23 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrBumpDist = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrBumpDist = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					.Parameters.AddWithValue("@warrBumpDist", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrBumpDist = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrBumpDist", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrBumpDist = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -289,22 +296,23 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrDriveYr = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrDriveYr = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					.Parameters.AddWithValue("@warrDriveYr", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrDriveYr = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrDriveYr", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrDriveYr = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -324,22 +332,23 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrDriveDist = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrDriveDist = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					.Parameters.AddWithValue("@warrDriveDist", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrDriveDist = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrDriveDist", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrDriveDist = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -359,22 +368,23 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrEmisYr = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrEmisYr = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					.Parameters.AddWithValue("@warrEmisYr", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrEmisYr = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrEmisYr", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrEmisYr = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -394,22 +404,23 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrEmisDist = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrEmisDist = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					.Parameters.AddWithValue("@warrEmisDist", Value)
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrEmisDist = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrEmisDist", Value)
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrEmisDist = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
@@ -429,24 +440,25 @@ EarlyExit:
 			cmdWarranty = New OleDbCommand
 
 			cnWarranty.Open()
+			Try
+				sSQL = "UPDATE Warranty SET warrMisc = ? WHERE warrID = ?"
 
-			sSQL = "UPDATE Warranty SET warrMisc = ? WHERE warrID = ?"
+				With cmdWarranty
+					.CommandText = sSQL
+					.CommandType = CommandType.Text
+					.Connection = cnWarranty
+					' Nothing is written as an empty string, but the cache keeps Nothing, so the
+					' getter returns Nothing while the row holds an empty string until reloaded.
+					.Parameters.AddWithValue("@warrMisc", If(Value, String.Empty))
+					.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
+					prv_clsWarranty.warrMisc = Value
+					iRecordsAffected = .ExecuteNonQuery()
+				End With
+			Finally
+				cnWarranty.Close()
 
-			With cmdWarranty
-				.CommandText = sSQL
-				.CommandType = CommandType.Text
-				.Connection = cnWarranty
-				' Nothing is written as an empty string, but the cache keeps Nothing, so the
-				' getter returns Nothing while the row holds an empty string until reloaded.
-				.Parameters.AddWithValue("@warrMisc", If(Value, String.Empty))
-				.Parameters.AddWithValue("@warrID", prv_clsWarranty.warrID)
-				prv_clsWarranty.warrMisc = Value
-				iRecordsAffected = .ExecuteNonQuery()
-			End With
-
-			cnWarranty.Close()
-
-			cnWarranty.Dispose()
+				cnWarranty.Dispose()
+			End Try
 
 		End Set
 
