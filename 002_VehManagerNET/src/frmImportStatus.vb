@@ -224,26 +224,29 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
-        dbConn.Open()
-        Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+        Try
+            dbConn.Open()
+            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
 
-        While dbReader.Read()
+            While dbReader.Read()
 
-            theData.vehID = CType(nNewVehID, Integer)
-            theData.mntCost = CType(dbReader("mntCost").ToString, Decimal)
-            theData.mntDate = CType(dbReader("mntDate").ToString, Date)
-            theData.mntDoneBy = dbReader("mntDoneBy").ToString
-            theData.mntOdometer = CType(dbReader("mntMileage").ToString, Double)
-            theData.mntMisc = dbReader("mntMisc").ToString
-            ' No imported maintenance record is marked as warranty work.
-            theData.mntWarrantyWork = False
-            theData.tskID = CType(GetTaskID(dbReader("mntDone").ToString), Integer)
-            maintObject = New clsMaintenance(theData)
+                theData.vehID = CType(nNewVehID, Integer)
+                theData.mntCost = CType(dbReader("mntCost").ToString, Decimal)
+                theData.mntDate = CType(dbReader("mntDate").ToString, Date)
+                theData.mntDoneBy = dbReader("mntDoneBy").ToString
+                theData.mntOdometer = CType(dbReader("mntMileage").ToString, Double)
+                theData.mntMisc = dbReader("mntMisc").ToString
+                ' No imported maintenance record is marked as warranty work.
+                theData.mntWarrantyWork = False
+                theData.tskID = CType(GetTaskID(dbReader("mntDone").ToString), Integer)
+                maintObject = New clsMaintenance(theData)
 
-        End While
+            End While
 
-        dbConn.Close()
-        dbConn.Dispose()
+        Finally
+            dbConn.Close()
+            dbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -263,25 +266,28 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
-        dbConn.Open()
-        Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+        Try
+            dbConn.Open()
+            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
 
-        While dbReader.Read()
+            While dbReader.Read()
 
-            theData.vehID = CType(nNewVehID, Integer)
-            theData.fuelCost = CType(dbReader("gasPrice").ToString, Decimal)
-            theData.fuelDate = CType(dbReader("gasDate").ToString, Date)
-            theData.fuelOctane = CType(dbReader("gasOctane").ToString, Integer)
-            theData.fuelOdometer = CType(dbReader("gasOdometer").ToString, Double)
-            theData.fuelStation = dbReader("gasStation").ToString
-            theData.fuelTrip = CType(dbReader("gasMiles").ToString, Double)
-            theData.fuelVolume = CType(dbReader("gasGallons").ToString, Double)
-            fuelObject = New clsFuel(theData)
+                theData.vehID = CType(nNewVehID, Integer)
+                theData.fuelCost = CType(dbReader("gasPrice").ToString, Decimal)
+                theData.fuelDate = CType(dbReader("gasDate").ToString, Date)
+                theData.fuelOctane = CType(dbReader("gasOctane").ToString, Integer)
+                theData.fuelOdometer = CType(dbReader("gasOdometer").ToString, Double)
+                theData.fuelStation = dbReader("gasStation").ToString
+                theData.fuelTrip = CType(dbReader("gasMiles").ToString, Double)
+                theData.fuelVolume = CType(dbReader("gasGallons").ToString, Double)
+                fuelObject = New clsFuel(theData)
 
-        End While
+            End While
 
-        dbConn.Close()
-        dbConn.Dispose()
+        Finally
+            dbConn.Close()
+            dbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -300,23 +306,26 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
-        dbConn.Open()
-        Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+        Try
+            dbConn.Open()
+            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
 
-        While dbReader.Read()
+            While dbReader.Read()
 
-            theData.vehID = CType(nNewVehID, Integer)
-            theData.mgrIntervalDist = CType(dbReader("mileage").ToString, Double)
-            theData.mgrIntervalTime = CType(dbReader("time").ToString, Double)
-            ' Every imported time interval is stored as months.
-            theData.mgrTimeType = "Month(s)"
-            theData.tskID = CType(GetTaskID(dbReader("TaskID").ToString), Integer)
-            manObject = New clsManager(theData)
+                theData.vehID = CType(nNewVehID, Integer)
+                theData.mgrIntervalDist = CType(dbReader("mileage").ToString, Double)
+                theData.mgrIntervalTime = CType(dbReader("time").ToString, Double)
+                ' Every imported time interval is stored as months.
+                theData.mgrTimeType = "Month(s)"
+                theData.tskID = CType(GetTaskID(dbReader("TaskID").ToString), Integer)
+                manObject = New clsManager(theData)
 
-        End While
+            End While
 
-        dbConn.Close()
-        dbConn.Dispose()
+        Finally
+            dbConn.Close()
+            dbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -336,22 +345,25 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
-        dbConn.Open()
-        Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
-        While dbReader.Read()
-            theData.vehID = CType(nNewVehID, Integer)
-            theData.insAgent = dbReader("insAgent").ToString
-            theData.insCompany = dbReader("insCompany").ToString
-            theData.insContactAddress = dbReader("insContactAddress").ToString
-            theData.insContactPhone = dbReader("insContactPhone").ToString
-            theData.insEndDate = CType(dbReader("insEndDate").ToString, Date)
-            theData.insNamed = dbReader("insNamed").ToString
-            theData.insPolicyNum = dbReader("insPolicyNum").ToString
-            theData.insStartDate = CType(dbReader("insStartDate").ToString, Date)
-            insObject = New clsInsurance(theData)
-        End While
-        dbConn.Close()
-        dbConn.Dispose()
+        Try
+            dbConn.Open()
+            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            While dbReader.Read()
+                theData.vehID = CType(nNewVehID, Integer)
+                theData.insAgent = dbReader("insAgent").ToString
+                theData.insCompany = dbReader("insCompany").ToString
+                theData.insContactAddress = dbReader("insContactAddress").ToString
+                theData.insContactPhone = dbReader("insContactPhone").ToString
+                theData.insEndDate = CType(dbReader("insEndDate").ToString, Date)
+                theData.insNamed = dbReader("insNamed").ToString
+                theData.insPolicyNum = dbReader("insPolicyNum").ToString
+                theData.insStartDate = CType(dbReader("insStartDate").ToString, Date)
+                insObject = New clsInsurance(theData)
+            End While
+        Finally
+            dbConn.Close()
+            dbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -370,21 +382,24 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
-        dbConn.Open()
-        Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
-        While dbReader.Read()
-            theData.vehID = CType(nNewVehID, Integer)
-            theData.warrBumpDist = CType(dbReader("warrBumpDist").ToString, Double)
-            theData.warrBumpYr = CType(dbReader("warrBumpYr").ToString, Double)
-            theData.warrDriveDist = CType(dbReader("warrDriveDist").ToString, Double)
-            theData.warrDriveYr = CType(dbReader("warrDriveYr").ToString, Double)
-            theData.warrEmisDist = CType(dbReader("warrEmisDist").ToString, Double)
-            theData.warrEmisYr = CType(dbReader("warrEmisYr").ToString, Double)
-            theData.warrMisc = dbReader("warrMisc").ToString
-            warrObject = New clsWarranty(theData)
-        End While
-        dbConn.Close()
-        dbConn.Dispose()
+        Try
+            dbConn.Open()
+            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            While dbReader.Read()
+                theData.vehID = CType(nNewVehID, Integer)
+                theData.warrBumpDist = CType(dbReader("warrBumpDist").ToString, Double)
+                theData.warrBumpYr = CType(dbReader("warrBumpYr").ToString, Double)
+                theData.warrDriveDist = CType(dbReader("warrDriveDist").ToString, Double)
+                theData.warrDriveYr = CType(dbReader("warrDriveYr").ToString, Double)
+                theData.warrEmisDist = CType(dbReader("warrEmisDist").ToString, Double)
+                theData.warrEmisYr = CType(dbReader("warrEmisYr").ToString, Double)
+                theData.warrMisc = dbReader("warrMisc").ToString
+                warrObject = New clsWarranty(theData)
+            End While
+        Finally
+            dbConn.Close()
+            dbConn.Dispose()
+        End Try
 
     End Sub
 
