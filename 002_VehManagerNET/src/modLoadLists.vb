@@ -43,53 +43,57 @@ Module modLoadLists
 
 
         cn = New OleDb.OleDbConnection(Main.sConnectString)
-        dr = VehicleReader(cn)
+        Try
+            dr = VehicleReader(cn)
 
-        While dr.Read()
-            ' A clsVehicle is built for every row because the picture and the current odometer
-            ' come from it rather than from the reader.
-            veh = New clsVehicle(CShort(dr("vehID")))
-            ' A vehicle with no stored picture gets the icon from the application folder. Any
-            ' failure to load or shrink an image adds a blank one, so the row is still added.
-            Try
-                Dim img As Image
-                If Not IsNothing(veh.Image) Then
-                    img = Image.FromStream(veh.Image)
-                Else
-                    img = Image.FromFile(GetAppPath() & "\CARS.ICO")
-                End If
+            While dr.Read()
+                ' A clsVehicle is built for every row because the picture and the current odometer
+                ' come from it rather than from the reader.
+                veh = New clsVehicle(CShort(dr("vehID")))
+                ' A vehicle with no stored picture gets the icon from the application folder. Any
+                ' failure to load or shrink an image adds a blank one, so the row is still added.
+                Try
+                    Dim img As Image
+                    If Not IsNothing(veh.Image) Then
+                        img = Image.FromStream(veh.Image)
+                    Else
+                        img = Image.FromFile(GetAppPath() & "\CARS.ICO")
+                    End If
 
-                Dim thumb As Image = img.GetThumbnailImage(16, 16, imgAbortCheck, New IntPtr)
-                vehImages.Images.Add(thumb)
+                    Dim thumb As Image = img.GetThumbnailImage(16, 16, imgAbortCheck, New IntPtr)
+                    img.Dispose()
+                    vehImages.Images.Add(thumb)
 
-            Catch
-                vehImages.Images.Add(New Bitmap(16, 16))
-            End Try
+                Catch
+                    vehImages.Images.Add(New Bitmap(16, 16))
+                End Try
 
-            'Add our common name first
-            lstVehicles.Items.Add(dr("vehCommon").ToString)
-            ' The items were cleared above and each Add appends, so lnItemCount is the index of
-            ' the row just added. It is also used as the index of that row's thumbnail.
-            lstVehicles.Items(lnItemCount).ImageIndex = lnItemCount
+                'Add our common name first
+                lstVehicles.Items.Add(dr("vehCommon").ToString)
+                ' The items were cleared above and each Add appends, so lnItemCount is the index of
+                ' the row just added. It is also used as the index of that row's thumbnail.
+                lstVehicles.Items(lnItemCount).ImageIndex = lnItemCount
 
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehID").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehYear").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehMake").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehModel").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehVIN").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehPlate").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(FormatNumber(veh.CurrentOdometer))
-            lstVehicles.Items(lnItemCount).SubItems.Add(Format(dr("vehPurchaseDate").ToString, "Short Date"))
-            lstVehicles.Items(lnItemCount).SubItems.Add(FormatCurrency(dr("vehPurchasePrice").ToString))
-            lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehPurchaseDealer").ToString)
-            lstVehicles.Items(lnItemCount).SubItems.Add(FormatNumber(dr("vehOdometerStart").ToString))
-            lstVehicles.Items(lnItemCount).SubItems.Add(Format(dr("vehRegExpiration").ToString, "Short Date"))
-            lnItemCount = lnItemCount + 1
-        End While
-        ' The reader is closed before its connection.
-        dr.Close()
-        cn.Close()
-        cn.Dispose()
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehID").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehYear").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehMake").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehModel").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehVIN").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehPlate").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(FormatNumber(veh.CurrentOdometer))
+                lstVehicles.Items(lnItemCount).SubItems.Add(Format(dr("vehPurchaseDate").ToString, "Short Date"))
+                lstVehicles.Items(lnItemCount).SubItems.Add(FormatCurrency(dr("vehPurchasePrice").ToString))
+                lstVehicles.Items(lnItemCount).SubItems.Add(dr("vehPurchaseDealer").ToString)
+                lstVehicles.Items(lnItemCount).SubItems.Add(FormatNumber(dr("vehOdometerStart").ToString))
+                lstVehicles.Items(lnItemCount).SubItems.Add(Format(dr("vehRegExpiration").ToString, "Short Date"))
+                lnItemCount = lnItemCount + 1
+            End While
+            ' The reader is closed before its connection.
+            dr.Close()
+        Finally
+            cn.Close()
+            cn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
