@@ -132,6 +132,7 @@ Public Class frmCompareGraph
 
         imgGraph = bar.Draw()
         bar.Dispose()
+        If Not Me.picGraph.Image Is Nothing Then Me.picGraph.Image.Dispose()
         Me.picGraph.Image = imgGraph
 
         GC.Collect()

@@ -726,7 +726,9 @@ Partial Public Class frmVehicle
         'load the image if it exists
         If Not IsNothing(currentVehicle.Image) Then
             oImg = System.Drawing.Image.FromStream(currentVehicle.Image)
+            If Not picThumb.Image Is Nothing Then picThumb.Image.Dispose()
             picThumb.Image = oImg.GetThumbnailImage(picThumb.Width, picThumb.Height, oObj, IntPtr.Zero)
+            oImg.Dispose()
 
         End If
 
