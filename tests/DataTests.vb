@@ -74,6 +74,22 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub NewTaskMaintenanceFuelAndManagerKeepTheirKeysWhenAnotherCopyInsertsToo()
+        TestDb.FreshDatabase()
+        ' Each trigger adds a row just after the program's own, as another copy of the program on the same file might.
+        For Each sTable As String In {"Task (tskName)", "Maintenance (mntDoneBy)", "Fuel (fuelStation)", "Manager (mgrTimeType)"}
+            TestDb.RunSql(sConnectString, "CREATE TRIGGER t" & sTable.Split(" "c)(0) & " AFTER INSERT ON " & sTable.Split(" "c)(0) & " BEGIN INSERT INTO " & sTable & " VALUES ('Other'); END")
+        Next
+        Dim nVeh As Integer = NewVehicle("Van").vehID
+        Dim tsk As New clsTask(New clsTask.typclsTask With {.tskName = "Oil change"})
+        Dim m As clsMaintenance = NewMaintenance(nVeh, tsk.tskID, #1/5/2024#, 2000, 10D)
+        Dim f As New clsFuel(New clsFuel.typclsFuel With {.vehID = nVeh, .fuelDate = #2/1/2024#, .fuelStation = "Corner"})
+        Dim mgr As New clsManager(New clsManager.typclsManager With {.vehID = nVeh, .tskID = tsk.tskID, .mgrTimeType = "Month(s)"})
+        Assert.Equal(New Object() {"Oil change", 2000.0, "Corner", "Month(s)"},
+                     New Object() {New clsTask(tsk.tskID).tskName, New clsMaintenance(m.mntID).mntOdometer, New clsFuel(f.fuelID).fuelStation, New clsManager(mgr.mgrID).mgrTimeType})
+    End Sub
+
+    <Fact>
     Public Sub StatisticsFromKnownRows()
         TestDb.FreshDatabase()
         Dim nVeh As Integer = NewVehicle("Van", 1000).vehID

@@ -53,20 +53,16 @@ Public Class clsFuel
         objCmd.Parameters.Add("@fuelTrip", OleDbType.Double).Value = ptypclsFuel.fuelTrip
         objCmd.Parameters.Add("@fuelStation", OleDbType.VarWChar).Value = ptypclsFuel.fuelStation
         nRowsAffected = objCmd.ExecuteNonQuery()
-        ' Cleared so the MAX query runs with no parameters left over from the insert.
+        ' Cleared so the identity query runs with no parameters left over from the insert.
         objCmd.Parameters.Clear()
 
-        ' Copies the whole structure, including the caller's fuelID, which the MAX query below
+        ' Copies the whole structure, including the caller's fuelID, which the query below
         ' replaces.
         prv_clsFuel = ptypclsFuel
 
-        objConn.Close()
-
-        objConn.Open()
-        ' The largest fuelID is taken as the row just inserted; this holds only while IDs increase
-        ' on insert and no other insert runs between the two statements.
-        sSQL = "SELECT MAX(fuelID)"
-        sSQL = sSQL & " FROM Fuel"
+        ' The fuelID is the one this connection's insert was given, so a row that another copy of
+        ' the program adds meanwhile is not taken for it.
+        sSQL = "SELECT @@IDENTITY"
         ' The command keeps its connection and command type from the insert; only the text
         ' changes.
         objCmd.CommandText = sSQL

@@ -61,13 +61,9 @@ Public Class clsMaintenance
 
         prv_clsMaintenance = ptypclsMaintenance
 
-        cConn.Close()
-        cConn.Open()
-
-        ' Same id rule as the insurance insert. The largest mntID after the insert is taken as
-        ' this row's id; for example, 42 if that is the highest.
-        s_SQL = "SELECT MAX(mntID)"
-        s_SQL = s_SQL & " FROM Maintenance"
+        ' Same id rule as the insurance insert: the id is the one this connection's insert was
+        ' given, so a row that another copy of the program adds meanwhile is not taken for it.
+        s_SQL = "SELECT @@IDENTITY"
         ' Clears the eight insert values before running a query that has no placeholders.
         cCmd.Parameters.Clear()
         cCmd.CommandText = s_SQL

@@ -56,14 +56,9 @@ Public Class clsManager
         ' Copies all fields from the caller's structure; only mgrID is replaced below.
         prv_clsManager = ptypclsManager
 
-        OleDbConn.Close()
-
-        OleDbConn.Open()
-
-        ' The new key is taken as the largest mgrID, which relies on each insert getting a higher
-        ' key than any before it.
-        sSQL = "SELECT MAX(mgrID)"
-        sSQL = sSQL & " FROM Manager"
+        ' The new key is the one this connection's insert was given, so a row that another copy of
+        ' the program adds meanwhile is not taken for it.
+        sSQL = "SELECT @@IDENTITY"
 
         OleDbCmd.CommandText = sSQL
 

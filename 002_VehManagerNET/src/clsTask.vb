@@ -46,14 +46,9 @@ Public Class clsTask
         ' The structure is a value type, so this copies its fields; only tskID is replaced below.
         prv_clsTask = ptypclsTask
 
-        OleDbConn.Close()
-
-        OleDbConn.Open()
-
-        ' The new key is taken as the largest tskID in the table, which relies on each insert
-        ' getting a higher key than any before it.
-        sSQL = "SELECT MAX(tskID)"
-        sSQL = sSQL & " FROM Task"
+        ' The new key is the one this connection's insert was given, so a row that another copy of
+        ' the program adds meanwhile is not taken for it.
+        sSQL = "SELECT @@IDENTITY"
 
         OleDbCmd.CommandText = sSQL
 
