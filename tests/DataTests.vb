@@ -90,6 +90,20 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub TaskMaintenanceFuelAndManagerKeysAbove32767Load()
+        TestDb.FreshDatabase()
+        TestDb.RunSql(sConnectString, "INSERT INTO sqlite_sequence VALUES ('Task', 40000), ('Maintenance', 40000), ('Fuel', 40000), ('Manager', 40000)")
+        Dim nVeh As Integer = NewVehicle("Van").vehID
+        Dim tsk As New clsTask(New clsTask.typclsTask With {.tskName = "Oil change"})
+        Dim m As clsMaintenance = NewMaintenance(nVeh, tsk.tskID, #1/5/2024#, 2000, 10D)
+        Dim f As New clsFuel(New clsFuel.typclsFuel With {.vehID = nVeh, .fuelDate = #2/1/2024#, .fuelStation = "Corner"})
+        Dim mgr As New clsManager(New clsManager.typclsManager With {.vehID = nVeh, .tskID = tsk.tskID, .mgrTimeType = "Month(s)"})
+        Assert.Equal(40001, tsk.tskID)
+        Assert.Equal(New Object() {"Oil change", 2000.0, #2/1/2024#, 40001},
+                     New Object() {New clsTask(tsk.tskID).tskName, New clsMaintenance(m.mntID).mntOdometer, New clsFuel(f.fuelID).fuelDate, New clsManager(mgr.mgrID).tskID})
+    End Sub
+
+    <Fact>
     Public Sub StatisticsFromKnownRows()
         TestDb.FreshDatabase()
         Dim nVeh As Integer = NewVehicle("Van", 1000).vehID

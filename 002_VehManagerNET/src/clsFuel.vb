@@ -72,10 +72,9 @@ Public Class clsFuel
     End Sub
 
     ''' <summary>
-    ''' Loads an existing row. pfuelID is Short, so only fuelIDs up to 32767 can be loaded here,
-    ''' though the field is Integer.
+    ''' Loads an existing row.
     ''' </summary>
-    Public Sub New(ByVal pfuelID As Short)
+    Public Sub New(ByVal pfuelID As Integer)
         Dim objConn As New OleDbConnection(sConnectString)
         Dim objCmd As New OleDbCommand
         Dim objDR As OleDbDataReader

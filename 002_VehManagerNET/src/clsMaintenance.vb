@@ -74,10 +74,7 @@ Public Class clsMaintenance
 
     End Sub
 
-    ''' <summary>
-    ''' The parameter is a Short, which limits loads to ids from -32768 to 32767.
-    ''' </summary>
-    Public Sub New(ByVal pmntID As Short)
+    Public Sub New(ByVal pmntID As Integer)
         Dim cCmd As OleDb.OleDbCommand
         Dim cConn As OleDb.OleDbConnection
         Dim cRdr As OleDb.OleDbDataReader

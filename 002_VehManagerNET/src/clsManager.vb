@@ -71,9 +71,9 @@ Public Class clsManager
     End Sub
 
     ''' <summary>
-    ''' Loads one Manager row by key. The Int16 parameter limits this to keys up to 32767.
+    ''' Loads one Manager row by key.
     ''' </summary>
-    Public Sub New(ByVal pmgrID As Int16)
+    Public Sub New(ByVal pmgrID As Int32)
 
         Dim OleDbConn As New OleDbConnection(sConnectString), OleDbCmd As New System.Data.OleDb.OleDbCommand
         Dim OleDbDr As System.Data.OleDb.OleDbDataReader

@@ -61,10 +61,9 @@ Public Class clsTask
     End Sub
 
     ''' <summary>
-    ''' Loads one Task row by key. The parameter is Int16, so only keys up to 32767 can be loaded
-    ''' this way.
+    ''' Loads one Task row by key.
     ''' </summary>
-    Public Sub New(ByVal ptskID As Int16)
+    Public Sub New(ByVal ptskID As Int32)
 
         Dim OleDbConn As New OleDbConnection(sConnectString), OleDbCmd As New System.Data.OleDb.OleDbCommand
         Dim OleDbDr As System.Data.OleDb.OleDbDataReader
