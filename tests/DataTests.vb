@@ -172,6 +172,13 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub TaskWithNullDescriptionReadsAsEmpty()
+        TestDb.FreshDatabase()
+        TestDb.RunSql(sConnectString, "INSERT INTO Task (tskName, tskDesc) VALUES ('Wax', NULL)")
+        Assert.Equal("", GetTaskDesc(GetTaskID("Wax")))
+    End Sub
+
+    <Fact>
     Public Sub TaskInUseIsNotDeleted()
         TestDb.FreshDatabase()
         Dim tsk As New clsTask(New clsTask.typclsTask With {.tskName = "Oil change"})

@@ -103,7 +103,7 @@ Module modPublicRoutines
 		dbCommand.CommandType = CommandType.Text
 		dbCommand.Connection = dbConnect
 		
-		GetTaskDesc = CStr(dbCommand.ExecuteScalar)
+		GetTaskDesc = Convert.ToString(dbCommand.ExecuteScalar)
 		
 		dbConnect.Close()
 		dbConnect.Dispose()
