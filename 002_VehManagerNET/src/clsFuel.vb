@@ -33,42 +33,44 @@ Public Class clsFuel
         Dim nFuelID As Integer
 
         objConn.Open()
+        Try
+            sSQL = "INSERT INTO Fuel(vehID, fuelDate, fuelVolume, fuelCost, fuelOctane, fuelOdometer, fuelTrip, fuelStation)"
+            sSQL = sSQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
 
-        sSQL = "INSERT INTO Fuel(vehID, fuelDate, fuelVolume, fuelCost, fuelOctane, fuelOdometer, fuelTrip, fuelStation)"
-        sSQL = sSQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
+            objCmd.CommandText = sSQL
+            objCmd.CommandType = CommandType.Text
+            objCmd.Connection = objConn
+            ' OLE DB binds question-mark parameters by position, so these adds must follow the column
+            ' list above; swapping the fuelCost and fuelOctane lines would store the cost in the
+            ' octane column.
+            objCmd.Parameters.Add("@vehID", OleDbType.Integer).Value = ptypclsFuel.vehID
+            objCmd.Parameters.Add("@fuelDate", OleDbType.Date).Value = ptypclsFuel.fuelDate
+            objCmd.Parameters.Add("@fuelVolume", OleDbType.Double).Value = ptypclsFuel.fuelVolume
+            ' OleDbType.Currency is fixed point with four decimal places.
+            objCmd.Parameters.Add("@fuelCost", OleDbType.Currency).Value = ptypclsFuel.fuelCost
+            objCmd.Parameters.Add("@fuelOctane", OleDbType.Integer).Value = ptypclsFuel.fuelOctane
+            objCmd.Parameters.Add("@fuelOdometer", OleDbType.Double).Value = ptypclsFuel.fuelOdometer
+            objCmd.Parameters.Add("@fuelTrip", OleDbType.Double).Value = ptypclsFuel.fuelTrip
+            objCmd.Parameters.Add("@fuelStation", OleDbType.VarWChar).Value = ptypclsFuel.fuelStation
+            nRowsAffected = objCmd.ExecuteNonQuery()
+            ' Cleared so the identity query runs with no parameters left over from the insert.
+            objCmd.Parameters.Clear()
 
-        objCmd.CommandText = sSQL
-        objCmd.CommandType = CommandType.Text
-        objCmd.Connection = objConn
-        ' OLE DB binds question-mark parameters by position, so these adds must follow the column
-        ' list above; swapping the fuelCost and fuelOctane lines would store the cost in the
-        ' octane column.
-        objCmd.Parameters.Add("@vehID", OleDbType.Integer).Value = ptypclsFuel.vehID
-        objCmd.Parameters.Add("@fuelDate", OleDbType.Date).Value = ptypclsFuel.fuelDate
-        objCmd.Parameters.Add("@fuelVolume", OleDbType.Double).Value = ptypclsFuel.fuelVolume
-        ' OleDbType.Currency is fixed point with four decimal places.
-        objCmd.Parameters.Add("@fuelCost", OleDbType.Currency).Value = ptypclsFuel.fuelCost
-        objCmd.Parameters.Add("@fuelOctane", OleDbType.Integer).Value = ptypclsFuel.fuelOctane
-        objCmd.Parameters.Add("@fuelOdometer", OleDbType.Double).Value = ptypclsFuel.fuelOdometer
-        objCmd.Parameters.Add("@fuelTrip", OleDbType.Double).Value = ptypclsFuel.fuelTrip
-        objCmd.Parameters.Add("@fuelStation", OleDbType.VarWChar).Value = ptypclsFuel.fuelStation
-        nRowsAffected = objCmd.ExecuteNonQuery()
-        ' Cleared so the identity query runs with no parameters left over from the insert.
-        objCmd.Parameters.Clear()
+            ' Copies the whole structure, including the caller's fuelID, which the query below
+            ' replaces.
+            prv_clsFuel = ptypclsFuel
 
-        ' Copies the whole structure, including the caller's fuelID, which the query below
-        ' replaces.
-        prv_clsFuel = ptypclsFuel
-
-        ' The fuelID is the one this connection's insert was given, so a row that another copy of
-        ' the program adds meanwhile is not taken for it.
-        sSQL = "SELECT @@IDENTITY"
-        ' The command keeps its connection and command type from the insert; only the text
-        ' changes.
-        objCmd.CommandText = sSQL
-        prv_clsFuel.fuelID = CInt(objCmd.ExecuteScalar())
-        objConn.Close()
-        objConn.Dispose()
+            ' The fuelID is the one this connection's insert was given, so a row that another copy of
+            ' the program adds meanwhile is not taken for it.
+            sSQL = "SELECT @@IDENTITY"
+            ' The command keeps its connection and command type from the insert; only the text
+            ' changes.
+            objCmd.CommandText = sSQL
+            prv_clsFuel.fuelID = CInt(objCmd.ExecuteScalar())
+        Finally
+            objConn.Close()
+            objConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -81,30 +83,31 @@ Public Class clsFuel
         Dim sSQL As String
 
         objConn.Open()
+        Try
+            sSQL = "SELECT * FROM Fuel WHERE fuelID = " & pfuelID
+            objCmd.CommandText = sSQL
+            objCmd.CommandType = CommandType.Text
+            objCmd.Connection = objConn
 
-        sSQL = "SELECT * FROM Fuel WHERE fuelID = " & pfuelID
-        objCmd.CommandText = sSQL
-        objCmd.CommandType = CommandType.Text
-        objCmd.Connection = objConn
+            objDR = objCmd.ExecuteReader()
 
-        objDR = objCmd.ExecuteReader()
+            ' Expects a row with this fuelID; with none, the field reads below raise an exception.
+            objDR.Read()
 
-        ' Expects a row with this fuelID; with none, the field reads below raise an exception.
-        objDR.Read()
-
-        ' Every column must be non-NULL: CInt, CDbl, CDec, CDate and CStr raise on DBNull.
-        prv_clsFuel.fuelID = CInt(objDR("fuelID"))
-        prv_clsFuel.vehID = CInt(objDR("vehID"))
-        prv_clsFuel.fuelDate = CDate(objDR("fuelDate"))
-        prv_clsFuel.fuelVolume = CDbl(objDR("fuelVolume"))
-        prv_clsFuel.fuelCost = CDec(objDR("fuelCost"))
-        prv_clsFuel.fuelOctane = CInt(objDR("fuelOctane"))
-        prv_clsFuel.fuelOdometer = CDbl(objDR("fuelOdometer"))
-        prv_clsFuel.fuelTrip = CDbl(objDR("fuelTrip"))
-        prv_clsFuel.fuelStation = CStr(objDR("fuelStation"))
-
-        objConn.Close()
-        objConn.Dispose()
+            ' Every column must be non-NULL: CInt, CDbl, CDec, CDate and CStr raise on DBNull.
+            prv_clsFuel.fuelID = CInt(objDR("fuelID"))
+            prv_clsFuel.vehID = CInt(objDR("vehID"))
+            prv_clsFuel.fuelDate = CDate(objDR("fuelDate"))
+            prv_clsFuel.fuelVolume = CDbl(objDR("fuelVolume"))
+            prv_clsFuel.fuelCost = CDec(objDR("fuelCost"))
+            prv_clsFuel.fuelOctane = CInt(objDR("fuelOctane"))
+            prv_clsFuel.fuelOdometer = CDbl(objDR("fuelOdometer"))
+            prv_clsFuel.fuelTrip = CDbl(objDR("fuelTrip"))
+            prv_clsFuel.fuelStation = CStr(objDR("fuelStation"))
+        Finally
+            objConn.Close()
+            objConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -132,6 +135,7 @@ Public Class clsFuel
         objConn.Dispose()
         Return True
 ErrHand:
+        objConn.Dispose()
         Return False
     End Function
 
@@ -156,21 +160,22 @@ ErrHand:
 
 
             objConn.Open()
-
-            ' Only fuelID is joined into the text; the new value goes in as a parameter.
-            sSQL = "UPDATE Fuel SET vehID = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@vehID", OleDbType.Integer).Value = Value
-            ' The field changes before the UPDATE runs, so if the write raises the object already
-            ' holds the new value; every setter below does the same.
-            prv_clsFuel.vehID = Value
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                ' Only fuelID is joined into the text; the new value goes in as a parameter.
+                sSQL = "UPDATE Fuel SET vehID = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@vehID", OleDbType.Integer).Value = Value
+                ' The field changes before the UPDATE runs, so if the write raises the object already
+                ' holds the new value; every setter below does the same.
+                prv_clsFuel.vehID = Value
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -186,19 +191,20 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelDate = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            ' Bound as OleDbType.Date, so no text conversion or culture is involved here.
-            objCmd.Parameters.Add("@fuelDate", OleDbType.Date).Value = Value
-            prv_clsFuel.fuelDate = Value
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelDate = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                ' Bound as OleDbType.Date, so no text conversion or culture is involved here.
+                objCmd.Parameters.Add("@fuelDate", OleDbType.Date).Value = Value
+                prv_clsFuel.fuelDate = Value
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -214,18 +220,19 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelVolume = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@fuelVolume", OleDbType.Double).Value = Value
-            prv_clsFuel.fuelVolume = CDbl(Value)
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelVolume = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@fuelVolume", OleDbType.Double).Value = Value
+                prv_clsFuel.fuelVolume = CDbl(Value)
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -241,20 +248,21 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelCost = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            ' A cost with more than four decimal places is stored with four, while the field here
-            ' keeps the full Decimal.
-            objCmd.Parameters.Add("@fuelCost", OleDbType.Currency).Value = Value
-            prv_clsFuel.fuelCost = CDec(Value)
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelCost = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                ' A cost with more than four decimal places is stored with four, while the field here
+                ' keeps the full Decimal.
+                objCmd.Parameters.Add("@fuelCost", OleDbType.Currency).Value = Value
+                prv_clsFuel.fuelCost = CDec(Value)
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -270,18 +278,19 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelOctane = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@fuelOctane", OleDbType.Integer).Value = Value
-            prv_clsFuel.fuelOctane = CInt(Value)
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelOctane = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@fuelOctane", OleDbType.Integer).Value = Value
+                prv_clsFuel.fuelOctane = CInt(Value)
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -297,18 +306,19 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelOdometer = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@fuelOdometer", OleDbType.Double).Value = Value
-            prv_clsFuel.fuelOdometer = Value
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelOdometer = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@fuelOdometer", OleDbType.Double).Value = Value
+                prv_clsFuel.fuelOdometer = Value
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -324,18 +334,19 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelTrip = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@fuelTrip", OleDbType.Double).Value = Value
-            prv_clsFuel.fuelTrip = CDbl(Value)
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelTrip = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@fuelTrip", OleDbType.Double).Value = Value
+                prv_clsFuel.fuelTrip = CDbl(Value)
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -351,18 +362,19 @@ ErrHand:
 
 
             objConn.Open()
-
-            sSQL = "UPDATE Fuel SET fuelStation = ?" &
-                " WHERE fuelID = " & prv_clsFuel.fuelID
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@fuelStation", OleDbType.VarWChar).Value = Value
-            prv_clsFuel.fuelStation = Value
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+            Try
+                sSQL = "UPDATE Fuel SET fuelStation = ?" &
+                    " WHERE fuelID = " & prv_clsFuel.fuelID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@fuelStation", OleDbType.VarWChar).Value = Value
+                prv_clsFuel.fuelStation = Value
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 

@@ -35,42 +35,43 @@ Public Class clsMaintenance
         cConn = New OleDb.OleDbConnection(sConnectString)
         cCmd = New OleDb.OleDbCommand
         cConn.Open()
+        Try
+            ' Placeholders are bound by position. The eight parameters below must follow this column
+            ' order.
+            s_SQL = "INSERT INTO Maintenance(vehID, mntDate, tskID, " & _
+                                            "mntDoneBy, mntOdometer, mntCost, " & _
+                                            "mntMisc, mntWarrantyWork)"
+            s_SQL = s_SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
+            cCmd.Parameters.AddWithValue("@vehID", ptypclsMaintenance.vehID)
+            cCmd.Parameters.Add("@mntDate", OleDb.OleDbType.Date).Value = ptypclsMaintenance.mntDate
+            cCmd.Parameters.AddWithValue("@tskID", ptypclsMaintenance.tskID)
+            ' Nothing is written to the row as an empty string, while the copy in memory keeps
+            ' Nothing.
+            cCmd.Parameters.AddWithValue("@mntDoneBy", If(ptypclsMaintenance.mntDoneBy, String.Empty))
+            ' The odometer's type is inferred from Double and the warranty flag's type from Boolean.
+            ' Only the date and the cost are typed explicitly.
+            cCmd.Parameters.AddWithValue("@mntOdometer", ptypclsMaintenance.mntOdometer)
+            cCmd.Parameters.Add("@mntCost", OleDb.OleDbType.Currency).Value = ptypclsMaintenance.mntCost
+            cCmd.Parameters.AddWithValue("@mntMisc", If(ptypclsMaintenance.mntMisc, String.Empty))
+            cCmd.Parameters.AddWithValue("@mntWarrantyWork", ptypclsMaintenance.mntWarrantyWork)
+            cCmd.CommandText = s_SQL
+            cCmd.CommandType = CommandType.Text
+            cCmd.Connection = cConn
+            n_RecordsAffected = cCmd.ExecuteNonQuery()
 
-        ' Placeholders are bound by position. The eight parameters below must follow this column
-        ' order.
-        s_SQL = "INSERT INTO Maintenance(vehID, mntDate, tskID, " & _
-                                        "mntDoneBy, mntOdometer, mntCost, " & _
-                                        "mntMisc, mntWarrantyWork)"
-        s_SQL = s_SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
-        cCmd.Parameters.AddWithValue("@vehID", ptypclsMaintenance.vehID)
-        cCmd.Parameters.Add("@mntDate", OleDb.OleDbType.Date).Value = ptypclsMaintenance.mntDate
-        cCmd.Parameters.AddWithValue("@tskID", ptypclsMaintenance.tskID)
-        ' Nothing is written to the row as an empty string, while the copy in memory keeps
-        ' Nothing.
-        cCmd.Parameters.AddWithValue("@mntDoneBy", If(ptypclsMaintenance.mntDoneBy, String.Empty))
-        ' The odometer's type is inferred from Double and the warranty flag's type from Boolean.
-        ' Only the date and the cost are typed explicitly.
-        cCmd.Parameters.AddWithValue("@mntOdometer", ptypclsMaintenance.mntOdometer)
-        cCmd.Parameters.Add("@mntCost", OleDb.OleDbType.Currency).Value = ptypclsMaintenance.mntCost
-        cCmd.Parameters.AddWithValue("@mntMisc", If(ptypclsMaintenance.mntMisc, String.Empty))
-        cCmd.Parameters.AddWithValue("@mntWarrantyWork", ptypclsMaintenance.mntWarrantyWork)
-        cCmd.CommandText = s_SQL
-        cCmd.CommandType = CommandType.Text
-        cCmd.Connection = cConn
-        n_RecordsAffected = cCmd.ExecuteNonQuery()
+            prv_clsMaintenance = ptypclsMaintenance
 
-        prv_clsMaintenance = ptypclsMaintenance
-
-        ' Same id rule as the insurance insert: the id is the one this connection's insert was
-        ' given, so a row that another copy of the program adds meanwhile is not taken for it.
-        s_SQL = "SELECT @@IDENTITY"
-        ' Clears the eight insert values before running a query that has no placeholders.
-        cCmd.Parameters.Clear()
-        cCmd.CommandText = s_SQL
-        prv_clsMaintenance.mntID = cCmd.ExecuteScalar()
-
-        cConn.Close()
-        cConn.Dispose()
+            ' Same id rule as the insurance insert: the id is the one this connection's insert was
+            ' given, so a row that another copy of the program adds meanwhile is not taken for it.
+            s_SQL = "SELECT @@IDENTITY"
+            ' Clears the eight insert values before running a query that has no placeholders.
+            cCmd.Parameters.Clear()
+            cCmd.CommandText = s_SQL
+            prv_clsMaintenance.mntID = cCmd.ExecuteScalar()
+        Finally
+            cConn.Close()
+            cConn.Dispose()
+        End Try
 
     End Sub
 
@@ -85,30 +86,31 @@ Public Class clsMaintenance
         cConn = New OleDb.OleDbConnection(sConnectString)
         cCmd = New OleDb.OleDbCommand
         cConn.Open()
+        Try
+            s_SQL = "SELECT * FROM Maintenance " & _
+                    "WHERE mntID = " & pmntID
+            cCmd.CommandText = s_SQL
+            cCmd.CommandType = CommandType.Text
+            cCmd.Connection = cConn
 
-        s_SQL = "SELECT * FROM Maintenance " & _
-                "WHERE mntID = " & pmntID
-        cCmd.CommandText = s_SQL
-        cCmd.CommandType = CommandType.Text
-        cCmd.Connection = cConn
-
-        cRdr = cCmd.ExecuteReader()
-        ' If no row has that id, the first column read throws.
-        cRdr.Read()
-        prv_clsMaintenance.mntID = cRdr.Item("mntID")
-        prv_clsMaintenance.vehID = cRdr.Item("vehID")
-        prv_clsMaintenance.mntDate = cRdr.Item("mntDate")
-        prv_clsMaintenance.tskID = cRdr.Item("tskID")
-        ' Unlike the insurance load, text columns are assigned directly. A null in mntDoneBy or
-        ' mntMisc therefore throws instead of becoming an empty string.
-        prv_clsMaintenance.mntDoneBy = cRdr.Item("mntDoneBy")
-        prv_clsMaintenance.mntOdometer = cRdr.Item("mntOdometer")
-        prv_clsMaintenance.mntCost = cRdr.Item("mntCost")
-        prv_clsMaintenance.mntMisc = cRdr.Item("mntMisc")
-        prv_clsMaintenance.mntWarrantyWork = cRdr.Item("mntWarrantyWork")
-
-        cConn.Close()
-        cConn.Dispose()
+            cRdr = cCmd.ExecuteReader()
+            ' If no row has that id, the first column read throws.
+            cRdr.Read()
+            prv_clsMaintenance.mntID = cRdr.Item("mntID")
+            prv_clsMaintenance.vehID = cRdr.Item("vehID")
+            prv_clsMaintenance.mntDate = cRdr.Item("mntDate")
+            prv_clsMaintenance.tskID = cRdr.Item("tskID")
+            ' Unlike the insurance load, text columns are assigned directly. A null in mntDoneBy or
+            ' mntMisc therefore throws instead of becoming an empty string.
+            prv_clsMaintenance.mntDoneBy = cRdr.Item("mntDoneBy")
+            prv_clsMaintenance.mntOdometer = cRdr.Item("mntOdometer")
+            prv_clsMaintenance.mntCost = cRdr.Item("mntCost")
+            prv_clsMaintenance.mntMisc = cRdr.Item("mntMisc")
+            prv_clsMaintenance.mntWarrantyWork = cRdr.Item("mntWarrantyWork")
+        Finally
+            cConn.Close()
+            cConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -138,6 +140,7 @@ Public Class clsMaintenance
 
         Return True
 Delete_Err:
+        cConn.Dispose()
         Return False
     End Function
 
@@ -166,22 +169,23 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                ' Only the new value is a parameter. mntID, an Integer, is joined into the statement
+                ' text.
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "vehID = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                cCmd.Parameters.AddWithValue("@vehID", Value)
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            ' Only the new value is a parameter. mntID, an Integer, is joined into the statement
-            ' text.
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "vehID = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            cCmd.Parameters.AddWithValue("@vehID", Value)
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsMaintenance.vehID = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.vehID = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -199,22 +203,23 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "mntDate = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                ' Date is typed explicitly, as in the insert.
+                cCmd.Parameters.Add("@mntDate", OleDb.OleDbType.Date).Value = Value
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "mntDate = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            ' Date is typed explicitly, as in the insert.
-            cCmd.Parameters.Add("@mntDate", OleDb.OleDbType.Date).Value = Value
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsMaintenance.mntDate = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.mntDate = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -232,21 +237,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "tskID = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                cCmd.Parameters.AddWithValue("@tskID", Value)
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "tskID = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            cCmd.Parameters.AddWithValue("@tskID", Value)
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsMaintenance.tskID = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.tskID = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -264,21 +270,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "mntDoneBy = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                cCmd.Parameters.AddWithValue("@mntDoneBy", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "mntDoneBy = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            cCmd.Parameters.AddWithValue("@mntDoneBy", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsMaintenance.mntDoneBy = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.mntDoneBy = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -296,21 +303,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "mntOdometer = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                cCmd.Parameters.AddWithValue("@mntOdometer", Value)
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "mntOdometer = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            cCmd.Parameters.AddWithValue("@mntOdometer", Value)
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsMaintenance.mntOdometer = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.mntOdometer = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -328,22 +336,23 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "mntCost = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                ' Bound as Currency, as in the insert.
+                cCmd.Parameters.Add("@mntCost", OleDb.OleDbType.Currency).Value = Value
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "mntCost = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            ' Bound as Currency, as in the insert.
-            cCmd.Parameters.Add("@mntCost", OleDb.OleDbType.Currency).Value = Value
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsMaintenance.mntCost = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.mntCost = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -361,21 +370,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "mntMisc = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                cCmd.Parameters.AddWithValue("@mntMisc", If(Value, String.Empty))
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "mntMisc = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            cCmd.Parameters.AddWithValue("@mntMisc", If(Value, String.Empty))
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
 
-
-            prv_clsMaintenance.mntMisc = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.mntMisc = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -393,21 +403,22 @@ Delete_Err:
             cConn = New OleDb.OleDbConnection(sConnectString)
             cCmd = New OleDb.OleDbCommand
             cConn.Open()
+            Try
+                s_SQL = "UPDATE Maintenance SET " & _
+                        "mntWarrantyWork = ?" & _
+                        " WHERE mntID = " & prv_clsMaintenance.mntID
+                ' The Boolean is bound with a type inferred from the value.
+                cCmd.Parameters.AddWithValue("@mntWarrantyWork", Value)
+                cCmd.CommandText = s_SQL
+                cCmd.CommandType = CommandType.Text
+                cCmd.Connection = cConn
 
-            s_SQL = "UPDATE Maintenance SET " & _
-                    "mntWarrantyWork = ?" & _
-                    " WHERE mntID = " & prv_clsMaintenance.mntID
-            ' The Boolean is bound with a type inferred from the value.
-            cCmd.Parameters.AddWithValue("@mntWarrantyWork", Value)
-            cCmd.CommandText = s_SQL
-            cCmd.CommandType = CommandType.Text
-            cCmd.Connection = cConn
-
-            prv_clsMaintenance.mntWarrantyWork = Value
-            n_RecordsAffected = cCmd.ExecuteNonQuery()
-
-            cConn.Close()
-            cConn.Dispose()
+                prv_clsMaintenance.mntWarrantyWork = Value
+                n_RecordsAffected = cCmd.ExecuteNonQuery()
+            Finally
+                cConn.Close()
+                cConn.Dispose()
+            End Try
         End Set
     End Property
 

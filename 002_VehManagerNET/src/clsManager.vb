@@ -35,38 +35,38 @@ Public Class clsManager
         Dim iRowsAffected As Int16
 
         OleDbConn.Open()
+        Try
+            sSQL = "INSERT INTO Manager(vehID, tskID, mgrIntervalDist, mgrIntervalTime, mgrTimeType)"
+            sSQL = sSQL & " VALUES ("
+            ' Numeric and text values alike go through FixQuotes, so that one routine formats every
+            ' literal in the statement.
+            sSQL = sSQL & FixQuotes(ptypclsManager.vehID) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsManager.tskID) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsManager.mgrIntervalDist) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsManager.mgrIntervalTime) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsManager.mgrTimeType) & ")"
 
+            OleDbCmd.CommandText = sSQL
+            OleDbCmd.CommandType = CommandType.Text
+            OleDbCmd.Connection = OleDbConn
 
-        sSQL = "INSERT INTO Manager(vehID, tskID, mgrIntervalDist, mgrIntervalTime, mgrTimeType)"
-        sSQL = sSQL & " VALUES ("
-        ' Numeric and text values alike go through FixQuotes, so that one routine formats every
-        ' literal in the statement.
-        sSQL = sSQL & FixQuotes(ptypclsManager.vehID) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsManager.tskID) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsManager.mgrIntervalDist) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsManager.mgrIntervalTime) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsManager.mgrTimeType) & ")"
+            iRowsAffected = OleDbCmd.ExecuteNonQuery()
 
-        OleDbCmd.CommandText = sSQL
-        OleDbCmd.CommandType = CommandType.Text
-        OleDbCmd.Connection = OleDbConn
+            ' Copies all fields from the caller's structure; only mgrID is replaced below.
+            prv_clsManager = ptypclsManager
 
-        iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            ' The new key is the one this connection's insert was given, so a row that another copy of
+            ' the program adds meanwhile is not taken for it.
+            sSQL = "SELECT @@IDENTITY"
 
-        ' Copies all fields from the caller's structure; only mgrID is replaced below.
-        prv_clsManager = ptypclsManager
+            OleDbCmd.CommandText = sSQL
 
-        ' The new key is the one this connection's insert was given, so a row that another copy of
-        ' the program adds meanwhile is not taken for it.
-        sSQL = "SELECT @@IDENTITY"
+            prv_clsManager.mgrID = OleDbCmd.ExecuteScalar
+        Finally
+            OleDbConn.Close()
 
-        OleDbCmd.CommandText = sSQL
-
-        prv_clsManager.mgrID = OleDbCmd.ExecuteScalar
-
-        OleDbConn.Close()
-
-        OleDbConn.Dispose()
+            OleDbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -82,34 +82,35 @@ Public Class clsManager
         Dim iRowsAffected As Int16
 
         OleDbConn.Open()
+        Try
+            sSQL = "SELECT * FROM Manager WHERE mgrID = " & pmgrID
 
-        sSQL = "SELECT * FROM Manager WHERE mgrID = " & pmgrID
+            OleDbCmd.CommandText = sSQL
+            OleDbCmd.CommandType = CommandType.Text
+            OleDbCmd.Connection = OleDbConn
 
-        OleDbCmd.CommandText = sSQL
-        OleDbCmd.CommandType = CommandType.Text
-        OleDbCmd.Connection = OleDbConn
+            OleDbDr = OleDbCmd.ExecuteReader()
+            ' If no row has this key, Read returns False and the field reads below throw.
+            OleDbDr.Read()
 
-        OleDbDr = OleDbCmd.ExecuteReader()
-        ' If no row has this key, Read returns False and the field reads below throw.
-        OleDbDr.Read()
+            ' Unlike clsTask, these reads do not use ToString. A DBNull in any column throws when it
+            ' is assigned to an Integer, Double or String field.
+            prv_clsManager.mgrID = OleDbDr("mgrID")
 
-        ' Unlike clsTask, these reads do not use ToString. A DBNull in any column throws when it
-        ' is assigned to an Integer, Double or String field.
-        prv_clsManager.mgrID = OleDbDr("mgrID")
+            prv_clsManager.vehID = OleDbDr("vehID")
 
-        prv_clsManager.vehID = OleDbDr("vehID")
+            prv_clsManager.tskID = OleDbDr("tskID")
 
-        prv_clsManager.tskID = OleDbDr("tskID")
+            prv_clsManager.mgrIntervalDist = OleDbDr("mgrIntervalDist")
 
-        prv_clsManager.mgrIntervalDist = OleDbDr("mgrIntervalDist")
+            prv_clsManager.mgrIntervalTime = OleDbDr("mgrIntervalTime")
 
-        prv_clsManager.mgrIntervalTime = OleDbDr("mgrIntervalTime")
+            prv_clsManager.mgrTimeType = OleDbDr("mgrTimeType")
+        Finally
+            OleDbConn.Close()
 
-        prv_clsManager.mgrTimeType = OleDbDr("mgrTimeType")
-
-        OleDbConn.Close()
-
-        OleDbConn.Dispose()
+            OleDbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -142,6 +143,7 @@ Public Class clsManager
         Return True
 
 Err_Handler:
+        OleDbConn.Dispose()
 
     End Function
 
@@ -168,20 +170,21 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                ' Each setter updates the cached field before running its command. A failed update
+                ' therefore leaves the object out of step with the row.
+                OleDbCmd.CommandText = "UPDATE Manager SET vehID = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            ' Each setter updates the cached field before running its command. A failed update
-            ' therefore leaves the object out of step with the row.
-            OleDbCmd.CommandText = "UPDATE Manager SET vehID = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsManager.vehID = value
 
-            prv_clsManager.vehID = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -202,18 +205,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Manager SET tskID = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Manager SET tskID = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsManager.tskID = value
 
-            prv_clsManager.tskID = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -234,18 +238,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Manager SET mgrIntervalDist = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Manager SET mgrIntervalDist = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsManager.mgrIntervalDist = value
 
-            prv_clsManager.mgrIntervalDist = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -266,18 +271,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Manager SET mgrIntervalTime = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Manager SET mgrIntervalTime = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsManager.mgrIntervalTime = value
 
-            prv_clsManager.mgrIntervalTime = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -298,18 +304,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Manager SET mgrTimeType = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Manager SET mgrTimeType = " & FixQuotes(value) & " WHERE mgrID = " & prv_clsManager.mgrID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsManager.mgrTimeType = value
 
-            prv_clsManager.mgrTimeType = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 

@@ -30,33 +30,34 @@ Public Class clsTask
         Dim iRowsAffected As Int16
 
         OleDbConn.Open()
+        Try
+            ' The caller's tskID is not inserted; the key is read back from the table below.
+            sSQL = "INSERT INTO Task(tskName, tskDesc)"
+            sSQL = sSQL & " VALUES ("
+            sSQL = sSQL & FixQuotes(ptypclsTask.tskName) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsTask.tskDesc) & ")"
 
-        ' The caller's tskID is not inserted; the key is read back from the table below.
-        sSQL = "INSERT INTO Task(tskName, tskDesc)"
-        sSQL = sSQL & " VALUES ("
-        sSQL = sSQL & FixQuotes(ptypclsTask.tskName) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsTask.tskDesc) & ")"
+            OleDbCmd.CommandText = sSQL
+            OleDbCmd.CommandType = CommandType.Text
+            OleDbCmd.Connection = OleDbConn
 
-        OleDbCmd.CommandText = sSQL
-        OleDbCmd.CommandType = CommandType.Text
-        OleDbCmd.Connection = OleDbConn
+            iRowsAffected = OleDbCmd.ExecuteNonQuery()
 
-        iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            ' The structure is a value type, so this copies its fields; only tskID is replaced below.
+            prv_clsTask = ptypclsTask
 
-        ' The structure is a value type, so this copies its fields; only tskID is replaced below.
-        prv_clsTask = ptypclsTask
+            ' The new key is the one this connection's insert was given, so a row that another copy of
+            ' the program adds meanwhile is not taken for it.
+            sSQL = "SELECT @@IDENTITY"
 
-        ' The new key is the one this connection's insert was given, so a row that another copy of
-        ' the program adds meanwhile is not taken for it.
-        sSQL = "SELECT @@IDENTITY"
+            OleDbCmd.CommandText = sSQL
 
-        OleDbCmd.CommandText = sSQL
+            prv_clsTask.tskID = OleDbCmd.ExecuteScalar
+        Finally
+            OleDbConn.Close()
 
-        prv_clsTask.tskID = OleDbCmd.ExecuteScalar
-
-        OleDbConn.Close()
-
-        OleDbConn.Dispose()
+            OleDbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -72,25 +73,26 @@ Public Class clsTask
         Dim iRowsAffected As Int16
 
         OleDbConn.Open()
+        Try
+            sSQL = "SELECT * FROM Task WHERE tskID = " & ptskID
 
-        sSQL = "SELECT * FROM Task WHERE tskID = " & ptskID
+            OleDbCmd.CommandText = sSQL
+            OleDbCmd.CommandType = CommandType.Text
+            OleDbCmd.Connection = OleDbConn
 
-        OleDbCmd.CommandText = sSQL
-        OleDbCmd.CommandType = CommandType.Text
-        OleDbCmd.Connection = OleDbConn
+            OleDbDr = OleDbCmd.ExecuteReader()
+            ' If no row has this key, Read returns False and the field reads below throw.
+            OleDbDr.Read()
 
-        OleDbDr = OleDbCmd.ExecuteReader()
-        ' If no row has this key, Read returns False and the field reads below throw.
-        OleDbDr.Read()
+            prv_clsTask.tskID = OleDbDr("tskID")
+            ' ToString turns a DBNull name or description into an empty string.
+            prv_clsTask.tskName = OleDbDr("tskName").ToString
+            prv_clsTask.tskDesc = OleDbDr("tskDesc").ToString
+        Finally
+            OleDbConn.Close()
 
-        prv_clsTask.tskID = OleDbDr("tskID")
-        ' ToString turns a DBNull name or description into an empty string.
-        prv_clsTask.tskName = OleDbDr("tskName").ToString
-        prv_clsTask.tskDesc = OleDbDr("tskDesc").ToString
-
-        OleDbConn.Close()
-
-        OleDbConn.Dispose()
+            OleDbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -124,6 +126,7 @@ Public Class clsTask
         Return True
 
 Err_Handler:
+        OleDbConn.Dispose()
 
     End Function
 
@@ -150,20 +153,21 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                ' The cached name is set before the command runs, so a failed update leaves the object
+                ' holding a value the row does not have.
+                OleDbCmd.CommandText = "UPDATE Task SET tskName = " & FixQuotes(value) & " WHERE tskID = " & prv_clsTask.tskID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            ' The cached name is set before the command runs, so a failed update leaves the object
-            ' holding a value the row does not have.
-            OleDbCmd.CommandText = "UPDATE Task SET tskName = " & FixQuotes(value) & " WHERE tskID = " & prv_clsTask.tskID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsTask.tskName = value
 
-            prv_clsTask.tskName = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -184,18 +188,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Task SET tskDesc = " & FixQuotes(value) & " WHERE tskID = " & prv_clsTask.tskID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Task SET tskDesc = " & FixQuotes(value) & " WHERE tskID = " & prv_clsTask.tskID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsTask.tskDesc = value
 
-            prv_clsTask.tskDesc = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 

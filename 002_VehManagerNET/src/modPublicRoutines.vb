@@ -78,15 +78,16 @@ Module modPublicRoutines
 		dbConnect = New OleDb.OleDbConnection(sConnectString)
 		dbCommand = New OleDb.OleDbCommand
 		dbConnect.Open()
-		
-		dbCommand.CommandText = "SELECT tskName FROM Task WHERE tskID = " & pTaskID
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		GetTaskName = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = "SELECT tskName FROM Task WHERE tskID = " & pTaskID
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			GetTaskName = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Function
 	
@@ -98,15 +99,16 @@ Module modPublicRoutines
 		dbConnect = New OleDb.OleDbConnection(sConnectString)
 		dbCommand = New OleDb.OleDbCommand
 		dbConnect.Open()
-		
-		dbCommand.CommandText = "SELECT tskDesc FROM Task WHERE tskID = " & pTaskID
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		GetTaskDesc = Convert.ToString(dbCommand.ExecuteScalar)
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = "SELECT tskDesc FROM Task WHERE tskID = " & pTaskID
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			GetTaskDesc = Convert.ToString(dbCommand.ExecuteScalar)
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Function
 	
@@ -176,14 +178,16 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandText = "SELECT Count(*) FROM Manager WHERE tskID = " & pTskID & " AND vehID = " & pVehID
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		lResult = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = "SELECT Count(*) FROM Manager WHERE tskID = " & pTskID & " AND vehID = " & pVehID
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			lResult = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 		If lResult > 0 Then
 			UsingManager = True
@@ -251,54 +255,56 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		If pMnt = True Then
-			sSQL = sSQL & " UPDATE Maintenance"
-			sSQL = sSQL & " SET mntOdometer = mntOdometer * 1.609344"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pFuel = True Then
-			sSQL = " UPDATE Fuel"
-			sSQL = sSQL & " SET fuelOdometer = fuelOdometer * 1.609344,"
-			sSQL = sSQL & " fuelTrip = fuelTrip * 1.609344"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pWarr = True Then
-			sSQL = " UPDATE Warranty"
-			sSQL = sSQL & " SET warrBumpDist = warrBumpDist * 1.609344,"
-			sSQL = sSQL & " warrDriveDist = warrDriveDist * 1.609344,"
-			sSQL = sSQL & " warrEmisDist = warrEmisDist * 1.609344"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pMgr = True Then
-			sSQL = " UPDATE Manager"
-			sSQL = sSQL & " SET mgrIntervalDist = mgrIntervalDist * 1.609344"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pVeh = True Then
-			sSQL = " UPDATE Vehicle"
-			sSQL = sSQL & " SET vehOdometerStart = vehOdometerStart * 1.609344"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			If pMnt = True Then
+				sSQL = sSQL & " UPDATE Maintenance"
+				sSQL = sSQL & " SET mntOdometer = mntOdometer * 1.609344"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pFuel = True Then
+				sSQL = " UPDATE Fuel"
+				sSQL = sSQL & " SET fuelOdometer = fuelOdometer * 1.609344,"
+				sSQL = sSQL & " fuelTrip = fuelTrip * 1.609344"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pWarr = True Then
+				sSQL = " UPDATE Warranty"
+				sSQL = sSQL & " SET warrBumpDist = warrBumpDist * 1.609344,"
+				sSQL = sSQL & " warrDriveDist = warrDriveDist * 1.609344,"
+				sSQL = sSQL & " warrEmisDist = warrEmisDist * 1.609344"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pMgr = True Then
+				sSQL = " UPDATE Manager"
+				sSQL = sSQL & " SET mgrIntervalDist = mgrIntervalDist * 1.609344"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pVeh = True Then
+				sSQL = " UPDATE Vehicle"
+				sSQL = sSQL & " SET vehOdometerStart = vehOdometerStart * 1.609344"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Sub
 	
@@ -318,54 +324,56 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		If pMnt = True Then
-			sSQL = sSQL & " UPDATE Maintenance"
-			sSQL = sSQL & " SET mntOdometer = mntOdometer * 0.62137119"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pFuel = True Then
-			sSQL = " UPDATE Fuel"
-			sSQL = sSQL & " SET fuelOdometer = fuelOdometer * 0.62137119,"
-			sSQL = sSQL & " fuelTrip = fuelTrip * 0.62137119"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pWarr = True Then
-			sSQL = " UPDATE Warranty"
-			sSQL = sSQL & " SET warrBumpDist = warrBumpDist * 0.62137119,"
-			sSQL = sSQL & " warrDriveDist = warrDriveDist * 0.62137119,"
-			sSQL = sSQL & " warrEmisDist = warrEmisDist * 0.62137119"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pMgr = True Then
-			sSQL = " UPDATE Manager"
-			sSQL = sSQL & " SET mgrIntervalDist = mgrIntervalDist * 0.62137119"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		If pVeh = True Then
-			sSQL = " UPDATE Vehicle"
-			sSQL = sSQL & " SET vehOdometerStart = vehOdometerStart * 0.62137119"
-			sSQL = sSQL & " WHERE vehID = " & pVehID
-			dbCommand.CommandText = sSQL
-			lResult = dbCommand.ExecuteScalar
-		End If
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			If pMnt = True Then
+				sSQL = sSQL & " UPDATE Maintenance"
+				sSQL = sSQL & " SET mntOdometer = mntOdometer * 0.62137119"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pFuel = True Then
+				sSQL = " UPDATE Fuel"
+				sSQL = sSQL & " SET fuelOdometer = fuelOdometer * 0.62137119,"
+				sSQL = sSQL & " fuelTrip = fuelTrip * 0.62137119"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pWarr = True Then
+				sSQL = " UPDATE Warranty"
+				sSQL = sSQL & " SET warrBumpDist = warrBumpDist * 0.62137119,"
+				sSQL = sSQL & " warrDriveDist = warrDriveDist * 0.62137119,"
+				sSQL = sSQL & " warrEmisDist = warrEmisDist * 0.62137119"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pMgr = True Then
+				sSQL = " UPDATE Manager"
+				sSQL = sSQL & " SET mgrIntervalDist = mgrIntervalDist * 0.62137119"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+			
+			If pVeh = True Then
+				sSQL = " UPDATE Vehicle"
+				sSQL = sSQL & " SET vehOdometerStart = vehOdometerStart * 0.62137119"
+				sSQL = sSQL & " WHERE vehID = " & pVehID
+				dbCommand.CommandText = sSQL
+				lResult = dbCommand.ExecuteScalar
+			End If
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Sub
 	
@@ -384,17 +392,19 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		sSQL = " UPDATE Fuel"
-		sSQL = sSQL & " SET fuelVolume = fuelVolume * 0.263852242744063324538258575197"
-		sSQL = sSQL & " WHERE vehID = " & pVehID
-		dbCommand.CommandText = sSQL
-		lResult = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			sSQL = " UPDATE Fuel"
+			sSQL = sSQL & " SET fuelVolume = fuelVolume * 0.263852242744063324538258575197"
+			sSQL = sSQL & " WHERE vehID = " & pVehID
+			dbCommand.CommandText = sSQL
+			lResult = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Sub
 	
@@ -409,17 +419,19 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		sSQL = " UPDATE Fuel"
-		sSQL = sSQL & " SET fuelVolume = fuelVolume * 3.79"
-		sSQL = sSQL & " WHERE vehID = " & pVehID
-		dbCommand.CommandText = sSQL
-		lResult = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			sSQL = " UPDATE Fuel"
+			sSQL = sSQL & " SET fuelVolume = fuelVolume * 3.79"
+			sSQL = sSQL & " WHERE vehID = " & pVehID
+			dbCommand.CommandText = sSQL
+			lResult = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Sub
 	
@@ -441,15 +453,17 @@ Module modPublicRoutines
 		If pVehID <> -1 Then sSQL = sSQL & " AND vehID <> " & pVehID
 		
 		dbConnect.Open()
-		dbCommand.CommandText = sSQL
-		dbCommand.Parameters.AddWithValue("@vehCommon", If(pVehCommon, ""))
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		iResult = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = sSQL
+			dbCommand.Parameters.AddWithValue("@vehCommon", If(pVehCommon, ""))
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			iResult = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 		If iResult > 0 Then
 			VehicleNameExists = True
@@ -473,15 +487,17 @@ Module modPublicRoutines
 		If pTskID <> -1 Then sSQL = sSQL & " AND tskID <> " & pTskID
 		
 		dbConnect.Open()
-		dbCommand.CommandText = sSQL
-		dbCommand.Parameters.AddWithValue("@tskName", If(pTskName, ""))
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		iResult = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = sSQL
+			dbCommand.Parameters.AddWithValue("@tskName", If(pTskName, ""))
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			iResult = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 		If iResult > 0 Then
 			TaskExists = True
@@ -504,14 +520,16 @@ Module modPublicRoutines
 		sSQL = "SELECT Count(*) FROM Vehicle WHERE vehID = " & pVehID
 		
 		dbConnect.Open()
-		dbCommand.CommandText = sSQL
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		iResult = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = sSQL
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			iResult = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 		If iResult > 0 Then
 			VehIDExists = True
@@ -534,15 +552,17 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandText = "SELECT vehID FROM Vehicle WHERE vehCommon = ?"
-		dbCommand.Parameters.AddWithValue("@vehCommon", If(pVehCommon, ""))
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		GetVehID = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = "SELECT vehID FROM Vehicle WHERE vehCommon = ?"
+			dbCommand.Parameters.AddWithValue("@vehCommon", If(pVehCommon, ""))
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			GetVehID = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Function
 	
@@ -555,14 +575,16 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandText = "SELECT Count(*) FROM Vehicle"
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		GetVehCount = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = "SELECT Count(*) FROM Vehicle"
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			GetVehCount = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Function
 	
@@ -575,14 +597,16 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		dbCommand.CommandText = "SELECT MAX(vehID) FROM Vehicle"
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		GetRandomVehID = dbCommand.ExecuteScalar
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			dbCommand.CommandText = "SELECT MAX(vehID) FROM Vehicle"
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			GetRandomVehID = dbCommand.ExecuteScalar
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Function
 	
@@ -595,16 +619,18 @@ Module modPublicRoutines
 		dbCommand = New OleDb.OleDbCommand
 		
 		dbConnect.Open()
-		' CLng rounds half to even, so "12.5" queries ID 12. Non-numeric text raises an error
-		' before the query runs.
-		dbCommand.CommandText = "SELECT vehCommon FROM Vehicle WHERE vehID = " & CLng(pVehID)
-		dbCommand.CommandType = CommandType.Text
-		dbCommand.Connection = dbConnect
-		
-		GetVehCommon = CStr(dbCommand.ExecuteScalar)
-		
-		dbConnect.Close()
-		dbConnect.Dispose()
+		Try
+			' CLng rounds half to even, so "12.5" queries ID 12. Non-numeric text raises an error
+			' before the query runs.
+			dbCommand.CommandText = "SELECT vehCommon FROM Vehicle WHERE vehID = " & CLng(pVehID)
+			dbCommand.CommandType = CommandType.Text
+			dbCommand.Connection = dbConnect
+			
+			GetVehCommon = CStr(dbCommand.ExecuteScalar)
+		Finally
+			dbConnect.Close()
+			dbConnect.Dispose()
+		End Try
 		
 	End Function
 	
