@@ -1,7 +1,7 @@
 Imports VehManager.NET
 
 ' Jobs that gave wrong results before issue 15: Open-list sorting, unit conversion and the
-' statistics after a fuel delete.
+' statistics after a fuel delete; list sorting after it.
 Public Class SlipTests
     Private Function AddVehicle(ByVal sCommon As String, ByVal dOdo As Double, ByVal dtDate As Date, ByVal sDealer As String) As Integer
         Dim t As clsVehicle.typclsVehicle
@@ -31,6 +31,15 @@ Public Class SlipTests
             Run(f, "lstVehicles_ColumnClick", lst, New ColumnClickEventArgs(nCol))
             Assert.Equal("Small|" & nCol, lst.Items(0).Text & "|" & nCol)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub SorterOrdersFractionsAndTakesTwoBlanksAsEqual()
+        Dim s As New SorterClass(0)
+        s.sColType = "System.Single"
+        Assert.Equal(-1, s.Compare(New ListViewItem("2.5"), New ListViewItem("10")))
+        Assert.Equal(1, s.Compare(New ListViewItem("10"), New ListViewItem("2.5")))
+        Assert.Equal(0, s.Compare(New ListViewItem(""), New ListViewItem("")))
     End Sub
 
     <Fact>

@@ -24,8 +24,10 @@ Public Class SorterClass
         ' statement.
         On Error Resume Next
         ' Blanks are checked before the type, so they are never parsed and sort first in ascending
-        ' order. Two blanks still rank x before y rather than equal.
-        If o1.SubItems.Item(_colNum).Text = "" Then
+        ' order. Two blanks rank equal.
+        If o1.SubItems.Item(_colNum).Text = "" And o2.SubItems.Item(_colNum).Text = "" Then
+            Return 0
+        ElseIf o1.SubItems.Item(_colNum).Text = "" Then
             Return GetOrder("<")
         ElseIf o2.SubItems.Item(_colNum).Text = "" Then
             Return GetOrder(">")
@@ -36,8 +38,11 @@ Public Class SorterClass
             nTemp = Date.Compare(CDate(o1.SubItems.Item(_colNum).Text.ToString), CDate(o2.SubItems.Item(_colNum).Text.ToString))
             Return GetReturn(nTemp)
         ElseIf sColType = "System.Decimal" Then
-            ' Non-numeric text ranks after numeric text before the direction is applied.
-            If Not IsNumeric(o1.SubItems.Item(_colNum).Text) Then
+            ' Non-numeric text ranks after numeric text before the direction is applied; two
+            ' non-numeric texts rank equal.
+            If Not IsNumeric(o1.SubItems.Item(_colNum).Text) And Not IsNumeric(o2.SubItems.Item(_colNum).Text) Then
+                nTemp = 0
+            ElseIf Not IsNumeric(o1.SubItems.Item(_colNum).Text) Then
                 nTemp = 1
             ElseIf Not IsNumeric(o2.SubItems.Item(_colNum).Text) Then
                 nTemp = -1
@@ -51,15 +56,16 @@ Public Class SorterClass
                sColType = "System.Int64" Or _
                sColType = "System.Byte" Or _
                sColType = "System.Single" Then
-            If Not IsNumeric(o1.SubItems.Item(_colNum).Text) Then
+            If Not IsNumeric(o1.SubItems.Item(_colNum).Text) And Not IsNumeric(o2.SubItems.Item(_colNum).Text) Then
+                nTemp = 0
+            ElseIf Not IsNumeric(o1.SubItems.Item(_colNum).Text) Then
                 nTemp = 1
             ElseIf Not IsNumeric(o2.SubItems.Item(_colNum).Text) Then
                 nTemp = -1
             Else
-                ' Only the sign of the difference is used. For example, "7" and "12" give -5,
-                ' which returns -1 in ascending order.
-                nTemp = Integer.Parse(o1.SubItems.Item(_colNum).Text) - _
-                Integer.Parse(o2.SubItems.Item(_colNum).Text)
+                ' Parsed as Decimal, so fractions and values past the Integer range compare too.
+                nTemp = Decimal.Compare(Decimal.Parse(o1.SubItems.Item(_colNum).Text), _
+                Decimal.Parse(o2.SubItems.Item(_colNum).Text))
             End If
             Return GetReturn(nTemp)
         ElseIf sColType = "System.Currency" Then
