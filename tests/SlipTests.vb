@@ -1,7 +1,7 @@
 Imports VehManager.NET
 
 ' Jobs that gave wrong results before issue 15: Open-list sorting, unit conversion and the
-' statistics after a fuel delete; list sorting after it.
+' statistics after a fuel delete; list sorting and fuel entry after it.
 Public Class SlipTests
     Private Function AddVehicle(ByVal sCommon As String, ByVal dOdo As Double, ByVal dtDate As Date, ByVal sDealer As String) As Integer
         Dim t As clsVehicle.typclsVehicle
@@ -74,5 +74,16 @@ Public Class SlipTests
         Ctl(fv, "lstFuel").Items(0).Selected = True
         Answering(Sub() Run(fv, "DeleteFuelLogic"), DialogResult.OK)
         Assert.Equal("1", Ctl(fv, "lblFuelFillups").Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewFuelLeavesAPartlyTypedTripAlone()
+        TestDb.FreshDatabase()
+        Dim nID As Integer = AddVehicle("Car", 100, Today, "")
+        AddFuel(nID, 200)
+        Dim f As New frmFuel(nID)
+        Ctl(f, "txtFuelTrip").Text = "."
+        Ctl(f, "txtFuelOdometer").Text = "500"
+        Assert.Equal(".", Ctl(f, "txtFuelTrip").Text)
     End Sub
 End Class

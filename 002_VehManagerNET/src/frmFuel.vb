@@ -310,8 +310,9 @@ Public Class frmFuel
         If Not bLoading Then bChanges = True
         ' For new entries only, this suggests the trip as the odometer minus the vehicle's
         ' LastFillOdometer. The trip is overwritten only when it is empty or smaller than that
-        ' distance, and a zero or negative distance leaves it alone. Example: odometer 12500 and
-        ' last fill 12180 give a trip of "320", because "#.##" drops zero decimals.
+        ' distance, and a zero or negative distance or a non-numeric trip leaves it alone.
+        ' Example: odometer 12500 and last fill 12180 give a trip of "320", because "#.##" drops
+        ' zero decimals.
         If currentFuelID = -1 And txtFuelOdometer.Text <> "" And IsNumeric(txtFuelOdometer.Text) = b Then
             'Get last vehicle odo
             Dim cVeh As New clsVehicle(CType(currentVehID, Short))
@@ -320,7 +321,7 @@ Public Class frmFuel
             If odo < 0 Then Exit Sub
             If odo > 0 And txtFuelTrip.Text = "" Then
                 txtFuelTrip.Text = Format(odo, "#.##")
-            ElseIf odo > 0 AndAlso odo > CDbl(txtFuelTrip.Text) Then
+            ElseIf odo > 0 AndAlso IsNumeric(txtFuelTrip.Text) AndAlso odo > CDbl(txtFuelTrip.Text) Then
                 txtFuelTrip.Text = Format(odo, "#.##")
             End If
 
