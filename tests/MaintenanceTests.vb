@@ -64,6 +64,21 @@ Public Class MaintenanceTests
     End Sub
 
     <Fact>
+    Public Sub FailedSaveStillAsksToSaveOnClose()
+        TestDb.FreshDatabase()
+        Dim nVeh As Integer = NewVehicle("Red Car")
+        Dim f As frmMaintenance = Fill(New frmMaintenance(nVeh), "Oil Change", "12345")
+        Click(f, "SAVE")
+        For Each fm As frmMaintenance In {Fill(New frmMaintenance(nVeh), "Oil Change", "1"), New frmMaintenance(New clsMaintenance(CShort(f.MntID)))}
+            fm.Show()
+            Ctl(fm, "txtMntCost").Text = FormatCurrency(1.0E+30)
+            Click(fm, "SAVE")
+            Answering(Sub() fm.Close(), DialogResult.No)
+            Assert.Contains("Save changes?", String.Join("|", Seen))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub MissingTaskAndOdometerAreFlaggedAndNothingSaved()
         TestDb.FreshDatabase()
         Dim f As frmMaintenance = Fill(New frmMaintenance(NewVehicle("Red Car")), "", "")

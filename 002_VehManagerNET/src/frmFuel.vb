@@ -93,9 +93,9 @@ Public Class frmFuel
     End Sub
 
     ''' <summary>
-    ''' Writes the boxes back into the existing currentFuel. If validation fails it returns with
-    ''' bChanges still set. If the Try throws, it clears bChanges but leaves bSaveError True, which
-    ''' callers read to keep the form open.
+    ''' Writes the boxes back into the existing currentFuel. If validation fails or the Try throws,
+    ''' it returns with bChanges still set and bSaveError True, which callers read to keep the form
+    ''' open.
     ''' </summary>
     Private Sub SaveLogic()
         'If validation fails, exit
@@ -116,7 +116,7 @@ Public Class frmFuel
             MsgBox(CStr(Err.Number) & ": " & Err.Description, 16)
             bSaveError = True
         End Try
-        bChanges = False
+        If Not bSaveError Then bChanges = False
     End Sub
 
     ''' <summary>
@@ -151,7 +151,7 @@ Public Class frmFuel
             bSaveError = True
         End Try
 
-        bChanges = False
+        If Not bSaveError Then bChanges = False
 
     End Sub
 

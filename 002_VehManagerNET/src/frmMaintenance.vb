@@ -109,7 +109,7 @@ Public Class frmMaintenance
       bSaveError = True
     End Try
 
-    bChanges = False
+    If bSaveError = False Then bChanges = False
   End Sub
 
   Private Sub SaveNewLogic()
@@ -167,7 +167,7 @@ Public Class frmMaintenance
       End If
     End If
 
-    bChanges = False
+    If bSaveError = False Then bChanges = False
   End Sub
 
   ''' <summary>
