@@ -57,12 +57,19 @@ Public Class frmEvent
         Else
             ErrorProvider1.SetError(cboVehicle, "")
         End If
-        ' The number of weeks is only required when Every is selected.
-        If rdoWeekly.Checked = True And txtWeeks.Text = "" Then
+        ' A number of weeks above zero is only required when Every is selected.
+        If rdoWeekly.Checked = True And Val(txtWeeks.Text) <= 0 Then
             strMsg = strMsg & vbCrLf & " Number of weeks is required."
             ErrorProvider1.SetError(lblWeeks, "Number of weeks is required")
         Else
             ErrorProvider1.SetError(lblWeeks, "")
+        End If
+        ' The reminder is stored in minutes as a Short, so it can be at most 32767 minutes.
+        If Val(txtRemindDays.Text) * 1440 + Val(txtRemindHours.Text) * 60 + Val(txtRemindMinutes.Text) > Short.MaxValue Then
+            strMsg = strMsg & vbCrLf & " Reminder can be at most 22 days, 18 hours and 7 minutes."
+            ErrorProvider1.SetError(txtRemindDays, "Reminder can be at most 22 days, 18 hours and 7 minutes")
+        Else
+            ErrorProvider1.SetError(txtRemindDays, "")
         End If
         If strMsg <> "" Then
             MsgBox(strMsg, MsgBoxStyle.Exclamation)
@@ -216,10 +223,10 @@ Public Class frmEvent
             Loop
         ElseIf rdoWeekly.Checked = True Then
             Dim dtFinal As DateTime
-            ' The limit is midnight after the end date. Together with <= below, an occurrence on
-            ' the end date itself is included whatever its time.
+            ' The limit is midnight after the end date. Together with < below, an occurrence on
+            ' the end date itself is included whatever its time, and none at that midnight.
             dtFinal = DateSerial(dtEndDate.Value.Year, dtEndDate.Value.Month, dtEndDate.Value.Day + 1)
-            Do While dtFirstOne <= dtFinal
+            Do While dtFirstOne < dtFinal
                 InsertNew(dtFirstOne)
                 ' The step is 7 days times the number of weeks, so 2 weeks moves forward 14 days.
                 dtFirstOne = dtFirstOne.AddDays(7 * CDbl(txtWeeks.Text))
