@@ -117,7 +117,8 @@ Public Class frmManager
                         txtMgrIntervalTime.Text = 1
                     End Try
             End Select
-            txtNextDate.Text = Format(dtNextDate, "Short Date")
+            ' After a Catch the inner LoadTimes has filled the date, and dtNextDate is still unset.
+            If dtNextDate <> Date.MinValue Then txtNextDate.Text = Format(dtNextDate, "Short Date")
         End If
 
 
