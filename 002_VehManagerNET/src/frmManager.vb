@@ -58,7 +58,7 @@ Public Class frmManager
 
         Dim dtNextDate As Date
 
-        Dim mntPerformed As New clsMaintenance(CType(mntID, Short))
+        Dim mntPerformed As New clsMaintenance(CType(mntID, Integer))
 
         With mntPerformed
             txtLastDate.Text = Format(.mntDate, "Short Date")
@@ -177,7 +177,7 @@ Public Class frmManager
                 'If this is an existing manager
                 If typManager.mgrID <> -1 Then
                     'Use clsManagers to make an updateable object
-                    cmangr = New clsManager(CType(typManager.mgrID, Short))
+                    cmangr = New clsManager(typManager.mgrID)
                     'Save the added data to the manager object
                     cmangr.mgrIntervalDist = CDbl(Cdb(txtMgrIntervalDist.Text))
                     cmangr.mgrIntervalTime = CDbl(Cdb(txtMgrIntervalTime.Text))
@@ -213,7 +213,7 @@ Public Class frmManager
                     ' closes, and Deleted stays False.
                     If typManager.mgrID <> -1 Then
 
-                        mgrOldManager = New clsManager(CType(typManager.mgrID, Short))
+                        mgrOldManager = New clsManager(typManager.mgrID)
                         mgrOldManager.Delete()
 
                         bDeleted = True

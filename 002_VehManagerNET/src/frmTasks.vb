@@ -33,7 +33,7 @@ Public Class frmTasks
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If lstTasks.SelectedItems.Count = 0 Then Exit Sub
-        Dim cTask As New clsTask(CShort(lstTasks.SelectedItems(0).SubItems(1).Text))
+        Dim cTask As New clsTask(CInt(lstTasks.SelectedItems(0).SubItems(1).Text))
         If MsgBox("Delete the task """ & cTask.tskName & """?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
         If Not cTask.Delete() Then
             MsgBox("""" & (cTask.tskName) & """ can not be deleted.  In order for a task to be deleted it must not be used in the maintenance record for any vehicle.", MsgBoxStyle.OKOnly + MsgBoxStyle.Information)

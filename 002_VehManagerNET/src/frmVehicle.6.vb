@@ -74,9 +74,7 @@ Partial Public Class frmVehicle
 
             ' confirm it
             If nMntId <> -1 Then
-                ' The id is narrowed to Short, so it must lie between -32768 and 32767 or the
-                ' conversion throws.
-                oMnt = New clsMaintenance(CType(nMntId, Short))
+                oMnt = New clsMaintenance(nMntId)
                 oMnt.Delete()
             End If
         Next oItem
@@ -118,7 +116,7 @@ Partial Public Class frmVehicle
 
             ' confirm it
             If nMntId <> -1 Then
-                oMnt = New clsFuel(CType(nMntId, Short))
+                oMnt = New clsFuel(nMntId)
                 oMnt.Delete()
             End If
         Next oItem
@@ -157,7 +155,7 @@ Partial Public Class frmVehicle
 
             ' confirm it
             If nMntId <> -1 Then
-                oMnt = New clsManager(CType(nMntId, Short))
+                oMnt = New clsManager(nMntId)
                 oMnt.Delete()
             End If
         Next oItem
