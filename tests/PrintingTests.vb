@@ -98,6 +98,35 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub VehicleListPreviewAfterACancelledRunPrintsEveryRowAgain()
+        TestDb.FreshDatabase()
+        NewVehicle("Blue car", 1) : NewVehicle("Red van", 1) : NewVehicle("Green truck", 1)
+        Dim lst As New ListView
+        LoadVehicles(lst, True)
+        Dim f As New frmPrintVehicles(lst)
+        f.txtMntLineHeight.Text = "200"
+        Dim bCancel As Boolean = True
+        AddHandler CType(Ctl(f, "printListDoc"), PrintDocument).PrintPage, Sub(s, e) e.Cancel = bCancel
+        Preview(f)
+        bCancel = False
+        Assert.Equal(2, Preview(f).Length)
+        Assert.Equal(3S, Ctl(f, "nPageNumber"))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOrNonNumericWidthIsRefused()
+        Dim f As frmPrinting = FuelPrinting(10, "20")
+        f.txtFuelOctaneWidth.Text = ""
+        Assert.Equal(1, Preview(f, 1).Length)
+        Assert.Contains("must be whole numbers", FormDriver.Seen(0))
+        Dim lst As New ListView
+        LoadVehicles(lst, True)
+        Dim fv As New frmPrintVehicles(lst)
+        fv.txtVehYear.Text = "x"
+        Assert.Equal(1, Preview(fv, 1).Length)
+    End Sub
+
+    <Fact>
     Public Sub InsurancePageKeepsTheCallersChoice()
         TestDb.FreshDatabase()
         Dim v As clsVehicle = NewVehicle("Blue car", 1)

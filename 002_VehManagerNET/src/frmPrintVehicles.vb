@@ -25,13 +25,19 @@ Public Class frmPrintVehicles
 
     Private Sub printListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles printListDoc.BeginPrint
         nPageNumber = 1
+        nLastRow = 0
     End Sub
 
     Private Sub printListDoc_PrintPage(ByVal sender As Object, _
                                        ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
                                        Handles printListDoc.PrintPage
 
-        Call PrintVehicles(e)
+        Try
+            Call PrintVehicles(e)
+        Catch ex As InvalidCastException
+            MsgBox("Line height and column widths must be whole numbers.", MsgBoxStyle.Exclamation)
+            e.HasMorePages = False
+        End Try
     End Sub
     Private Sub PrintVehicles(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -41,7 +47,7 @@ Public Class frmPrintVehicles
         Dim nColumnWidth(12) As Short
 
         ' Each box allows at most three characters, so a value such as 999 still fits in a Short.
-        ' CShort throws on an empty box.
+        ' CShort throws on an empty box, and PrintPage then refuses the page with a message.
         Dim nLineHeight As Short = CShort(txtMntLineHeight.Text)
         Dim bColChecked As Boolean
 

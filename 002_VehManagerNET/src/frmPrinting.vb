@@ -35,6 +35,7 @@ Partial Public Class frmPrinting
 #Region "Printing"
     Private Sub printListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles printListDoc.BeginPrint
         nPageNumber = 1
+        nLastRow = 0
     End Sub
     Private Sub printListDoc_PrintPage( _
             ByVal sender As Object, _
@@ -43,13 +44,18 @@ Partial Public Class frmPrinting
         ' these strings exactly, or a page prints nothing.
         Dim tabText As String = tabLists.SelectedTab.Text
         'Print maintenance, fuel, or task manager
-        If tabText = "Maintenance" Then
-            PrintMaintenance(e)
-        ElseIf tabText = "Fuel" Then
-            PrintFuel(e)
-        ElseIf tabText = "Task Manager" Then
-            PrintManager(e)
-        End If
+        Try
+            If tabText = "Maintenance" Then
+                PrintMaintenance(e)
+            ElseIf tabText = "Fuel" Then
+                PrintFuel(e)
+            ElseIf tabText = "Task Manager" Then
+                PrintManager(e)
+            End If
+        Catch ex As InvalidCastException
+            MsgBox("Line height and column widths must be whole numbers.", MsgBoxStyle.Exclamation)
+            e.HasMorePages = False
+        End Try
     End Sub
     Private Sub PrintMaintenance(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         'Get line height and column widths
@@ -57,7 +63,8 @@ Partial Public Class frmPrinting
         Dim lineHeight As Short
         Dim widths As Short()
         ' All three lists share the one line height box. Its MaxLength of 3 keeps the text to
-        ' three characters, so a numeric value fits in a Short. Empty text makes CShort throw.
+        ' three characters, so a numeric value fits in a Short. Empty text makes CShort throw, and
+        ' PrintPage then refuses the page with a message.
         lineHeight = CShort(txtMntLineHeight.Text)
         'Column order: date, icon, maintenance, done by, odometer
         'cost, warranty, notes, nextdate
