@@ -65,6 +65,7 @@ Module modPrinting
         If nPrintHeight < lineHeight * nLines Then 'dont print without enough room
             MsgBox("Line height must be less than or equal to " & nPrintHeight \ nLines, MsgBoxStyle.Exclamation)
             e.HasMorePages = False
+            objPen.Dispose() : objBrush.Dispose()
             Return 0 'quit
         End If
 
@@ -151,6 +152,7 @@ Module modPrinting
             'print the line or not
             If nHeightUsed + lngHeight > nPrintHeight Then
                 e.HasMorePages = True
+                objPen.Dispose() : objBrush.Dispose()
                 Return nTotalLinesPrinted
             End If
             ' Items below nLastRow were printed on earlier pages. They are only counted here, not
@@ -179,6 +181,7 @@ Module modPrinting
         ' Reached when every item has been drawn, and also when the list is empty. In the empty
         ' case only the header rows are printed.
         e.HasMorePages = False
+        objPen.Dispose() : objBrush.Dispose()
         Return 0
     End Function
 
@@ -221,6 +224,7 @@ Module modPrinting
         If nPrintHeight < lineHeight * 2 Then 'dont print without enough room
             MsgBox("Line height must be less than or equal to " & nPrintHeight / 2, MsgBoxStyle.Exclamation)
             e.HasMorePages = False
+            objPen.Dispose() : objBrush.Dispose()
             Exit Sub
         End If
 
@@ -369,7 +373,7 @@ Module modPrinting
         nHeightUsed = nHeightUsed + lngHeight
 
         'draw details
-        Dim nLinesAvail As Short = CShort((nPrintHeight - nHeightUsed) / lineHeight)
+        Dim nLinesAvail As Short = CShort((nPrintHeight - nHeightUsed) \ lineHeight)
         y_ = nHeightUsed + nTopMargin
         x_ = nLeftMargin
         rect_ = New Rectangle(x_, y_, nPrintWidth, lineHeight * nLinesAvail)
@@ -378,6 +382,7 @@ Module modPrinting
         e.Graphics.DrawString(clsIns.insCoverage, objFont, objBrush, rect_f)
         nHeightUsed = nHeightUsed + lngHeight * nLinesAvail
         e.HasMorePages = False
+        objPen.Dispose() : objBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -419,6 +424,7 @@ Module modPrinting
         If nPrintHeight < lineHeight * 2 Then 'dont print without enough room
             MsgBox("Line height must be less than or equal to " & nPrintHeight / 2, MsgBoxStyle.Exclamation)
             e.HasMorePages = False
+            objPen.Dispose() : objBrush.Dispose()
             Exit Sub
         End If
 
@@ -540,8 +546,8 @@ Module modPrinting
         e.Graphics.DrawString("Notes:", objFont, objBrush, rectf_)
         nHeightUsed = nHeightUsed + lngHeight
 
-        ' Rounds to the nearest whole line the same way as the insurance details box.
-        Dim nLinesAvail As Short = CShort((nPrintHeight - nHeightUsed) / lineHeight)
+        ' Counts the whole lines left, the same way as the insurance details box.
+        Dim nLinesAvail As Short = CShort((nPrintHeight - nHeightUsed) \ lineHeight)
 
         y_ = nHeightUsed + nTopMargin
         x_ = nLeftMargin
@@ -552,6 +558,7 @@ Module modPrinting
         nHeightUsed = nHeightUsed + lngHeight * nLinesAvail
 
         e.HasMorePages = False
+        objPen.Dispose() : objBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -592,6 +599,7 @@ Module modPrinting
         If nPrintHeight < lineHeight * 2 Then 'dont print without enough room
             MsgBox("Line height must be less than or equal to " & nPrintHeight / 2, MsgBoxStyle.Exclamation)
             e.HasMorePages = False
+            objPen.Dispose() : objBrush.Dispose()
             Exit Sub
         End If
 
@@ -735,6 +743,7 @@ Module modPrinting
         nHeightUsed = nHeightUsed + lngHeight
 
         e.HasMorePages = False
+        objPen.Dispose() : objBrush.Dispose()
     End Sub
 
 End Module
