@@ -348,18 +348,21 @@ Partial Public Class frmVehicle
                     ' maintenance, fuel, manager.
                     oPrint.tabLists.SelectedIndex = 0
                     oPrint.ShowDialog()
+                    oPrint.Dispose()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 ElseIf tabVehicle.SelectedTab Is tpFuel Then
                     oPrint = New frmPrinting(currentVehicle, lstMaintenance, lstFuel, lstManager)
                     oPrint.tabLists.SelectedIndex = 1
                     oPrint.ShowDialog()
+                    oPrint.Dispose()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 ElseIf tabVehicle.SelectedTab Is tpTaskManager Then
                     oPrint = New frmPrinting(currentVehicle, lstMaintenance, lstFuel, lstManager)
                     oPrint.tabLists.SelectedIndex = 2
                     oPrint.ShowDialog()
+                    oPrint.Dispose()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 ElseIf tabVehicle.SelectedTab Is tpStatistics Then
@@ -369,6 +372,7 @@ Partial Public Class frmVehicle
                     oStat = New frmPrintPage(currentVehicle)
                     oStat.rdoStatistics.Checked = True
                     oStat.ShowDialog()
+                    oStat.Dispose()
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
@@ -405,6 +409,7 @@ Partial Public Class frmVehicle
                     oIns = New frmPrintPage(currentVehicle)
                     oIns.rdoInsurance.Checked = True
                     oIns.ShowDialog()
+                    oIns.Dispose()
 
                     Me.Cursor = Cursors.Default
                     Exit Sub
@@ -415,6 +420,7 @@ Partial Public Class frmVehicle
                     oWarr = New frmPrintPage(currentVehicle)
                     oWarr.rdoWarranty.Checked = True
                     oWarr.ShowDialog()
+                    oWarr.Dispose()
 
                     Me.Cursor = Cursors.Default
                     Exit Sub

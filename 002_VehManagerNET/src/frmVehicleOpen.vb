@@ -209,5 +209,6 @@ Partial Public Class frmVehicleOpen
 
         frmPrint = New frmPrintVehicles(Me.lstVehicles)
         frmPrint.ShowDialog()
+        frmPrint.Dispose()
     End Sub
 End Class
