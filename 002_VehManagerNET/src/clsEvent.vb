@@ -40,39 +40,40 @@ Public Class clsEvent
         sSQL = sSQL & pEventRemindTime & ") "
 
         objConn.Open()
+        Try
+            objCmd.CommandText = sSQL
+            objCmd.CommandType = CommandType.Text
+            objCmd.Connection = objConn
+            ' Order must follow the placeholders: date, name, then comments.
+            objCmd.Parameters.Add("@EventDate", OleDbType.Date).Value = pEventDate
+            objCmd.Parameters.Add("@EventName", OleDbType.VarWChar).Value = pEventName
+            If pEventComments <> "" Then
+                objCmd.Parameters.Add("@EventComments", OleDbType.VarWChar).Value = pEventComments
+            End If
+            nRowsAffected = objCmd.ExecuteNonQuery()
 
-        objCmd.CommandText = sSQL
-        objCmd.CommandType = CommandType.Text
-        objCmd.Connection = objConn
-        ' Order must follow the placeholders: date, name, then comments.
-        objCmd.Parameters.Add("@EventDate", OleDbType.Date).Value = pEventDate
-        objCmd.Parameters.Add("@EventName", OleDbType.VarWChar).Value = pEventName
-        If pEventComments <> "" Then
-            objCmd.Parameters.Add("@EventComments", OleDbType.VarWChar).Value = pEventComments
-        End If
-        nRowsAffected = objCmd.ExecuteNonQuery()
-
-        ' The new row's EventID is the key this connection's insert was given, so an older event
-        ' with the same name, vehicle and date is not taken for it.
-        sSQL = "SELECT @@IDENTITY"
-        objCmd.CommandText = sSQL
-        objCmd.CommandType = CommandType.Text
-        objCmd.Connection = objConn
-        ' Cleared so the insert's parameters are not bound to this query.
-        objCmd.Parameters.Clear()
-        ' CShort raises an overflow if the EventID is above 32767.
-        prv_EventID = CShort(objCmd.ExecuteScalar())
+            ' The new row's EventID is the key this connection's insert was given, so an older event
+            ' with the same name, vehicle and date is not taken for it.
+            sSQL = "SELECT @@IDENTITY"
+            objCmd.CommandText = sSQL
+            objCmd.CommandType = CommandType.Text
+            objCmd.Connection = objConn
+            ' Cleared so the insert's parameters are not bound to this query.
+            objCmd.Parameters.Clear()
+            ' CShort raises an overflow if the EventID is above 32767.
+            prv_EventID = CShort(objCmd.ExecuteScalar())
 
 
-        prv_VehID = pVehID
-        prv_EventName = pEventName
-        prv_EventComments = pEventComments
-        prv_EventDate = pEventDate
-        prv_EventReminder = pEventReminder
-        prv_EventRemindTime = pEventRemindTime
-
-        objConn.Close()
-        objConn.Dispose()
+            prv_VehID = pVehID
+            prv_EventName = pEventName
+            prv_EventComments = pEventComments
+            prv_EventDate = pEventDate
+            prv_EventReminder = pEventReminder
+            prv_EventRemindTime = pEventRemindTime
+        Finally
+            objConn.Close()
+            objConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -87,32 +88,34 @@ Public Class clsEvent
 
 
         objConn.Open()
+        Try
+            sSQL = "SELECT * FROM Event"
+            sSQL = sSQL & " WHERE EventID = " & pEventID
+            objCmd.CommandText = sSQL
+            objCmd.CommandType = CommandType.Text
+            objCmd.Connection = objConn
 
-        sSQL = "SELECT * FROM Event"
-        sSQL = sSQL & " WHERE EventID = " & pEventID
-        objCmd.CommandText = sSQL
-        objCmd.CommandType = CommandType.Text
-        objCmd.Connection = objConn
+            objDR = objCmd.ExecuteReader()
 
-        objDR = objCmd.ExecuteReader()
-
-        objDR.Read()
-
-
-        prv_EventID = pEventID
-        prv_VehID = CShort(objDR("VehID").ToString())
-        prv_EventName = objDR("EventName").ToString()
-        ' A NULL comment, as the insert writes for empty text, comes back as an empty string.
-        prv_EventComments = objDR("EventComments").ToString()
-        ' The date passes through text and is parsed back under the current culture.
-        prv_EventDate = CDate(objDR("EventDate").ToString())
-        prv_EventReminder = CBool(objDR("EventReminder"))
-        prv_EventRemindTime = CShort(objDR("EventRemindTime"))
+            objDR.Read()
 
 
-        objDR.Close()
-        objConn.Close()
-        objConn.Dispose()
+            prv_EventID = pEventID
+            prv_VehID = CShort(objDR("VehID").ToString())
+            prv_EventName = objDR("EventName").ToString()
+            ' A NULL comment, as the insert writes for empty text, comes back as an empty string.
+            prv_EventComments = objDR("EventComments").ToString()
+            ' The date passes through text and is parsed back under the current culture.
+            prv_EventDate = CDate(objDR("EventDate").ToString())
+            prv_EventReminder = CBool(objDR("EventReminder"))
+            prv_EventRemindTime = CShort(objDR("EventRemindTime"))
+
+
+            objDR.Close()
+        Finally
+            objConn.Close()
+            objConn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -156,24 +159,25 @@ ErrHand:
 
 
             objConn.Open()
+            Try
+                sSQL = "UPDATE Event"
+                sSQL = sSQL & " SET EventName = ?"
+                sSQL = sSQL & " WHERE EventID = " & prv_EventID
 
-            sSQL = "UPDATE Event"
-            sSQL = sSQL & " SET EventName = ?"
-            sSQL = sSQL & " WHERE EventID = " & prv_EventID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@EventName", OleDbType.VarWChar).Value = Value
 
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@EventName", OleDbType.VarWChar).Value = Value
+                ' The field is updated before the UPDATE runs, so if the write raises the object
+                ' already holds the new value; every setter below does the same.
+                prv_EventName = Value
 
-            ' The field is updated before the UPDATE runs, so if the write raises the object
-            ' already holds the new value; every setter below does the same.
-            prv_EventName = Value
-
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -189,22 +193,23 @@ ErrHand:
 
 
             objConn.Open()
+            Try
+                sSQL = "UPDATE Event"
+                sSQL = sSQL & " SET EventComments = ?"
+                sSQL = sSQL & " WHERE EventID = " & prv_EventID
 
-            sSQL = "UPDATE Event"
-            sSQL = sSQL & " SET EventComments = ?"
-            sSQL = sSQL & " WHERE EventID = " & prv_EventID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@EventComments", OleDbType.VarWChar).Value = Value
 
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@EventComments", OleDbType.VarWChar).Value = Value
+                prv_EventComments = Value
 
-            prv_EventComments = Value
-
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -224,22 +229,23 @@ ErrHand:
 
 
             objConn.Open()
+            Try
+                sSQL = "UPDATE Event"
+                sSQL = sSQL & " SET EventDate = ?"
+                sSQL = sSQL & " WHERE EventID = " & prv_EventID
 
-            sSQL = "UPDATE Event"
-            sSQL = sSQL & " SET EventDate = ?"
-            sSQL = sSQL & " WHERE EventID = " & prv_EventID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@EventDate", OleDbType.Date).Value = CDate(Value)
 
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@EventDate", OleDbType.Date).Value = CDate(Value)
+                prv_EventDate = CDate(Value)
 
-            prv_EventDate = CDate(Value)
-
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -259,22 +265,23 @@ ErrHand:
 
 
             objConn.Open()
+            Try
+                sSQL = "UPDATE Event"
+                sSQL = sSQL & " SET VehID = ?"
+                sSQL = sSQL & " WHERE EventID = " & prv_EventID
 
-            sSQL = "UPDATE Event"
-            sSQL = sSQL & " SET VehID = ?"
-            sSQL = sSQL & " WHERE EventID = " & prv_EventID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
+                objCmd.Parameters.Add("@VehID", OleDbType.SmallInt).Value = CShort(Value)
 
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
-            objCmd.Parameters.Add("@VehID", OleDbType.SmallInt).Value = CShort(Value)
+                prv_VehID = CShort(Value)
 
-            prv_VehID = CShort(Value)
-
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -290,22 +297,23 @@ ErrHand:
 
 
             objConn.Open()
+            Try
+                sSQL = "UPDATE Event"
+                ' Written as the word True or False straight into the SQL, with no parameter.
+                sSQL = sSQL & " SET EventReminder = " & Value
+                sSQL = sSQL & " WHERE EventID = " & prv_EventID
 
-            sSQL = "UPDATE Event"
-            ' Written as the word True or False straight into the SQL, with no parameter.
-            sSQL = sSQL & " SET EventReminder = " & Value
-            sSQL = sSQL & " WHERE EventID = " & prv_EventID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
 
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
+                prv_EventReminder = Value
 
-            prv_EventReminder = Value
-
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 
@@ -321,21 +329,22 @@ ErrHand:
 
 
             objConn.Open()
+            Try
+                sSQL = "UPDATE Event"
+                sSQL = sSQL & " SET EventRemindTime = " & Value
+                sSQL = sSQL & " WHERE EventID = " & prv_EventID
 
-            sSQL = "UPDATE Event"
-            sSQL = sSQL & " SET EventRemindTime = " & Value
-            sSQL = sSQL & " WHERE EventID = " & prv_EventID
+                objCmd.CommandText = sSQL
+                objCmd.CommandType = CommandType.Text
+                objCmd.Connection = objConn
 
-            objCmd.CommandText = sSQL
-            objCmd.CommandType = CommandType.Text
-            objCmd.Connection = objConn
+                prv_EventRemindTime = Value
 
-            prv_EventRemindTime = Value
-
-            nRowsAffected = objCmd.ExecuteNonQuery()
-
-            objConn.Close()
-            objConn.Dispose()
+                nRowsAffected = objCmd.ExecuteNonQuery()
+            Finally
+                objConn.Close()
+                objConn.Dispose()
+            End Try
         End Set
     End Property
 

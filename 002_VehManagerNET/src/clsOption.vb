@@ -31,34 +31,35 @@ Public Class clsOption
         Dim iRowsAffected As Int16
 
         OleDbConn.Open()
+        Try
+            sSQL = "INSERT INTO Option(vehID, optName, optDesc)"
+            sSQL = sSQL & " VALUES ("
+            ' The caller's optID is not inserted; the key is read back below.
+            sSQL = sSQL & FixQuotes(ptypclsOption.vehID) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsOption.optName) & ", "
+            sSQL = sSQL & FixQuotes(ptypclsOption.optDesc) & ")"
 
-        sSQL = "INSERT INTO Option(vehID, optName, optDesc)"
-        sSQL = sSQL & " VALUES ("
-        ' The caller's optID is not inserted; the key is read back below.
-        sSQL = sSQL & FixQuotes(ptypclsOption.vehID) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsOption.optName) & ", "
-        sSQL = sSQL & FixQuotes(ptypclsOption.optDesc) & ")"
+            OleDbCmd.CommandText = sSQL
+            OleDbCmd.CommandType = CommandType.Text
+            OleDbCmd.Connection = OleDbConn
 
-        OleDbCmd.CommandText = sSQL
-        OleDbCmd.CommandType = CommandType.Text
-        OleDbCmd.Connection = OleDbConn
+            iRowsAffected = OleDbCmd.ExecuteNonQuery()
 
-        iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            ' Copies the caller's fields; only optID is replaced below.
+            prv_clsOption = ptypclsOption
 
-        ' Copies the caller's fields; only optID is replaced below.
-        prv_clsOption = ptypclsOption
+            ' The new key is the one this connection's insert was given, so a row that another copy of
+            ' the program adds meanwhile is not taken for it.
+            sSQL = "SELECT @@IDENTITY"
 
-        ' The new key is the one this connection's insert was given, so a row that another copy of
-        ' the program adds meanwhile is not taken for it.
-        sSQL = "SELECT @@IDENTITY"
+            OleDbCmd.CommandText = sSQL
 
-        OleDbCmd.CommandText = sSQL
+            prv_clsOption.optID = OleDbCmd.ExecuteScalar
+        Finally
+            OleDbConn.Close()
 
-        prv_clsOption.optID = OleDbCmd.ExecuteScalar
-
-        OleDbConn.Close()
-
-        OleDbConn.Dispose()
+            OleDbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -74,26 +75,27 @@ Public Class clsOption
         Dim iRowsAffected As Int16
 
         OleDbConn.Open()
+        Try
+            sSQL = "SELECT * FROM Option WHERE optID = " & poptID
 
-        sSQL = "SELECT * FROM Option WHERE optID = " & poptID
+            OleDbCmd.CommandText = sSQL
+            OleDbCmd.CommandType = CommandType.Text
+            OleDbCmd.Connection = OleDbConn
 
-        OleDbCmd.CommandText = sSQL
-        OleDbCmd.CommandType = CommandType.Text
-        OleDbCmd.Connection = OleDbConn
+            OleDbDr = OleDbCmd.ExecuteReader()
+            ' If no row has this key, Read returns False and the field reads below throw.
+            OleDbDr.Read()
 
-        OleDbDr = OleDbCmd.ExecuteReader()
-        ' If no row has this key, Read returns False and the field reads below throw.
-        OleDbDr.Read()
+            prv_clsOption.optID = OleDbDr("optID")
+            prv_clsOption.vehID = OleDbDr("vehID")
+            ' ToString turns a DBNull name or description into an empty string.
+            prv_clsOption.optName = OleDbDr("optName").ToString()
+            prv_clsOption.optDesc = OleDbDr("optDesc").ToString()
+        Finally
+            OleDbConn.Close()
 
-        prv_clsOption.optID = OleDbDr("optID")
-        prv_clsOption.vehID = OleDbDr("vehID")
-        ' ToString turns a DBNull name or description into an empty string.
-        prv_clsOption.optName = OleDbDr("optName").ToString()
-        prv_clsOption.optDesc = OleDbDr("optDesc").ToString()
-
-        OleDbConn.Close()
-
-        OleDbConn.Dispose()
+            OleDbConn.Dispose()
+        End Try
 
     End Sub
 
@@ -154,20 +156,21 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                ' The cached field is set before the command runs, so a failed update leaves the
+                ' object holding a value the row does not have.
+                OleDbCmd.CommandText = "UPDATE Option SET vehID = " & FixQuotes(value) & " WHERE optID = " & prv_clsOption.optID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            ' The cached field is set before the command runs, so a failed update leaves the
-            ' object holding a value the row does not have.
-            OleDbCmd.CommandText = "UPDATE Option SET vehID = " & FixQuotes(value) & " WHERE optID = " & prv_clsOption.optID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsOption.vehID = value
 
-            prv_clsOption.vehID = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -188,18 +191,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Option SET optName = " & FixQuotes(value) & " WHERE optID = " & prv_clsOption.optID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Option SET optName = " & FixQuotes(value) & " WHERE optID = " & prv_clsOption.optID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsOption.optName = value
 
-            prv_clsOption.optName = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 
@@ -220,18 +224,19 @@ Err_Handler:
 
             ' update
             OleDbConn.Open()
+            Try
+                OleDbCmd.CommandText = "UPDATE Option SET optDesc = " & FixQuotes(value) & " WHERE optID = " & prv_clsOption.optID
+                OleDbCmd.CommandType = CommandType.Text
+                OleDbCmd.Connection = OleDbConn
 
-            OleDbCmd.CommandText = "UPDATE Option SET optDesc = " & FixQuotes(value) & " WHERE optID = " & prv_clsOption.optID
-            OleDbCmd.CommandType = CommandType.Text
-            OleDbCmd.Connection = OleDbConn
+                prv_clsOption.optDesc = value
 
-            prv_clsOption.optDesc = value
+                iRowsAffected = OleDbCmd.ExecuteNonQuery()
+            Finally
+                OleDbConn.Close()
 
-            iRowsAffected = OleDbCmd.ExecuteNonQuery()
-
-            OleDbConn.Close()
-
-            OleDbConn.Dispose()
+                OleDbConn.Dispose()
+            End Try
 
         End Set
 

@@ -23,42 +23,44 @@ Public Class clsVehicle
         Dim sSQLString As String
 
         cnCommands.Open()
-        sSQLString = "INSERT INTO Vehicle(vehMake, vehModel, vehYear, vehVIN, vehCommon, vehPlate, vehPurchaseDate, vehPurchasePrice, vehPurchaseDealer, vehOdometerStart, vehRegExpiration)"
-        sSQLString &= " VALUES (" & FixQuotes(ptypclsVehicle.vehMake)
-        sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehModel)
-        ' CStr formats numbers and dates with the current culture, so the text sent for year,
-        ' price, dates and odometer follows the machine's regional settings. The setters convert
-        ' the same way.
-        sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehYear))
-        sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehVIN)
-        sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehCommon)
-        sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehPlate)
-        sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehPurchaseDate))
-        sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehPurchasePrice))
-        sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehPurchaseDealer)
-        sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehOdometerStart))
-        sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehRegExpiration))
-        sSQLString &= ")"
-        cmdCommand.CommandText = sSQLString
-        cmdCommand.CommandType = CommandType.Text
-        cmdCommand.Connection = cnCommands
-        intRetVal = cmdCommand.ExecuteNonQuery()
-        ' Structures are copied on assignment, so later changes to the caller's structure do not
-        ' reach this object.
-        prv_clsVehicle = ptypclsVehicle
+        Try
+            sSQLString = "INSERT INTO Vehicle(vehMake, vehModel, vehYear, vehVIN, vehCommon, vehPlate, vehPurchaseDate, vehPurchasePrice, vehPurchaseDealer, vehOdometerStart, vehRegExpiration)"
+            sSQLString &= " VALUES (" & FixQuotes(ptypclsVehicle.vehMake)
+            sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehModel)
+            ' CStr formats numbers and dates with the current culture, so the text sent for year,
+            ' price, dates and odometer follows the machine's regional settings. The setters convert
+            ' the same way.
+            sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehYear))
+            sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehVIN)
+            sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehCommon)
+            sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehPlate)
+            sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehPurchaseDate))
+            sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehPurchasePrice))
+            sSQLString &= ", " & FixQuotes(ptypclsVehicle.vehPurchaseDealer)
+            sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehOdometerStart))
+            sSQLString &= ", " & FixQuotes(CStr(ptypclsVehicle.vehRegExpiration))
+            sSQLString &= ")"
+            cmdCommand.CommandText = sSQLString
+            cmdCommand.CommandType = CommandType.Text
+            cmdCommand.Connection = cnCommands
+            intRetVal = cmdCommand.ExecuteNonQuery()
+            ' Structures are copied on assignment, so later changes to the caller's structure do not
+            ' reach this object.
+            prv_clsVehicle = ptypclsVehicle
 
-        ' The new ID is the key this connection's insert was given, so a vehicle that another copy
-        ' of the program adds meanwhile is not taken for it.
-        sSQLString = "SELECT @@IDENTITY"                'Get ID of Vehicle
-        cmdCommand.CommandText = sSQLString
-        prv_clsVehicle.vehID = cmdCommand.ExecuteScalar()
+            ' The new ID is the key this connection's insert was given, so a vehicle that another copy
+            ' of the program adds meanwhile is not taken for it.
+            sSQLString = "SELECT @@IDENTITY"                'Get ID of Vehicle
+            cmdCommand.CommandText = sSQLString
+            prv_clsVehicle.vehID = cmdCommand.ExecuteScalar()
 
-        'clear the image stream
-        ptypclsVehicle.vehImageStream = Nothing
-
-        cnCommands.Close()
-        cnCommands.Dispose()
-        cnCommands = Nothing
+            'clear the image stream
+            ptypclsVehicle.vehImageStream = Nothing
+        Finally
+            cnCommands.Close()
+            cnCommands.Dispose()
+            cnCommands = Nothing
+        End Try
 
     End Sub
 
@@ -74,34 +76,36 @@ Public Class clsVehicle
         Dim sSQLString As String
 
         cnCommands.Open()
-        sSQLString = "SELECT * FROM Vehicle WHERE vehID = " & CStr(pvehID)
-        cmdCommand.CommandText = sSQLString
-        cmdCommand.CommandType = CommandType.Text
-        cmdCommand.Connection = cnCommands
-        drTemp = cmdCommand.ExecuteReader
-        drTemp.Read()
+        Try
+            sSQLString = "SELECT * FROM Vehicle WHERE vehID = " & CStr(pvehID)
+            cmdCommand.CommandText = sSQLString
+            cmdCommand.CommandType = CommandType.Text
+            cmdCommand.Connection = cnCommands
+            drTemp = cmdCommand.ExecuteReader
+            drTemp.Read()
 
-        prv_clsVehicle.vehID = drTemp.Item("vehID")
-        prv_clsVehicle.vehMake = drTemp.Item("vehMake")
-        prv_clsVehicle.vehModel = drTemp.Item("vehModel")
-        prv_clsVehicle.vehYear = drTemp.Item("vehYear")
-        prv_clsVehicle.vehVIN = drTemp.Item("vehVIN")
-        prv_clsVehicle.vehCommon = drTemp.Item("vehCommon")
-        prv_clsVehicle.vehPlate = drTemp.Item("vehPlate")
-        prv_clsVehicle.vehPurchaseDate = drTemp.Item("vehPurchaseDate")
-        prv_clsVehicle.vehPurchasePrice = drTemp.Item("vehPurchasePrice")
-        ' Only the dealer goes through ToString, so a NULL dealer loads as an empty string; a NULL
-        ' in any other column raises a conversion error.
-        prv_clsVehicle.vehPurchaseDealer = drTemp.Item("vehPurchaseDealer").ToString
-        prv_clsVehicle.vehOdometerStart = drTemp.Item("vehOdometerStart")
-        prv_clsVehicle.vehRegExpiration = drTemp.Item("vehRegExpiration")
+            prv_clsVehicle.vehID = drTemp.Item("vehID")
+            prv_clsVehicle.vehMake = drTemp.Item("vehMake")
+            prv_clsVehicle.vehModel = drTemp.Item("vehModel")
+            prv_clsVehicle.vehYear = drTemp.Item("vehYear")
+            prv_clsVehicle.vehVIN = drTemp.Item("vehVIN")
+            prv_clsVehicle.vehCommon = drTemp.Item("vehCommon")
+            prv_clsVehicle.vehPlate = drTemp.Item("vehPlate")
+            prv_clsVehicle.vehPurchaseDate = drTemp.Item("vehPurchaseDate")
+            prv_clsVehicle.vehPurchasePrice = drTemp.Item("vehPurchasePrice")
+            ' Only the dealer goes through ToString, so a NULL dealer loads as an empty string; a NULL
+            ' in any other column raises a conversion error.
+            prv_clsVehicle.vehPurchaseDealer = drTemp.Item("vehPurchaseDealer").ToString
+            prv_clsVehicle.vehOdometerStart = drTemp.Item("vehOdometerStart")
+            prv_clsVehicle.vehRegExpiration = drTemp.Item("vehRegExpiration")
 
-        'load the image
-        Call LoadImageStream()
-
-        cnCommands.Close()
-        cnCommands.Dispose()
-        cnCommands = Nothing
+            'load the image
+            Call LoadImageStream()
+        Finally
+            cnCommands.Close()
+            cnCommands.Dispose()
+            cnCommands = Nothing
+        End Try
 
     End Sub
 
@@ -187,17 +191,20 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehMake = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            ' The cached field changes before the UPDATE runs, so if ExecuteNonQuery raises an
-            ' error the object holds the new value while the row keeps the old one. The other
-            ' setters follow the same order.
-            prv_clsVehicle.vehMake = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehMake = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                ' The cached field changes before the UPDATE runs, so if ExecuteNonQuery raises an
+                ' error the object holds the new value while the row keeps the old one. The other
+                ' setters follow the same order.
+                prv_clsVehicle.vehMake = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -210,14 +217,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehModel = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehModel = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehModel = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehModel = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -230,14 +240,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehYear = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehYear = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehYear = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehYear = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -250,14 +263,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehVIN = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehVIN = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehVIN = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehVIN = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -270,14 +286,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehCommon = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehCommon = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehCommon = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehCommon = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -290,14 +309,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehPlate = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehPlate = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehPlate = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehPlate = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -310,14 +332,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehPurchaseDate = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehPurchaseDate = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehPurchaseDate = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehPurchaseDate = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -330,14 +355,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehPurchasePrice = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehPurchasePrice = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehPurchasePrice = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehPurchasePrice = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -350,14 +378,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehPurchaseDealer = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehPurchaseDealer = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehPurchaseDealer = " & FixQuotes(value) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehPurchaseDealer = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -370,14 +401,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehOdometerStart = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehOdometerStart = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehOdometerStart = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehOdometerStart = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 
@@ -390,14 +424,17 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            cmdCommand.CommandText = "UPDATE Vehicle SET vehRegExpiration = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-            cmdCommand.CommandType = CommandType.Text
-            cmdCommand.Connection = cnCommands
-            prv_clsVehicle.vehRegExpiration = value
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                cmdCommand.CommandText = "UPDATE Vehicle SET vehRegExpiration = " & FixQuotes(CStr(value)) & " WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                cmdCommand.CommandType = CommandType.Text
+                cmdCommand.Connection = cnCommands
+                prv_clsVehicle.vehRegExpiration = value
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
         End Set
     End Property
 #End Region
@@ -606,18 +643,21 @@ Errorhandler:
             cnCommands = New OleDb.OleDbConnection(sConnectString)
             cmdCommand = New OleDb.OleDbCommand("SELECT vehImageBLOB FROM Vehicle WHERE vehID = " & CStr(prv_clsVehicle.vehID), cnCommands)
             cnCommands.Open()
-            drTemp = cmdCommand.ExecuteReader
-            drTemp.Read()
+            Try
+                drTemp = cmdCommand.ExecuteReader
+                drTemp.Read()
 
-            ' Called with no buffer, GetBytes returns the field's length, which sizes the array;
-            ' the second call then fills it. For example, a 2048-byte picture gives indices 0 to
-            ' 2047.
-            ReDim bytTemp(drTemp.GetBytes(intStartIndex, 0, Nothing, 0, Integer.MaxValue) - 1)
-            drTemp.GetBytes(intStartIndex, 0, bytTemp, 0, bytTemp.Length)
-            drTemp.Close()
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+                ' Called with no buffer, GetBytes returns the field's length, which sizes the array;
+                ' the second call then fills it. For example, a 2048-byte picture gives indices 0 to
+                ' 2047.
+                ReDim bytTemp(drTemp.GetBytes(intStartIndex, 0, Nothing, 0, Integer.MaxValue) - 1)
+                drTemp.GetBytes(intStartIndex, 0, bytTemp, 0, bytTemp.Length)
+                drTemp.Close()
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
             msTemp = New System.IO.MemoryStream(bytTemp)
             prv_clsVehicle.vehImageStream = msTemp
         Catch
@@ -638,30 +678,33 @@ Errorhandler:
             Dim cmdCommand As New OleDb.OleDbCommand
             Dim intRetVal As Short
             cnCommands.Open()
-            ' Under VB string comparison Nothing equals "", so passing Nothing also clears the
-            ' column.
-            If Value = "" Then
-                cmdCommand.CommandText = "UPDATE Vehicle SET vehImageBLOB = NULL WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-                cmdCommand.CommandType = CommandType.Text
-                cmdCommand.Connection = cnCommands
-            Else
-                ' The whole file is read into memory and stored as the column's new contents.
-                Dim fsTemp As New System.IO.FileStream(CStr(Value), IO.FileMode.Open, IO.FileAccess.Read)
-                Dim bytTemp(fsTemp.Length - 1) As Byte
-                fsTemp.Read(bytTemp, 0, bytTemp.Length)
-                fsTemp.Close()
-                ' OLE DB binds ? placeholders by position, so the parameter name does not have to
-                ' match anything in the SQL.
-                Dim cmdParam As New OleDb.OleDbParameter("@vehImageBLOB", OleDb.OleDbType.LongVarBinary, bytTemp.Length, ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, bytTemp)
-                cmdCommand.CommandText = "UPDATE Vehicle SET vehImageBLOB = ? WHERE vehID = " & CStr(prv_clsVehicle.vehID)
-                cmdCommand.CommandType = CommandType.Text
-                cmdCommand.Connection = cnCommands
-                cmdCommand.Parameters.Add(cmdParam)
-            End If
-            intRetVal = cmdCommand.ExecuteNonQuery
-            cnCommands.Close()
-            cnCommands.Dispose()
-            cnCommands = Nothing
+            Try
+                ' Under VB string comparison Nothing equals "", so passing Nothing also clears the
+                ' column.
+                If Value = "" Then
+                    cmdCommand.CommandText = "UPDATE Vehicle SET vehImageBLOB = NULL WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                    cmdCommand.CommandType = CommandType.Text
+                    cmdCommand.Connection = cnCommands
+                Else
+                    ' The whole file is read into memory and stored as the column's new contents.
+                    Dim fsTemp As New System.IO.FileStream(CStr(Value), IO.FileMode.Open, IO.FileAccess.Read)
+                    Dim bytTemp(fsTemp.Length - 1) As Byte
+                    fsTemp.Read(bytTemp, 0, bytTemp.Length)
+                    fsTemp.Close()
+                    ' OLE DB binds ? placeholders by position, so the parameter name does not have to
+                    ' match anything in the SQL.
+                    Dim cmdParam As New OleDb.OleDbParameter("@vehImageBLOB", OleDb.OleDbType.LongVarBinary, bytTemp.Length, ParameterDirection.Input, False, 0, 0, Nothing, DataRowVersion.Current, bytTemp)
+                    cmdCommand.CommandText = "UPDATE Vehicle SET vehImageBLOB = ? WHERE vehID = " & CStr(prv_clsVehicle.vehID)
+                    cmdCommand.CommandType = CommandType.Text
+                    cmdCommand.Connection = cnCommands
+                    cmdCommand.Parameters.Add(cmdParam)
+                End If
+                intRetVal = cmdCommand.ExecuteNonQuery
+            Finally
+                cnCommands.Close()
+                cnCommands.Dispose()
+                cnCommands = Nothing
+            End Try
             LoadImageStream()
         End Set
     End Property
