@@ -32,7 +32,7 @@ Public Class DataTests
     Public Sub NewRowsKeepTheirKeysWhenAnotherCopyInsertsToo()
         TestDb.FreshDatabase()
         ' Each trigger adds a row just after the program's own, as another copy of the program on the same file might.
-        For Each sTable As String In {"Vehicle (vehCommon)", "Insurance (insCompany)", "Warranty (warrMisc)", "Option (optName)"}
+        For Each sTable As String In {"Vehicle (vehCommon)", "Insurance (insCompany)", "Warranty (warrMisc)", "Option (optName)", "Task (tskName)", "Maintenance (mntDoneBy)", "Fuel (fuelStation)", "Manager (mgrTimeType)"}
             TestDb.RunSql(sConnectString, "CREATE TRIGGER t" & sTable.Split(" "c)(0) & " AFTER INSERT ON " & sTable.Split(" "c)(0) & " BEGIN INSERT INTO " & sTable & " VALUES ('Other'); END")
         Next
         Dim v As clsVehicle = NewVehicle("Van")
@@ -40,6 +40,13 @@ Public Class DataTests
         Dim war As New clsWarranty(New clsWarranty.typclsWarranty With {.vehID = v.vehID, .warrMisc = "Three years"})
         Dim opt As New clsOption(New clsOption.typclsOption With {.vehID = v.vehID, .optName = "Roof rack"})
         Assert.Equal(New Object() {"Van", "Acme", "Three years", "Roof rack"}, New Object() {New clsVehicle(CShort(v.vehID)).vehCommon, New clsInsurance(ins.insID).insCompany, New clsWarranty(war.warrID).warrMisc, New clsOption(opt.optID).optName})
+        Dim nVeh As Integer = v.vehID
+        Dim tsk As New clsTask(New clsTask.typclsTask With {.tskName = "Oil change"})
+        Dim m As clsMaintenance = NewMaintenance(nVeh, tsk.tskID, #1/5/2024#, 2000, 10D)
+        Dim f As New clsFuel(New clsFuel.typclsFuel With {.vehID = nVeh, .fuelDate = #2/1/2024#, .fuelStation = "Corner"})
+        Dim mgr As New clsManager(New clsManager.typclsManager With {.vehID = nVeh, .tskID = tsk.tskID, .mgrTimeType = "Month(s)"})
+        Assert.Equal(New Object() {"Oil change", 2000.0, "Corner", "Month(s)"},
+                     New Object() {New clsTask(tsk.tskID).tskName, New clsMaintenance(m.mntID).mntOdometer, New clsFuel(f.fuelID).fuelStation, New clsManager(mgr.mgrID).mgrTimeType})
     End Sub
 
     <Fact>
@@ -71,22 +78,6 @@ Public Class DataTests
         Dim f As New clsFuel(New clsFuel.typclsFuel With {.vehID = nVeh, .fuelDate = #2/1/2024#, .fuelVolume = 10.5, .fuelCost = 31.5D, .fuelOctane = 87, .fuelTrip = 300, .fuelStation = "Corner"})
         Dim f2 As New clsFuel(CShort(f.fuelID))
         Assert.Equal(New Object() {#2/1/2024#, 10.5, 31.5D, 87, "Corner"}, New Object() {f2.fuelDate, f2.fuelVolume, f2.fuelCost, f2.fuelOctane, f2.fuelStation})
-    End Sub
-
-    <Fact>
-    Public Sub NewTaskMaintenanceFuelAndManagerKeepTheirKeysWhenAnotherCopyInsertsToo()
-        TestDb.FreshDatabase()
-        ' Each trigger adds a row just after the program's own, as another copy of the program on the same file might.
-        For Each sTable As String In {"Task (tskName)", "Maintenance (mntDoneBy)", "Fuel (fuelStation)", "Manager (mgrTimeType)"}
-            TestDb.RunSql(sConnectString, "CREATE TRIGGER t" & sTable.Split(" "c)(0) & " AFTER INSERT ON " & sTable.Split(" "c)(0) & " BEGIN INSERT INTO " & sTable & " VALUES ('Other'); END")
-        Next
-        Dim nVeh As Integer = NewVehicle("Van").vehID
-        Dim tsk As New clsTask(New clsTask.typclsTask With {.tskName = "Oil change"})
-        Dim m As clsMaintenance = NewMaintenance(nVeh, tsk.tskID, #1/5/2024#, 2000, 10D)
-        Dim f As New clsFuel(New clsFuel.typclsFuel With {.vehID = nVeh, .fuelDate = #2/1/2024#, .fuelStation = "Corner"})
-        Dim mgr As New clsManager(New clsManager.typclsManager With {.vehID = nVeh, .tskID = tsk.tskID, .mgrTimeType = "Month(s)"})
-        Assert.Equal(New Object() {"Oil change", 2000.0, "Corner", "Month(s)"},
-                     New Object() {New clsTask(tsk.tskID).tskName, New clsMaintenance(m.mntID).mntOdometer, New clsFuel(f.fuelID).fuelStation, New clsManager(mgr.mgrID).mgrTimeType})
     End Sub
 
     <Fact>
