@@ -111,8 +111,8 @@ Public Class clsEvent
             prv_EventRemindTime = CShort(objDR("EventRemindTime"))
 
 
-            objDR.Close()
         Finally
+            If Not objDR Is Nothing Then objDR.Close()
             objConn.Close()
             objConn.Dispose()
         End Try

@@ -105,6 +105,7 @@ Public Class clsFuel
             prv_clsFuel.fuelTrip = CDbl(objDR("fuelTrip"))
             prv_clsFuel.fuelStation = CStr(objDR("fuelStation"))
         Finally
+            If Not objDR Is Nothing Then objDR.Close()
             objConn.Close()
             objConn.Dispose()
         End Try

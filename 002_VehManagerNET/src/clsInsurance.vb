@@ -142,7 +142,7 @@ Public Class clsInsurance
             prv_clsInsurance.insPaymentCycle = cRdr.Item("insPaymentCycle").ToString()
             prv_clsInsurance.insCoverage = cRdr.Item("insCoverage").ToString()
         Finally
-            ' Closing the connection also ends the open reader.
+            If Not cRdr Is Nothing Then cRdr.Close()
             cConn.Close()
             cConn.Dispose()
         End Try

@@ -108,6 +108,7 @@ Public Class clsMaintenance
             prv_clsMaintenance.mntMisc = cRdr.Item("mntMisc")
             prv_clsMaintenance.mntWarrantyWork = cRdr.Item("mntWarrantyWork")
         Finally
+            If Not cRdr Is Nothing Then cRdr.Close()
             cConn.Close()
             cConn.Dispose()
         End Try

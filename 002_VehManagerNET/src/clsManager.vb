@@ -107,6 +107,7 @@ Public Class clsManager
 
             prv_clsManager.mgrTimeType = OleDbDr("mgrTimeType")
         Finally
+            If Not OleDbDr Is Nothing Then OleDbDr.Close()
             OleDbConn.Close()
 
             OleDbConn.Dispose()

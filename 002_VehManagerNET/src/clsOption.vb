@@ -92,6 +92,7 @@ Public Class clsOption
             prv_clsOption.optName = OleDbDr("optName").ToString()
             prv_clsOption.optDesc = OleDbDr("optDesc").ToString()
         Finally
+            If Not OleDbDr Is Nothing Then OleDbDr.Close()
             OleDbConn.Close()
 
             OleDbConn.Dispose()

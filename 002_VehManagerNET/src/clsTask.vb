@@ -89,6 +89,7 @@ Public Class clsTask
             prv_clsTask.tskName = OleDbDr("tskName").ToString
             prv_clsTask.tskDesc = OleDbDr("tskDesc").ToString
         Finally
+            If Not OleDbDr Is Nothing Then OleDbDr.Close()
             OleDbConn.Close()
 
             OleDbConn.Dispose()

@@ -102,6 +102,7 @@ Public Class clsVehicle
             'load the image
             Call LoadImageStream()
         Finally
+            If Not drTemp Is Nothing Then drTemp.Close()
             cnCommands.Close()
             cnCommands.Dispose()
             cnCommands = Nothing
@@ -652,8 +653,8 @@ Errorhandler:
                 ' 2047.
                 ReDim bytTemp(drTemp.GetBytes(intStartIndex, 0, Nothing, 0, Integer.MaxValue) - 1)
                 drTemp.GetBytes(intStartIndex, 0, bytTemp, 0, bytTemp.Length)
-                drTemp.Close()
             Finally
+                If Not drTemp Is Nothing Then drTemp.Close()
                 cnCommands.Close()
                 cnCommands.Dispose()
                 cnCommands = Nothing

@@ -114,6 +114,7 @@ Public Class clsWarranty
 			prv_clsWarranty.warrEmisDist = rstWarranty.Item("warrEmisDist")
 			prv_clsWarranty.warrMisc = rstWarranty.Item("warrMisc")
 		Finally
+			If Not rstWarranty Is Nothing Then rstWarranty.Close()
 			cnWarranty.Close()
 
 			cnWarranty.Dispose()

@@ -224,9 +224,10 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
+        Dim dbReader As OleDbDataReader
         Try
             dbConn.Open()
-            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            dbReader = dbCmd.ExecuteReader()
 
             While dbReader.Read()
 
@@ -244,6 +245,7 @@ Public Class frmImportStatus
             End While
 
         Finally
+            If Not dbReader Is Nothing Then dbReader.Close()
             dbConn.Close()
             dbConn.Dispose()
         End Try
@@ -266,9 +268,10 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
+        Dim dbReader As OleDbDataReader
         Try
             dbConn.Open()
-            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            dbReader = dbCmd.ExecuteReader()
 
             While dbReader.Read()
 
@@ -285,6 +288,7 @@ Public Class frmImportStatus
             End While
 
         Finally
+            If Not dbReader Is Nothing Then dbReader.Close()
             dbConn.Close()
             dbConn.Dispose()
         End Try
@@ -306,9 +310,10 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
+        Dim dbReader As OleDbDataReader
         Try
             dbConn.Open()
-            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            dbReader = dbCmd.ExecuteReader()
 
             While dbReader.Read()
 
@@ -323,6 +328,7 @@ Public Class frmImportStatus
             End While
 
         Finally
+            If Not dbReader Is Nothing Then dbReader.Close()
             dbConn.Close()
             dbConn.Dispose()
         End Try
@@ -345,9 +351,10 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
+        Dim dbReader As OleDbDataReader
         Try
             dbConn.Open()
-            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            dbReader = dbCmd.ExecuteReader()
             While dbReader.Read()
                 theData.vehID = CType(nNewVehID, Integer)
                 theData.insAgent = dbReader("insAgent").ToString
@@ -361,6 +368,7 @@ Public Class frmImportStatus
                 insObject = New clsInsurance(theData)
             End While
         Finally
+            If Not dbReader Is Nothing Then dbReader.Close()
             dbConn.Close()
             dbConn.Dispose()
         End Try
@@ -382,9 +390,10 @@ Public Class frmImportStatus
         dbCmd.CommandType = CommandType.Text
         dbCmd.Connection = dbConn
 
+        Dim dbReader As OleDbDataReader
         Try
             dbConn.Open()
-            Dim dbReader As OleDbDataReader = dbCmd.ExecuteReader()
+            dbReader = dbCmd.ExecuteReader()
             While dbReader.Read()
                 theData.vehID = CType(nNewVehID, Integer)
                 theData.warrBumpDist = CType(dbReader("warrBumpDist").ToString, Double)
@@ -397,6 +406,7 @@ Public Class frmImportStatus
                 warrObject = New clsWarranty(theData)
             End While
         Finally
+            If Not dbReader Is Nothing Then dbReader.Close()
             dbConn.Close()
             dbConn.Dispose()
         End Try

@@ -88,9 +88,9 @@ Module modLoadLists
                 lstVehicles.Items(lnItemCount).SubItems.Add(Format(dr("vehRegExpiration").ToString, "Short Date"))
                 lnItemCount = lnItemCount + 1
             End While
-            ' The reader is closed before its connection.
-            dr.Close()
         Finally
+            ' The reader is closed before its connection.
+            If Not dr Is Nothing Then dr.Close()
             cn.Close()
             cn.Dispose()
         End Try
