@@ -34,7 +34,7 @@ Public Class GraphingTests
 
     <Fact>
     Public Sub ChunkArraysAreNothingBeforeAnyAdd()
-        Assert.Null(New Bar.BarChunkCollection().TimeChunkArray)
+        Assert.Null(New Bar.BarChunkCollection().BarChunkArray)
         Assert.Null(New Pie.PieChunkCollection().PieChunkArray)
         Assert.Equal(0, New TimeLine.TimeLine().Count)
         Assert.Equal(0, New TimeLine.TimeLineCollection().Count)

@@ -24,13 +24,13 @@ Namespace Bar
         ''' <summary>
         ''' Max starts at 0.1 so any larger bar value replaces it. The first bar sets Min.
         ''' </summary>
-        Friend Max As Decimal = CDec(0.1)
+        Friend Max As Decimal = 0.1D
         Friend Min As Long = 0
         Friend Total As Decimal = 0
         Friend ValueTicks As Decimal = 0
         Friend BarTicks As Decimal = 0
         Friend Divisor As Decimal = 0
-        Friend Multiplier As String = CStr(0)
+        Friend Multiplier As String = "0"
     End Class
 
     Public Class BarChunkProperties
@@ -79,7 +79,7 @@ Namespace Bar
             End Set
         End Property
 
-        Public ReadOnly Property TimeChunkArray() As BarChunkProperties()
+        Public ReadOnly Property BarChunkArray() As BarChunkProperties()
             Get
                 If Not bcArray Is Nothing AndAlso bcArray.Length > 0 Then
                     Return bcArray

@@ -23,7 +23,7 @@ Namespace TimeLine
         Friend ValueTicks As Integer = 0
         Friend BarTicks As Integer = 0
         Friend Divisor As Long = 0
-        Friend Multiplier As String = CStr(0)
+        Friend Multiplier As String = "0"
         Public LineWidth As Integer = 1
     End Class
 
@@ -80,7 +80,7 @@ Namespace TimeLine
             End Get
         End Property
 
-        Public ReadOnly Property a() As TimeChunkProperties()
+        Public ReadOnly Property TimeChunkArray() As TimeChunkProperties()
             Get
                 Return tcArray
             End Get
@@ -188,7 +188,7 @@ Namespace TimeLine
             lTimeLine = New TimeLine(Me)
         End Function
 
-		Friend Function Add(ByVal oTimeChunks As TimeLine)
+		Friend Function Add(ByVal oTimeLine As TimeLine)
             Dim i As Integer
             If tlArray Is Nothing Then
                 i = 0
@@ -197,7 +197,7 @@ Namespace TimeLine
             End If
 
             ReDim Preserve tlArray(i)
-            tlArray(i) = oTimeChunks
+            tlArray(i) = oTimeLine
             Return tlArray.Length
         End Function
 
@@ -246,10 +246,10 @@ Namespace TimeLine
             If LineChart.Max = 0 Then
                 For Each t As TimeLine In TimeLine
                     If t.Count > LineChart.BarTicks Then LineChart.BarTicks = t.Count
-                    For Each c As TimeChunkProperties In t.a
+                    For Each c As TimeChunkProperties In t.TimeChunkArray
                         LineChart.Total = LineChart.Total + CDec(c.Value)
                         If CDbl(c.Value) > LineChart.Max Then LineChart.Max = CLng(c.Value)
-                        If CDbl(c.Value) < LineChart.Min Or (t Is TimeLine(0) And c Is t.a(0)) Then LineChart.Min = CLng(c.Value)
+                        If CDbl(c.Value) < LineChart.Min Or (t Is TimeLine(0) And c Is t.TimeChunkArray(0)) Then LineChart.Min = CLng(c.Value)
                     Next
                 Next
             End If
@@ -288,8 +288,8 @@ Namespace TimeLine
                 DrawLine(ChartArea, LineChart, TimeLine(i), gr)
                 KeyLine(i) = New Bar.BarChunkProperties
                 KeyLine(i).Color = TimeLine(i).Color
-                KeyLine(i).KeyName = TimeLine(i).a(0).KeyName
-                KeyLine(i).FontStyle = TimeLine(i).a(0).FontStyle
+                KeyLine(i).KeyName = TimeLine(i).TimeChunkArray(0).KeyName
+                KeyLine(i).FontStyle = TimeLine(i).TimeChunkArray(0).FontStyle
             Next
 
             If LineChart.DisplayKey = True Then
@@ -341,9 +341,9 @@ Namespace TimeLine
 
             For i = 0 To Line.Count - 1
                 If LineChart.Max > 0 Then
-                    share = CSng(CDbl(Line.a(i).Value) / LineChart.Max)
+                    share = CSng(CDbl(Line.TimeChunkArray(i).Value) / LineChart.Max)
                 Else
-                    share = CSng(Line.a(i).Value)
+                    share = CSng(Line.TimeChunkArray(i).Value)
                 End If
                 If LineChart.LineType = baseProperties.BarTypes.Vertical Then
                     slot = CSng(ChartRectangle.Width / LineChart.BarTicks)
@@ -361,7 +361,7 @@ Namespace TimeLine
                 If LineChart.ShowValues = True Then
                     bgBrush.Color = Color.Black
                     Dim valueFont As New Font("ariel", 8, FontStyle.Regular)
-                    g.DrawString(Line.a(i).Value, valueFont, bgBrush, Points(i).X, Points(i).Y - 16, asf)
+                    g.DrawString(Line.TimeChunkArray(i).Value, valueFont, bgBrush, Points(i).X, Points(i).Y - 16, asf)
                     valueFont.Dispose()
                     bgBrush.Color = Line.Color
                 End If
