@@ -1,6 +1,6 @@
 Imports VehManager.NET
 
-' Jobs that gave wrong results before issue 15: Open-list sorting, unit conversion and the
+' Jobs that once gave wrong results: Open-list sorting, unit conversion and the
 ' statistics after a fuel delete; list sorting and fuel entry after it.
 Public Class SlipTests
     Private Function AddVehicle(ByVal sCommon As String, ByVal dOdo As Double, ByVal dtDate As Date, ByVal sDealer As String) As Integer

@@ -103,7 +103,7 @@ Public Class BuildChart
     End Function
 
     Public Function Draw(ByVal BarChart As ChartBaseProperties, ByVal BarLine As BarChunkProperties(), ByVal retStream As IO.Stream) As Image
-        Dim RetImg As Bitmap = CType(Me.Draw(BarChart, BarLine), Bitmap)
+        Dim RetImg As Image = Me.Draw(BarChart, BarLine)
         ' GIF holds at most 256 colours, so the 24-bit image is reduced on save.
         RetImg.Save(retStream, ImageFormat.Gif)
         RetImg.Dispose()
@@ -135,8 +135,7 @@ Public Class BuildChart
         keyTop = ChartRectangle.Top
         legBrush = New SolidBrush(Color.Black)
 
-        Dim rec As New Rectangle(keyLeft, keyTop, gWidth_px, gHeight_px)
-        keyRectangle = rec
+        keyRectangle = New Rectangle(keyLeft, keyTop, gWidth_px, gHeight_px)
         Dim format As New StringFormat
         format.Alignment = StringAlignment.Center
 
@@ -195,8 +194,7 @@ Public Class BuildChart
         keyTop = ChartRectangle.Bottom + 20
         legBrush = New SolidBrush(Color.Black)
 
-        Dim rec As New Rectangle(keyLeft, keyTop, gWidth_px, gHeight_px)
-        keyRectangle = rec
+        keyRectangle = New Rectangle(keyLeft, keyTop, gWidth_px, gHeight_px)
         Dim format As New StringFormat
         format.Alignment = StringAlignment.Center
 
@@ -386,7 +384,7 @@ Public Class BuildChart
 
             Dim labelFont As New Font("ariel", 8, FontStyle.Regular)
             g.DrawString(labelFontString, labelFont, _
-                greyBrush, CInt(0), CInt(left_vert - 5))
+                greyBrush, 0, CInt(left_vert - 5))
             labelFont.Dispose()
 
 
@@ -489,7 +487,7 @@ Public Class BuildChart
 
             Dim labelFont As New Font("ariel", 8, FontStyle.Regular)
             g.DrawString(labelFontString, labelFont, _
-               greyBrush, CInt(labelFontHorz), CInt(0))
+               greyBrush, CInt(labelFontHorz), 0)
             labelFont.Dispose()
 
             g.DrawLine(drawPen, CInt(left_horz), CInt(left_vert), CInt(right_horz), CInt(newheight + left_vert))

@@ -160,7 +160,7 @@ Namespace Pie
             Dim bMap As Bitmap
             Dim oFont As Font
             Dim pGrfx As Graphics
-            Dim pFont As SolidBrush
+            Dim pBrush As SolidBrush
             Dim pPen As Pen
             Dim pt As Integer
             Dim iStart, iSweep As Single
@@ -186,7 +186,7 @@ Namespace Pie
             iStart = -90
 
             iSweep = 0
-            pFont = New SolidBrush(PieChart.TitleColor)
+            pBrush = New SolidBrush(PieChart.TitleColor)
             pPen = New Pen(Color.Black, 2)
 
             ' The pie sits 6 in and 26 down, below the 25-pixel title band. The shadow is drawn 2
@@ -206,10 +206,10 @@ Namespace Pie
                 Dim boxRekt As RectangleF = New RectangleF(0, 0, PieChart.Width + 12, 25)
                 Dim TitleFormat As New StringFormat
                 Dim oFont2 As New Font(PieChart.TitleFontName, PieChart.TitleFontSize, PieChart.TitleFontStyle)
-                pFont.Color = PieChart.TitleColor
+                pBrush.Color = PieChart.TitleColor
                 TitleFormat.Alignment = StringAlignment.Center
                 TitleFormat.LineAlignment = StringAlignment.Center
-                pGrfx.DrawString(PieChart.Title, oFont2, pFont, boxRekt, TitleFormat)
+                pGrfx.DrawString(PieChart.Title, oFont2, pBrush, boxRekt, TitleFormat)
                 boxRekt = New RectangleF
                 TitleFormat.Dispose()
                 oFont2.Dispose()
@@ -217,8 +217,8 @@ Namespace Pie
 
             ' The shadow is filled before the slices so they paint over it.
             If PieChart.shadow Then
-                pFont.Color = Color.LightGray
-                pGrfx.FillEllipse(pFont, ChartShadowRekt)
+                pBrush.Color = Color.LightGray
+                pGrfx.FillEllipse(pBrush, ChartShadowRekt)
             End If
 
             ' The whole rim is outlined only when slices are not, because slice outlines already
@@ -239,13 +239,13 @@ Namespace Pie
             'For each Pie piece that was passed in, draw the chart and
             'if the key is to be printed, draw that as well.
             For Each pPie As PieChunkProperties In PiePieces
-                pFont.Color = pPie.Color
+                pBrush.Color = pPie.Color
 
                 ' Percent is an integer share of 360 degrees, for example 25 gives 90. Totals
                 ' other than 100 leave a gap or overlap the start.
                 iSweep = CType(360 * (CDbl(pPie.Percent) / 100), Single)
 
-                pGrfx.FillPie(pFont, ChartRekt, iStart, iSweep)
+                pGrfx.FillPie(pBrush, ChartRekt, iStart, iSweep)
 
                 If PieChart.OutlinePiePieces Then
                     pPen.Color = Color.Black
@@ -267,20 +267,20 @@ Namespace Pie
                     ' the slice colour, then the text.
                     If PieChart.KeyLocation = baseProperties.Location.Right Then
                         pPen.Width = 1
-                        pGrfx.FillRectangle(pFont, PieChart.Width + 25, pt + 1, 10, 10)
+                        pGrfx.FillRectangle(pBrush, PieChart.Width + 25, pt + 1, 10, 10)
                         pPen.Color = Color.Black
                         pGrfx.DrawRectangle(pPen, PieChart.Width + 25, pt + 1, 10, 10)
                         ' The brush is left black here. The next slice sets its colour again
                         ' before filling.
-                        pFont.Color = Color.Black
-                        pGrfx.DrawString(CStr(pPie.Percent) & "% " & pPie.KeyName, oFont, pFont, PieChart.Width + 35, pt)
+                        pBrush.Color = Color.Black
+                        pGrfx.DrawString(CStr(pPie.Percent) & "% " & pPie.KeyName, oFont, pBrush, PieChart.Width + 35, pt)
                     ElseIf PieChart.KeyLocation = baseProperties.Location.bottom Then
                         pPen.Width = 1
-                        pGrfx.FillRectangle(pFont, 5, PieChart.Height + pt + 21, 10, 10)
+                        pGrfx.FillRectangle(pBrush, 5, PieChart.Height + pt + 21, 10, 10)
                         pPen.Color = Color.Black
                         pGrfx.DrawRectangle(pPen, 5, PieChart.Height + pt + 21, 10, 10)
-                        pFont.Color = Color.Black
-                        pGrfx.DrawString(CStr(pPie.Percent) & "% " & pPie.KeyName, oFont, pFont, 15, PieChart.Height + pt + 20)
+                        pBrush.Color = Color.Black
+                        pGrfx.DrawString(CStr(pPie.Percent) & "% " & pPie.KeyName, oFont, pBrush, 15, PieChart.Height + pt + 20)
                     End If
                     oFont.Dispose()
 
@@ -317,7 +317,7 @@ Namespace Pie
 
             ' Only the Graphics, brush and pen are released here. The bitmap goes to the caller.
             pGrfx.Dispose()
-            pFont.Dispose()
+            pBrush.Dispose()
             pPen.Dispose()
 
             Return bMap
@@ -328,9 +328,9 @@ Namespace Pie
         ''' afterwards.
         ''' </summary>
         Public Function Draw(ByVal PieChart As ChartBaseProperties, ByVal PiePieces() As PieChunkProperties, ByVal retStream As IO.Stream) As Object
-            Dim rctStream As Bitmap = CType(Draw(PieChart, PiePieces), Bitmap)
-            CType(rctStream, Image).Save(retStream, Imaging.ImageFormat.Jpeg)
-            CType(rctStream, Image).Dispose()
+            Dim RetImg As Image = Draw(PieChart, PiePieces)
+            RetImg.Save(retStream, Imaging.ImageFormat.Jpeg)
+            RetImg.Dispose()
         End Function
 
 	End Class

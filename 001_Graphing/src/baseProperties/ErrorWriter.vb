@@ -11,16 +11,16 @@ Namespace baseProperties
             ' wrapped.
             Dim bMap As New Bitmap(400, 100, Imaging.PixelFormat.Format32bppPArgb)
             Dim bGrfx As Graphics = Graphics.FromImage(bMap)
-            Dim bFont As New SolidBrush(Color.Red)
+            Dim bBrush As New SolidBrush(Color.Red)
 
             bGrfx.Clear(Color.White)
             Dim eFont As New Font("courier New", 12, FontStyle.Regular)
-            bGrfx.DrawString(ErrorMsg, eFont, bFont, 0, 0)
+            bGrfx.DrawString(ErrorMsg, eFont, bBrush, 0, 0)
             eFont.Dispose()
 
             ' The returned bitmap belongs to the caller, who must dispose it.
             bGrfx.Dispose()
-            bFont.Dispose()
+            bBrush.Dispose()
 
             Return bMap
         End Function
