@@ -113,7 +113,7 @@ Public Class frmFuel
             currentFuel.fuelVolume = CDbl(txtFuelVolume.Text)
             bChangesSaved = True
         Catch
-            MsgBox(CStr(Err.Number) & ": " & Err.Description, 16)
+            MsgBox(CStr(Err.Number) & ": " & Err.Description, MsgBoxStyle.Critical)
             bSaveError = True
         End Try
         If Not bSaveError Then bChanges = False
@@ -121,33 +121,33 @@ Public Class frmFuel
 
     ''' <summary>
     ''' Builds a new clsFuel from the boxes. Its fuelID is copied to currentFuelID, so a later save
-    ''' in this form updates that record instead of creating another, and MntID returns it.
+    ''' in this form updates that record instead of creating another, and FuelID returns it.
     ''' </summary>
     Private Sub SaveNewLogic()
         'NOTE: The typclsFuel structure is used to pass values to the constructor
-        Dim clsFuelToSave As clsFuel.typclsFuel
+        Dim typFuel As clsFuel.typclsFuel
 
         'If validation fails, exit
         If Not ValidateFuel() Then Exit Sub
 
         'Try to save and parse data
         Try
-            clsFuelToSave.fuelDate = dtFuelDate.Value
-            clsFuelToSave.fuelCost = CDec(txtFuelCost.Text)
+            typFuel.fuelDate = dtFuelDate.Value
+            typFuel.fuelCost = CDec(txtFuelCost.Text)
             'NOTE: Cdb() -> Function to handle empty string
-            clsFuelToSave.fuelOctane = CInt(Cdb(txtFuelOctane.Text))
-            clsFuelToSave.fuelOdometer = CDbl(txtFuelOdometer.Text)
-            clsFuelToSave.fuelStation = cboFuelStation.Text
-            clsFuelToSave.fuelTrip = CDbl(txtFuelTrip.Text)
-            clsFuelToSave.fuelVolume = CDbl(txtFuelVolume.Text)
-            clsFuelToSave.vehID = currentVehID
+            typFuel.fuelOctane = CInt(Cdb(txtFuelOctane.Text))
+            typFuel.fuelOdometer = CDbl(txtFuelOdometer.Text)
+            typFuel.fuelStation = cboFuelStation.Text
+            typFuel.fuelTrip = CDbl(txtFuelTrip.Text)
+            typFuel.fuelVolume = CDbl(txtFuelVolume.Text)
+            typFuel.vehID = currentVehID
 
             'Use new object
-            currentFuel = New clsFuel(clsFuelToSave)
+            currentFuel = New clsFuel(typFuel)
             currentFuelID = currentFuel.fuelID
             bChangesSaved = True
         Catch
-            MsgBox(CStr(Err.Number) & ": " & Err.Description, 16)
+            MsgBox(CStr(Err.Number) & ": " & Err.Description, MsgBoxStyle.Critical)
             bSaveError = True
         End Try
 
@@ -246,7 +246,7 @@ Public Class frmFuel
     ''' <summary>
     ''' Holds -1 until a new entry has been saved.
     ''' </summary>
-    Public ReadOnly Property MntID() As Integer
+    Public ReadOnly Property FuelID() As Integer
         Get
             Return currentFuelID
         End Get
@@ -262,7 +262,7 @@ Public Class frmFuel
 
 #Region " Events "
 
-    Private Sub frmMaintenance_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFuel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadVehInfo()
         LoadFuelStations(cboFuelStation)
     End Sub
@@ -387,7 +387,7 @@ Public Class frmFuel
         ' Yes saves, and cancels the close if validation or the save failed. No closes and drops
         ' the edits. Cancel keeps the form open.
         If bChanges = b Then
-            Dim result As MsgBoxResult = MsgBox("Save changes?", CType(MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, MsgBoxStyle))
+            Dim result As MsgBoxResult = MsgBox("Save changes?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question)
             If result = MsgBoxResult.Yes Then
                 'Try to save using same logic a toolbar method
                 If currentFuelID = -1 Then

@@ -84,10 +84,10 @@ Public Class frmMaintenance
             ' description.
             If GetTaskID(cboMntMaintenance.Text) = -1 Then
                 Dim tsk As clsTask
-                Dim _typClsTask As clsTask.typclsTask
-                _typClsTask.tskName = cboMntMaintenance.Text
-                _typClsTask.tskDesc = ""
-                tsk = New clsTask(_typClsTask)
+                Dim typTsk As clsTask.typclsTask
+                typTsk.tskName = cboMntMaintenance.Text
+                typTsk.tskDesc = ""
+                tsk = New clsTask(typTsk)
 
             End If
             ' The ID is looked up again after the possible insert so a newly created task's ID is
@@ -118,27 +118,27 @@ Public Class frmMaintenance
     End If
 
     Try
-            Dim _typClsMaintenance As clsMaintenance.typclsMaintenance
+            Dim typMnt As clsMaintenance.typclsMaintenance
 
-            _typClsMaintenance.mntDate = dtMntDate.Value
+            typMnt.mntDate = dtMntDate.Value
             If GetTaskID(cboMntMaintenance.Text) = -1 Then
                 Dim tsk As clsTask
-                Dim _typClsTask As clsTask.typclsTask
-                _typClsTask.tskName = cboMntMaintenance.Text
-                _typClsTask.tskDesc = ""
-                tsk = New clsTask(_typClsTask)
+                Dim typTsk As clsTask.typclsTask
+                typTsk.tskName = cboMntMaintenance.Text
+                typTsk.tskDesc = ""
+                tsk = New clsTask(typTsk)
 
             End If
-            _typClsMaintenance.tskID = GetTaskID(cboMntMaintenance.Text)
-            _typClsMaintenance.mntDoneBy = cboMntDoneBy.Text
-            _typClsMaintenance.mntOdometer = txtMntOdometer.Text
-            _typClsMaintenance.mntCost = txtMntCost.Text
-            _typClsMaintenance.mntMisc = txtMntMisc.Text
-            _typClsMaintenance.vehID = currentVehID
-            _typClsMaintenance.mntWarrantyWork = chkMntWarrantyWork.Checked
+            typMnt.tskID = GetTaskID(cboMntMaintenance.Text)
+            typMnt.mntDoneBy = cboMntDoneBy.Text
+            typMnt.mntOdometer = txtMntOdometer.Text
+            typMnt.mntCost = txtMntCost.Text
+            typMnt.mntMisc = txtMntMisc.Text
+            typMnt.vehID = currentVehID
+            typMnt.mntWarrantyWork = chkMntWarrantyWork.Checked
 
 
-      currentMnt = New clsMaintenance( _typClsMaintenance)
+      currentMnt = New clsMaintenance(typMnt)
       ' From here on the form refers to the stored record, so MntID reports it and later saves go
       ' through SaveLogic.
       currentMntID = currentMnt.mntID
@@ -157,11 +157,11 @@ Public Class frmMaintenance
         Dim RsltTrackMaintenance As MsgBoxResult = MsgBox("Would you like to track this maintenance using the Task Manager?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
 
         If RsltTrackMaintenance = MsgBoxResult.Yes Then
-                Dim _typClsManager As clsManager.typclsManager
-                _typClsManager.tskID = GetTaskID(cboMntMaintenance.Text)
-                _typClsManager.vehID = currentVehID
-                _typClsManager.mgrID = -1
-                Dim frmMgr As New frmManager(_typClsManager)
+                Dim typMgr As clsManager.typclsManager
+                typMgr.tskID = GetTaskID(cboMntMaintenance.Text)
+                typMgr.vehID = currentVehID
+                typMgr.mgrID = -1
+                Dim frmMgr As New frmManager(typMgr)
                 frmMgr.ShowDialog()
         End If
       End If
