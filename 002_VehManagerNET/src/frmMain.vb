@@ -234,8 +234,8 @@ Public Class frmMain
             mnuWindow.Enabled = True
             Me.pnlFront.Visible = False
             Cursor = Cursors.WaitCursor
-            ' SelectedVehicles yields Integer values that LoadVehicle narrows to Short. When the
-            ' selection is empty the form stays non-MDI.
+            ' SelectedVehicles holds the keys as text, which v turns into Integers and LoadVehicle
+            ' narrows to Short. When the selection is empty the form stays non-MDI.
             For Each v In f.SelectedVehicles
                 LoadVehicle(v)
             Next v
@@ -565,11 +565,11 @@ Public Class frmMain
             End If
         Loop
         cnEvt.Close()
-        CType(cnEvt, System.ComponentModel.IComponent).Dispose()
+        cnEvt.Dispose()
         Exit Sub
 ErrHandler:
         cnEvt.Close()
-        CType(cnEvt, System.ComponentModel.IComponent).Dispose()
+        cnEvt.Dispose()
     End Sub
     Private Sub lstEvents_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstEvents.ColumnClick
         Cursor = Cursors.WaitCursor
@@ -953,12 +953,12 @@ ErrHandler:
         ' at most once per run, and never when the Info/Main setting is "FALSE".
         If bShowedInfo = False And Not progSettings.GetSetting("Info", "Main", "TRUE") = "FALSE" Then
             bShowedInfo = True
-            Dim sInfo As New frmInfo("Info", "Main", "Welcome.htm")
-            sInfo.txtInfo.Text = "Welcome to Vehicle Manager!  Users of Vehicle Manager 2.2 or earlier will want to begin by importing their old data into the new format.  Simply navigate to the File menu -> Import Data...  Press the 'Import...' button and select your vmdata2000.vmd file, located by default in C:\Program Files\Vehicle Manager"
+            Dim fInfo As New frmInfo("Info", "Main", "Welcome.htm")
+            fInfo.txtInfo.Text = "Welcome to Vehicle Manager!  Users of Vehicle Manager 2.2 or earlier will want to begin by importing their old data into the new format.  Simply navigate to the File menu -> Import Data...  Press the 'Import...' button and select your vmdata2000.vmd file, located by default in C:\Program Files\Vehicle Manager"
             ' Widens the dialog by half, with the Double result converted to Integer. Example: a
             ' width of 400 becomes 600.
-            sInfo.Size = New Size(sInfo.Width * 1.5, sInfo.Height)
-            sInfo.ShowDialog()
+            fInfo.Size = New Size(fInfo.Width * 1.5, fInfo.Height)
+            fInfo.ShowDialog()
         End If
 
     End Sub
@@ -982,7 +982,7 @@ ErrHandler:
         If f.ShowDialog() = Cancel Then Exit Sub
 
         ' Only a path string identical to the live data file is refused.
-        If srcData = CStr(f.FileName) Then
+        If srcData = f.FileName Then
             MsgBox("The backup file can not be the same as the main data file.  Please select a different directory and/or filename.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If

@@ -51,7 +51,7 @@ Partial Public Class frmVehicle
         Dim oItem As ListViewItem
         Dim nMntId As Integer
         Dim oMnt As clsMaintenance
-        Dim nPrevSpec As Integer
+        Dim nVehID As Integer
 
         'check for a selected item
         If lstMaintenance.SelectedItems.Count <= 0 Then Exit Sub
@@ -62,7 +62,7 @@ Partial Public Class frmVehicle
         Me.Cursor = Cursors.WaitCursor
         'delete the selected items
         nMntId = -1
-        nPrevSpec = -1
+        nVehID = -1
         ' Delete() acts on the stored record and leaves the ListViewItem alone, so SelectedItems
         ' does not change while this loop runs. The list is rebuilt only after the loop ends.
         For Each oItem In lstMaintenance.SelectedItems
@@ -70,7 +70,7 @@ Partial Public Class frmVehicle
             ' text is exactly -1.
             nMntId = CType(oItem.SubItems(1).Text, Integer)
             'ALWAYS get the current special
-            nPrevSpec = CType(oItem.SubItems(8).Text, Integer)
+            nVehID = CType(oItem.SubItems(8).Text, Integer)
 
             ' confirm it
             If nMntId <> -1 Then
@@ -82,10 +82,10 @@ Partial Public Class frmVehicle
         'udpate the actual_cost and actual_units fields
         Call LoadVehInfo()
 
-        ' nPrevSpec comes from the last selected row, not from nCurrentVehId. The early exit on an
+        ' nVehID comes from the last selected row, not from nCurrentVehId. The early exit on an
         ' empty selection guarantees at least one pass, so the -1 default never reaches the
         ' loader.
-        Call LoadMaintenance(nPrevSpec, lstMaintenance, bCreateMntColumns)
+        Call LoadMaintenance(nVehID, lstMaintenance, bCreateMntColumns)
         Call LoadManager(nCurrentVehId, lstManager, bCreateMngColumns)
         LoadStatistics()
 
@@ -95,9 +95,9 @@ Partial Public Class frmVehicle
 
     Private Sub DeleteFuelLogic()
         Dim oItem As ListViewItem
-        Dim nMntId As Integer
-        Dim oMnt As clsFuel
-        Dim nPrevSpec As Integer
+        Dim nFuelId As Integer
+        Dim oFuel As clsFuel
+        Dim nVehID As Integer
 
         'check for a selected item
         If lstFuel.SelectedItems.Count <= 0 Then Exit Sub
@@ -107,17 +107,17 @@ Partial Public Class frmVehicle
 
         Me.Cursor = Cursors.WaitCursor
         'delete the selected items
-        nMntId = -1
-        nPrevSpec = -1
+        nFuelId = -1
+        nVehID = -1
         For Each oItem In lstFuel.SelectedItems
-            nMntId = CType(oItem.SubItems(1).Text, Integer)
+            nFuelId = CType(oItem.SubItems(1).Text, Integer)
             'ALWAYS get the current special
-            nPrevSpec = CType(oItem.SubItems(10).Text, Integer)
+            nVehID = CType(oItem.SubItems(10).Text, Integer)
 
             ' confirm it
-            If nMntId <> -1 Then
-                oMnt = New clsFuel(nMntId)
-                oMnt.Delete()
+            If nFuelId <> -1 Then
+                oFuel = New clsFuel(nFuelId)
+                oFuel.Delete()
             End If
         Next oItem
 
@@ -126,7 +126,7 @@ Partial Public Class frmVehicle
 
         ' As in DeleteMntLogic, the reload uses column 10 of the last selected row. The count
         ' check above ensures that row exists.
-        Call LoadFuel(nPrevSpec, lstFuel, bCreateFuelColumns)
+        Call LoadFuel(nVehID, lstFuel, bCreateFuelColumns)
         LoadStatistics()
         Me.Cursor = Cursors.Default
     End Sub
@@ -134,9 +134,9 @@ Partial Public Class frmVehicle
 
     Private Sub DeleteMgrLogic()
         Dim oItem As ListViewItem
-        Dim nMntId As Integer
-        Dim oMnt As clsManager
-        Dim nPrevSpec As Integer
+        Dim nMgrId As Integer
+        Dim oMgr As clsManager
+        Dim nVehID As Integer
 
         'check for a selected item
         If lstManager.SelectedItems.Count <= 0 Then Exit Sub
@@ -146,23 +146,23 @@ Partial Public Class frmVehicle
 
         Me.Cursor = Cursors.WaitCursor
         'delete the selected items
-        nMntId = -1
-        nPrevSpec = -1
+        nMgrId = -1
+        nVehID = -1
         For Each oItem In lstManager.SelectedItems
-            nMntId = CType(oItem.SubItems(1).Text, Integer)
+            nMgrId = CType(oItem.SubItems(1).Text, Integer)
             'ALWAYS get the current special
-            nPrevSpec = CType(oItem.SubItems(2).Text, Integer)
+            nVehID = CType(oItem.SubItems(2).Text, Integer)
 
             ' confirm it
-            If nMntId <> -1 Then
-                oMnt = New clsManager(nMntId)
-                oMnt.Delete()
+            If nMgrId <> -1 Then
+                oMgr = New clsManager(nMgrId)
+                oMgr.Delete()
             End If
         Next oItem
 
         ' The reload uses column 2 of the last selected row. Vehicle info is not reloaded here,
         ' unlike after maintenance or fuel deletes.
-        Call LoadManager(nPrevSpec, lstManager, bCreateMngColumns)
+        Call LoadManager(nVehID, lstManager, bCreateMngColumns)
         LoadStatistics()
         Me.Cursor = Cursors.Default
     End Sub
@@ -482,10 +482,10 @@ Partial Public Class frmVehicle
         Dim sAppearance As String
 
         ' CInt throws if a stored size is not numeric, which would stop the window from opening.
-        ' The defaults 664 and 440 are passed as strings to match the setting type. Size is
-        ' applied here, after the form has been scaled to its font, so the saved size is not scaled again.
-        Width = CInt(Main.progSettings.GetSetting("VehStartup", "Width", CStr(664)))
-        Height = CInt(Main.progSettings.GetSetting("VehStartup", "Height", CStr(440)))
+        ' Size is applied here, after the form has been scaled to its font, so the saved size is
+        ' not scaled again.
+        Width = CInt(Main.progSettings.GetSetting("VehStartup", "Width", "664"))
+        Height = CInt(Main.progSettings.GetSetting("VehStartup", "Height", "440"))
 
         'get the tab appearance & set it
         sAppearance = progSettings.GetSetting("Vehicle", "TabAppearance", "Normal")
@@ -750,8 +750,7 @@ Partial Public Class frmVehicle
         Dim oSorter As New SorterClass(e.Column)
 
         ' The index-to-type cases must follow the column order of the loaded list. Column 1 holds
-        ' the record id that DeleteMntLogic reads, so it sorts as Int16. Unlisted columns sort as
-        ' text.
+        ' the record id, so it sorts as Int16. Unlisted columns sort as text.
         Select Case e.Column
             Case 0
                 oSorter.sColType = "System.DateTime"
@@ -782,8 +781,8 @@ Partial Public Class frmVehicle
 
         ' The column and direction are kept so a second click on the same column reverses it.
         ' Clicking column 4 twice gives ASC then DESC, and moving to column 2 starts again at ASC.
-        ' Before any click the stored column is 0 and the direction is empty, so the first click
-        ' on column 0 still sorts ASC.
+        ' Before any click the stored column is 0 and the direction is DESC, so the first click
+        ' on column 0 sorts ASC.
         sMntLastSortedDir = oSorter.sSortDir
         nMntLastSorted = e.Column
 
@@ -804,8 +803,8 @@ Partial Public Class frmVehicle
         Select Case e.Column
             Case 0
                 oSorter.sColType = "System.DateTime"
-            ' Columns 1 and 10 are the two values DeleteFuelLogic parses as integers, so they sort
-            ' as Int16 here.
+            ' Columns 1 and 10 hold the record and vehicle ids, and 5 the octane, so they sort as
+            ' Int16 here.
             Case 1, 5, 10
                 oSorter.sColType = "System.Int16"
             Case 2, 6, 7, 8
@@ -878,8 +877,7 @@ Partial Public Class frmVehicle
         Select Case e.Column
             Case 5, 7
                 oSorter.sColType = "System.DateTime"
-            ' Columns 1 and 2 are the two values DeleteMgrLogic parses as integers, so they sort
-            ' as Int16 here.
+            ' Columns 1 and 2 hold the record and vehicle ids, so they sort as Int16 here.
             Case 1, 2
                 oSorter.sColType = "System.Int16"
             Case 6, 8

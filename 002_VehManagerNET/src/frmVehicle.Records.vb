@@ -323,7 +323,7 @@ Partial Public Class frmVehicle
 		
 		Dim got As System.Windows.Forms.ListViewItem
 		Dim nID As Integer = -1
-		Dim nMgrID As Integer = -1
+		Dim nVehID As Integer = -1
 		
 		' After the loop, got keeps the last selected item, and that row is the one rewritten
 		' below. If nothing is selected, nID stays -1 and got is never used.
@@ -332,7 +332,7 @@ Partial Public Class frmVehicle
 			'Find the maintenance ID displayed in the second column of the selected item.
 			nID = got.SubItems(1).Text
 			'Find out the vehicle id in column 8.
-			nMgrID = got.SubItems(8).Text
+			nVehID = got.SubItems(8).Text
 			
 		Next got
 		
@@ -374,7 +374,7 @@ Partial Public Class frmVehicle
 				LoadVehInfo()
 				
 				'Reload the Manager in case the records were updated.
-				LoadManager(nMgrID, lstManager, bCreateMngColumns)
+				LoadManager(nVehID, lstManager, bCreateMngColumns)
 				
 				'Update stats tab
 				LoadStatistics()
@@ -388,7 +388,7 @@ Partial Public Class frmVehicle
 				LoadMaintenance(objMaint.vehID, lstMaintenance, bCreateMntColumns)
 				
 				'Reload manager record(s)
-				LoadManager(nMgrID, lstManager, bCreateMngColumns)
+				LoadManager(nVehID, lstManager, bCreateMngColumns)
 				
 				'Update stats tab
 				LoadStatistics()
@@ -407,14 +407,14 @@ Partial Public Class frmVehicle
 		
 		Dim nID As Integer = -1
 		Dim got As System.Windows.Forms.ListViewItem
-		Dim nMgrID As Integer = -1
+		Dim nVehID As Integer = -1
 		
 		For Each got In lstFuel.SelectedItems
 			
 			'Find the Fuel ID displayed in the second column of the selected item.
 			nID = got.SubItems(1).Text
 			'Find out the vehicle id in column 10.
-			nMgrID = got.SubItems(10).Text
+			nVehID = got.SubItems(10).Text
 			
 		Next got
 		
@@ -506,7 +506,7 @@ Partial Public Class frmVehicle
 			
 			'Create new object to be edited.
 			Dim objMgr As New clsManager(nID)
-			Dim dtMnt As Long = GetLatestMaintenance(objMgr.tskID, objMgr.vehID)
+			Dim lnMntID As Long = GetLatestMaintenance(objMgr.tskID, objMgr.vehID)
 			
 			' The edit form receives a copy of the reminder's fields. After a save the record is
 			' read again by its ID, because objMgr still holds the values from before the dialog.
@@ -558,10 +558,10 @@ Partial Public Class frmVehicle
 					got.SubItems(8).Text = ""
 				End If
 				
-				' A dtMnt other than -1 means a previous maintenance for this task exists. Then
+				' A lnMntID other than -1 means a previous maintenance for this task exists. Then
 				' the next date and odometer from the edit form decide the colour; otherwise the
 				' intervals are counted from the purchase date.
-				If dtMnt <> -1 Then
+				If lnMntID <> -1 Then
 					
 					'Code for maintenance alerts when using next date and odometer.
 					
@@ -593,7 +593,7 @@ Partial Public Class frmVehicle
 					
 					'Code for maintenance alerts when using intervals.
 					
-					Dim nMgrDay As Date
+					Dim dtNextDate As Date
 					
 					'If the manager is configured to warn based on time it will color a row red as the maintenance comes due.
 					'It will color the row blue if the maintenance is coming up.
@@ -601,25 +601,24 @@ Partial Public Class frmVehicle
 					If Not objEdit.txtMgrIntervalTime.Text = "" AndAlso Not CDbl(objEdit.txtMgrIntervalTime.Text) = 0 Then
 						' The interval is added to the purchase date in the chosen unit. For
 						' example, 2 Week(s) adds 14 days, and Month(s) and Year(s) use whole
-						' numbers through CInt.
+						' numbers through CInt. A unit other than the four listed leaves dtNextDate
+						' at the minimum Date value, which is always earlier than Now, so the
+						' row shows as PAST.
 						Select Case objEdit.cboMgrTimeType.Text
 							Case "Day(s)"
-								' A unit other than the four listed leaves nMgrDay at the minimum
-								' Date value, which is always earlier than Now, so the row shows
-								' as PAST.
-								nMgrDay = currentVehicle.vehPurchaseDate.AddDays(CDbl(objEdit.txtMgrIntervalTime.Text))
+								dtNextDate = currentVehicle.vehPurchaseDate.AddDays(CDbl(objEdit.txtMgrIntervalTime.Text))
 							Case "Week(s)"
-								nMgrDay = currentVehicle.vehPurchaseDate.AddDays(CDbl(objEdit.txtMgrIntervalTime.Text) * 7)
+								dtNextDate = currentVehicle.vehPurchaseDate.AddDays(CDbl(objEdit.txtMgrIntervalTime.Text) * 7)
 							Case "Month(s)"
-								nMgrDay = currentVehicle.vehPurchaseDate.AddMonths(CInt(objEdit.txtMgrIntervalTime.Text))
+								dtNextDate = currentVehicle.vehPurchaseDate.AddMonths(CInt(objEdit.txtMgrIntervalTime.Text))
 							Case "Year(s)"
-								nMgrDay = currentVehicle.vehPurchaseDate.AddYears(CInt(objEdit.txtMgrIntervalTime.Text))
+								dtNextDate = currentVehicle.vehPurchaseDate.AddYears(CInt(objEdit.txtMgrIntervalTime.Text))
 						End Select
 						
 						Dim nDays As Short = CShort(progSettings.GetSetting("Manager", "DaysWarning", "7"))
-						If nMgrDay < Now Then
+						If dtNextDate < Now Then
 							sNextColor = "PAST"
-						ElseIf nMgrDay < Now.AddDays(nDays) Then
+						ElseIf dtNextDate < Now.AddDays(nDays) Then
 							sNextColor = "SOON"
 						Else
 							' Unlike the date-based branch, this one sets NORMAL explicitly when

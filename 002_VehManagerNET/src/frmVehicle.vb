@@ -141,8 +141,7 @@ Partial Public Class frmVehicle
     Private nCurrentVehId As Integer
 
     ''' <summary>
-    ''' components stays Nothing until something assigns it, so any code that disposes it must check
-    ''' for Nothing first.
+    ''' InitializeComponent assigns components; Dispose still checks it for Nothing first.
     ''' </summary>
     Private components As System.ComponentModel.IContainer
 End Class
