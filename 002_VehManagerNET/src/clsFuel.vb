@@ -228,7 +228,7 @@ ErrHand:
                 objCmd.CommandType = CommandType.Text
                 objCmd.Connection = objConn
                 objCmd.Parameters.Add("@fuelVolume", OleDbType.Double).Value = Value
-                prv_clsFuel.fuelVolume = CDbl(Value)
+                prv_clsFuel.fuelVolume = Value
                 nRowsAffected = objCmd.ExecuteNonQuery()
             Finally
                 objConn.Close()
@@ -258,7 +258,7 @@ ErrHand:
                 ' A cost with more than four decimal places is stored with four, while the field here
                 ' keeps the full Decimal.
                 objCmd.Parameters.Add("@fuelCost", OleDbType.Currency).Value = Value
-                prv_clsFuel.fuelCost = CDec(Value)
+                prv_clsFuel.fuelCost = Value
                 nRowsAffected = objCmd.ExecuteNonQuery()
             Finally
                 objConn.Close()
@@ -286,7 +286,7 @@ ErrHand:
                 objCmd.CommandType = CommandType.Text
                 objCmd.Connection = objConn
                 objCmd.Parameters.Add("@fuelOctane", OleDbType.Integer).Value = Value
-                prv_clsFuel.fuelOctane = CInt(Value)
+                prv_clsFuel.fuelOctane = Value
                 nRowsAffected = objCmd.ExecuteNonQuery()
             Finally
                 objConn.Close()
@@ -342,7 +342,7 @@ ErrHand:
                 objCmd.CommandType = CommandType.Text
                 objCmd.Connection = objConn
                 objCmd.Parameters.Add("@fuelTrip", OleDbType.Double).Value = Value
-                prv_clsFuel.fuelTrip = CDbl(Value)
+                prv_clsFuel.fuelTrip = Value
                 nRowsAffected = objCmd.ExecuteNonQuery()
             Finally
                 objConn.Close()

@@ -520,7 +520,7 @@ Errorhandler:
     ''' first column of the first row, so with several warranties only one ID comes back.
     ''' </summary>
     Public Function WarrantyID() As Integer
-        Dim shtWarrID As Integer = -1
+        Dim intWarrID As Integer = -1
         Dim cnCommands As New OleDb.OleDbConnection(sConnectString)
         Dim cmdCommand As New OleDb.OleDbCommand
 
@@ -529,23 +529,23 @@ Errorhandler:
         cmdCommand.CommandType = CommandType.Text
         cmdCommand.Connection = cnCommands
         Try
-            shtWarrID = cmdCommand.ExecuteScalar
+            intWarrID = cmdCommand.ExecuteScalar
         Catch
-            shtWarrID = -1
+            intWarrID = -1
         End Try
         ' When no row matches, ExecuteScalar returns Nothing, which converts to 0, so zero is
         ' treated as no warranty as well.
-        If shtWarrID <= 0 Then shtWarrID = -1
+        If intWarrID <= 0 Then intWarrID = -1
         cnCommands.Close()
         cnCommands.Dispose()
         cnCommands = Nothing
-        Return shtWarrID
+        Return intWarrID
     End Function
     ''' <summary>
     ''' Same rules as WarrantyID, applied to the Insurance table.
     ''' </summary>
     Public Function InsuranceID() As Integer
-        Dim shtInsID As Integer = -1
+        Dim intInsID As Integer = -1
         Dim cnCommands As New OleDb.OleDbConnection(sConnectString)
         Dim cmdCommand As New OleDb.OleDbCommand
 
@@ -554,15 +554,15 @@ Errorhandler:
         cmdCommand.CommandType = CommandType.Text
         cmdCommand.Connection = cnCommands
         Try
-            shtInsID = cmdCommand.ExecuteScalar
+            intInsID = cmdCommand.ExecuteScalar
         Catch
-            shtInsID = -1
+            intInsID = -1
         End Try
-        If shtInsID <= 0 Then shtInsID = -1
+        If intInsID <= 0 Then intInsID = -1
         cnCommands.Close()
         cnCommands.Dispose()
         cnCommands = Nothing
-        Return shtInsID
+        Return intInsID
     End Function
     Public Function FuelCount() As Long
         ' The -1 start value is always replaced, either by the count or by 0 if the query fails.

@@ -96,7 +96,7 @@ Public Class clsWarranty
 				.CommandText = sSQL
 				.CommandType = CommandType.Text
 				.Connection = cnWarranty
-				.Parameters.AddWithValue("@warrID", CInt(pwarrID))
+				.Parameters.AddWithValue("@warrID", pwarrID)
 				rstWarranty = .ExecuteReader()
 			End With
 

@@ -215,18 +215,17 @@ Public Class frmCompareGraph
 
         'Retrieve height and width of page based on orientation
         printPreview.Text = "Print Preview"
-        ' PaperSize is given in portrait terms, so in landscape its Height is the horizontal span;
-        ' here "height" holds the horizontal span and "width" the vertical one.
+        ' PaperSize is given in portrait terms, so in landscape its Height is the horizontal span.
         If pgSetup.PageSettings.Landscape = True Then
-            height = pgSetup.PageSettings.PaperSize.Height
-            width = pgSetup.PageSettings.PaperSize.Width
-        Else
-            height = pgSetup.PageSettings.PaperSize.Width
             width = pgSetup.PageSettings.PaperSize.Height
+            height = pgSetup.PageSettings.PaperSize.Width
+        Else
+            width = pgSetup.PageSettings.PaperSize.Width
+            height = pgSetup.PageSettings.PaperSize.Height
         End If
 
         ' The graph is stretched to fill the page inside the margins.
-        e.Graphics.DrawImage(Me.picGraph.Image, left, top, height - left - right, width - top - bottom)
+        e.Graphics.DrawImage(Me.picGraph.Image, left, top, width - left - right, height - top - bottom)
     End Sub
 
     Private Sub tbGraph_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbGraph.ButtonClick

@@ -62,7 +62,7 @@ Public Class frmManager
 
         With mntPerformed
             txtLastDate.Text = Format(.mntDate, "Short Date")
-            txtLastOdometer.Text = FormatNumber(.mntOdometer, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            txtLastOdometer.Text = FormatNumber(.mntOdometer)
         End With
 
         ' Clear the next-due fields first so that a blank or zero interval leaves them empty
@@ -74,7 +74,7 @@ Public Class frmManager
         ' less means distance is not tracked.
         If IsNumeric(txtMgrIntervalDist.Text) = bIsNum AndAlso CDbl(Cdb(txtMgrIntervalDist.Text)) > 0 Then
             'Calculate the next "odometer-based" task due reading
-            txtNextOdometer.Text = FormatNumber(mntPerformed.mntOdometer + CDbl(txtMgrIntervalDist.Text), , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            txtNextOdometer.Text = FormatNumber(mntPerformed.mntOdometer + CDbl(txtMgrIntervalDist.Text))
         End If
 
         If IsNumeric(txtMgrIntervalTime.Text) = bIsNum AndAlso CDbl(Cdb(txtMgrIntervalTime.Text)) > 0 Then

@@ -43,7 +43,7 @@ Public Class frmPrintVehicles
 
         ' Both arrays run from index 0 to 12. Slot 1 has no control on the form. It is held at
         ' width 0 and unchecked so that indexes 2 to 12 keep their positions.
-        Dim nullIgnoreColumn(12) As Boolean
+        Dim propsToPrint(12) As Boolean
         Dim nColumnWidth(12) As Short
 
         ' Each box allows at most three characters, so a value such as 999 still fits in a Short.
@@ -71,26 +71,26 @@ Public Class frmPrintVehicles
         nColumnWidth(11) = CShort(txtVehOdometerStart.Text)
         nColumnWidth(12) = CShort(txtVehRegExp.Text)
 
-        ' isignore property must follow same format as nColumnWidth()
-        nullIgnoreColumn(0) = chkVehCommon.Checked
-        nullIgnoreColumn(1) = False
-        nullIgnoreColumn(2) = chkVehYear.Checked
-        nullIgnoreColumn(3) = chkVehMake.Checked
-        nullIgnoreColumn(4) = chkVehModel.Checked
-        nullIgnoreColumn(5) = chkVehVIN.Checked
-        nullIgnoreColumn(6) = chkVehPlate.Checked
-        nullIgnoreColumn(7) = chkVehOdometer.Checked
-        nullIgnoreColumn(8) = chkVehPurchaseDate.Checked
-        nullIgnoreColumn(9) = chkVehPurchasePrice.Checked
-        nullIgnoreColumn(10) = chkVehPurchaseDealer.Checked
-        nullIgnoreColumn(11) = chkVehOdometerStart.Checked
-        nullIgnoreColumn(12) = chkVehRegExp.Checked
+        ' propsToPrint must follow same format as nColumnWidth()
+        propsToPrint(0) = chkVehCommon.Checked
+        propsToPrint(1) = False
+        propsToPrint(2) = chkVehYear.Checked
+        propsToPrint(3) = chkVehMake.Checked
+        propsToPrint(4) = chkVehModel.Checked
+        propsToPrint(5) = chkVehVIN.Checked
+        propsToPrint(6) = chkVehPlate.Checked
+        propsToPrint(7) = chkVehOdometer.Checked
+        propsToPrint(8) = chkVehPurchaseDate.Checked
+        propsToPrint(9) = chkVehPurchasePrice.Checked
+        propsToPrint(10) = chkVehPurchaseDealer.Checked
+        propsToPrint(11) = chkVehOdometerStart.Checked
+        propsToPrint(12) = chkVehRegExp.Checked
 
 
         ' The returned value is kept in nLastRow and passed back on the next PrintPage call,
         ' carrying state from page to page. Colours and font are read from the two sample labels,
         ' which also store the chosen settings.
-        nLastRow = PrintListView(lstVehicles, e, nPageNumber, pageSetup, nColumnWidth, nullIgnoreColumn, nLineHeight, _
+        nLastRow = PrintListView(lstVehicles, e, nPageNumber, pageSetup, nColumnWidth, propsToPrint, nLineHeight, _
                                  lblColor.BackColor, lblTextColor.ForeColor, lblTextColor.Font, chkDrawGrid.Checked, _
                                  False, False, currentVehicle, nLastRow)
 

@@ -18,18 +18,17 @@ Public Class frmUnitConversion
    End Sub
 
    Private Sub btnConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConvert.Click
-      Dim bConvertMilesToKm As Boolean = True
+      Dim bTrue As Boolean = True
       Cursor = Cursors.WaitCursor
-      ' bConvertMilesToKm is just the constant True, so each test below means "is this checked".
-      If rdoMiToKm.Checked = bConvertMilesToKm Then
+      If rdoMiToKm.Checked = bTrue Then
          ConvertVehMileToKm(VehID, chkMnt.Checked, chkFuel.Checked, chkWarr.Checked, chkMgr.Checked, chkVeh.Checked)
       Else
          ConvertVehKmToMile(VehID, chkMnt.Checked, chkFuel.Checked, chkWarr.Checked, chkMgr.Checked, chkVeh.Checked)
       End If
       ' Volume conversion runs after the distance step, only when its own box is checked, whatever
       ' distance direction was chosen.
-      If chkFuelVolume.Checked = bConvertMilesToKm Then
-         If rdoGalToLi.Checked = bConvertMilesToKm Then
+      If chkFuelVolume.Checked = bTrue Then
+         If rdoGalToLi.Checked = bTrue Then
             ConvertVehGallonsToLi(VehID)
          Else
             ConvertVehLiToGallons(VehID)

@@ -18,26 +18,25 @@ Partial Public Class frmVehicle
 		lblFuelEconomy.Text = Format(modStatistics.FuelEconomy(Me.nCurrentVehId), "Standard") & " " & progSettings.GetSetting("Misc", "FuelEconomy", "mpg")
 		lblAvgPriceLabel.Text = "Average Cost per " & sUnitOfVolume & ":"
 		' FormatCurrency uses the current culture's currency symbol and decimals.
-		lblAvgPricePerFuel.Text = CStr(FormatCurrency(modStatistics.FuelAvgCost(Me.nCurrentVehId)))
+		lblAvgPricePerFuel.Text = FormatCurrency(modStatistics.FuelAvgCost(Me.nCurrentVehId))
 		lblAvgCostDistLabel.Text = "Average Cost per " & sUnitOfMeasure & ":"
-		lblAvgCostDist.Text = CStr(FormatCurrency(modStatistics.FuelAvgTravelCost(Me.nCurrentVehId)))
+		lblAvgCostDist.Text = FormatCurrency(modStatistics.FuelAvgTravelCost(Me.nCurrentVehId))
 		' "Standard" gives two decimals with group separators (1234.5 shows as "1,234.50"). The
 		' "(s)" is added whatever the total is.
 		lblFuelTotalVolume.Text = Format(modStatistics.FuelTotalVolume(Me.nCurrentVehId), "Standard") & " " & sUnitOfVolume & "(s)"
-        lblFuelTotalCost.Text = CStr(FormatCurrency(modStatistics.FuelTotalCost(Me.nCurrentVehId)))
+        lblFuelTotalCost.Text = FormatCurrency(modStatistics.FuelTotalCost(Me.nCurrentVehId))
 		lblFuelFillups.Text = CStr(modStatistics.FuelTotalCount(Me.nCurrentVehId))
 		
 		lblTotalMnt.Text = CStr(modStatistics.MntTotalCount(Me.nCurrentVehId))
-        lblMntTotalCost.Text = CStr(FormatCurrency(modStatistics.MntTotalCost(Me.nCurrentVehId)))
+        lblMntTotalCost.Text = FormatCurrency(modStatistics.MntTotalCost(Me.nCurrentVehId))
 		lblMntCostPerDistLabel.Text = "Cost per " & sUnitOfMeasure & ":"
-        lblMntCostPerDist.Text = CStr(FormatCurrency(modStatistics.MntAvgCost(Me.nCurrentVehId)))
+        lblMntCostPerDist.Text = FormatCurrency(modStatistics.MntAvgCost(Me.nCurrentVehId))
         lblOperatingCostLbl.Text = "Operating Cost per " & sUnitOfMeasure & ":"
-        lblOperatingCost.Text = CStr(FormatCurrency(modStatistics.CostPerDist(Me.nCurrentVehId)))
+        lblOperatingCost.Text = FormatCurrency(modStatistics.CostPerDist(Me.nCurrentVehId))
 	End Sub
 	Private Sub lblVehOdometer_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblVehOdometer.DoubleClick
-		' Index 13 is Convert, the fourteenth button in tbVehicle.Buttons, so reordering the toolbar
-		' changes which button this reveals. Nothing here hides it again.
-		tbVehicle.Buttons.Item((13)).Visible = True
+		' Nothing here hides it again.
+		tbtnUnitConversion.Visible = True
 	End Sub
     Private Sub lstMaintenance_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles lstMaintenance.KeyPress
         ' Keys.Enter is 13, the carriage-return character that an Enter press reports as KeyChar.

@@ -58,13 +58,13 @@ Public Class frmVehicleEdit
         cboVehMake.Text = currentVehicle.vehMake
         cboVehModel.Text = currentVehicle.vehModel
         ' Two decimals, so 12345.6 shows as "12,345.60" under a culture that groups by commas.
-        txtVehOdometerStart.Text = FormatNumber(currentVehicle.vehOdometerStart, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        txtVehOdometerStart.Text = FormatNumber(currentVehicle.vehOdometerStart, 2)
         txtVehPlate.Text = currentVehicle.vehPlate
         ' Read back with CDate on save, so the value round-trips through the current culture's
         ' date format.
         dtVehPurchaseDate.Value = currentVehicle.vehPurchaseDate
         txtVehPurchaseDealer.Text = currentVehicle.vehPurchaseDealer
-        txtVehPurchasePrice.Text = FormatCurrency(currentVehicle.vehPurchasePrice, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+        txtVehPurchasePrice.Text = FormatCurrency(currentVehicle.vehPurchasePrice)
         dtVehRegExpiration.Value = currentVehicle.vehRegExpiration
         txtVehVIN.Text = currentVehicle.vehVIN
         cboVehYear.Text = CStr(currentVehicle.vehYear)

@@ -696,7 +696,7 @@ Module modPublicRoutines
 	''' </summary>
 	Public Function GetLatestVersion() As String
 		
-		On Error GoTo L0
+		On Error GoTo ErrHandler
 		Dim ds As DataSet
 		
 		ds = New DataSet("Data")
@@ -705,7 +705,7 @@ Module modPublicRoutines
 		GetLatestVersion = ""
 		Exit Function
 		
-L0:
+ErrHandler:
 		GetLatestVersion = Err.Number & ": " & Err.Description & vbCrLf & "Please check your internet connection and settings."
 		
 	End Function
